@@ -1,0 +1,509 @@
+Imports DRAROTEC.Header
+Imports DRAROTEC.VarDeclare
+
+Partial Public Class MainDisp
+    Inherits System.Windows.Forms.Form
+
+    Private Sub LoggingTimer_Tick()
+        ' The timer is stopped for the whole body so another tick cannot start while Logging is
+        ' still running. It is restarted at the end.
+        LoggingTimer.Stop()
+        If loggingFlag Then
+            ' This is seconds since midnight, in the range 0..86399, and is compared against
+            ' addtim.
+            nowtime = (DateTime.Now.Hour * 3600) + (DateTime.Now.Minute * 60) + DateTime.Now.Second
+            If addtim = nowtime Then
+                ' timeflg1 stops a second log entry when this same second is seen again.
+                If timeflg1 = False Then
+                    addtim = nowtime + Loging_Time
+                    ' A due time past midnight is wrapped into 0..86399 and timeflg2 marks it as
+                    ' belonging to the next day. Example: nowtime 86390 with Loging_Time 30 gives
+                    ' 86420, stored as 20.
+                    If addtim > 86399 Then
+                        addtim = addtim - 86400
+                        timeflg2 = True
+                    Else
+                        timeflg2 = False
+                    End If
+                    timeflg1 = True
+                    Call Logging()
+                End If
+            ElseIf addtim < nowtime Then
+                ' While timeflg2 is set, addtim holds an after-midnight time, so an addtim smaller
+                ' than nowtime only means midnight has not passed yet. No log is written in that
+                ' case.
+                If timeflg2 = False Then
+                    addtim = nowtime + Loging_Time
+                    If addtim > 86399 Then
+                        addtim = addtim - 86400
+                        timeflg2 = True
+                    End If
+                    timeflg1 = True
+                    Call Logging()
+                Else
+                    timeflg1 = False
+                End If
+            Else
+                timeflg1 = False
+            End If
+        End If
+        LoggingTimer.Start()
+    End Sub
+
+    Public Sub updatekmkdata(ByVal dsnum As Integer, ByVal kmkno As Integer, ByVal data As String)
+        Select Case dsnum
+            ' Only updates for the channel now open in settings are applied. Other channels are
+            ' ignored.
+            Case SettingChanNoSelect
+
+                ' A text field takes priority. Otherwise the read value is used directly as the
+                ' combo index.
+                If IsNothing(FIXArr(kmkno)) = False Then
+                    FIXArr(kmkno).Text = MakeText(SettingChanNoSelect, CShort(kmkno), CShort(DataRD(SettingChanNoSelect, kmkno)), False)
+                ElseIf IsNothing(FIXcmbArr(kmkno)) = False Then
+                    'option 選択
+                    FIXcmbArr(kmkno).SelectedIndex = CInt(DataRD(SettingChanNoSelect, kmkno))
+                End If
+
+        End Select
+
+    End Sub
+    Public Sub ReadMainKmk() '/////////////////////'
+
+        ' The whole poll is skipped while response_wait is set, so each unit keeps its last
+        ' values.
+        If response_wait Then
+            Exit Sub
+        End If
+        Dim i As Integer
+        Try
+            For addr As Integer = 0 To (ConnectNo - 1)
+                ' The unit address is one character offset from &H20. Index 0 sends Chr(&H20) and
+                ' index 1 sends Chr(&H21).
+                OCK.Sdt.strAdr = Chr(&H20 + addr)
+                For j As Integer = 0 To (6)
+                    ' These are the items polled for each unit, in this order. Item 46 is the
+                    ' status word that StatusShow reads bits from.
+                    Static cmdno() As Short = {42, 46, 47, 9, 10, 11, 12}
+                    System.Threading.Interlocked.Increment(OCK.Sdt.KmkCt)
+                    i = cmdno(j)
+                    If NewOrOld(addr) = True Then
+
+                        OCK.Sdt.strKoumoku = Com_Kmknew(i)
+                    Else
+                        ' Units with NewOrOld False are never asked for item 12. StatusShow does
+                        ' not show AL-4 for them either.
+                        If i = 12 Then
+
+                            Continue For
+                        End If
+                        OCK.Sdt.strKoumoku = Com_Kmkold(i)
+                    End If
+                    Try
+
+                        JIRPort.RecvBufClear()
+                        JIRPort.SendBufClear()
+                        JIRPort.EventsCheck = False
+                        JIRPort.TimeOut = 200
+                        OCK.strRecv = Comchk.SendDT(OCK.Sdt.strAdr, OCK.Sdt.strSub, OCK.Sdt.strCommand.Read, OCK.Sdt.strKoumoku, "", CShort(OCK.Sdt.Retry), OCK.Sdt.strDatanum, OCK.Sdt.strBytenum)
+                        OCK.GetOK = Comchk.ComErrMk(OCK.strRecv)
+                        If OCK.GetOK = Ecst._NonRespon Then
+
+                            ' ErrorNo saturates at 4. A unit is marked down only after its count
+                            ' has reached that limit.
+                            If ErrorNo(addr) < 4 Then
+                                ErrorNo(addr) += 1
+
+                            Else
+                                tuushinOKDsNo(addr) = False
+                            End If
+                        End If
+
+                    Catch ex As Exception
+                        ' For these error numbers, a failed ComHandleChk ends the whole poll. All
+                        ' units are marked down and the main timer is restarted.
+                        If Err.Number = 8018 OrElse Err.Number = 8021 OrElse Err.Number = 5 Then
+                            If Comchk.ComHandleChk() = False Then
+                                Beep()
+                                MsgBox(My.Resources.msgbox001 & vbNewLine & My.Resources.msgbox002, MsgBoxStyle.Critical, My.Resources.msg000)
+
+                                For intLoop As Integer = 0 To (ConnectNo - 1)
+                                    tuushinOKDsNo(intLoop) = False
+                                    ' ErrorNo is set to 4, the limit, so each unit stays down
+                                    ' until one good reply resets it to 0.
+                                    ErrorNo(intLoop) = 4
+                                Next intLoop
+
+                                If (ComStat And &H1) <> 0 Then
+
+                                    ComStat = (ComStat And (Not &H1))
+                                End If
+                                ComStat = (ComStat And (Not &H2000))
+
+                                CommState = CState.DOCHECK
+
+                                MainTimerFlag = False
+                                MainTimer.Start()
+                                Exit Sub
+                            End If
+                        End If
+                    End Try
+                    ' The reply is classified again here because the exception path above can fall
+                    ' through without returning.
+                    OCK.GetOK = Comchk.ComErrMk(OCK.strRecv)
+
+                    If OCK.GetOK = Ecst._OK Then
+                        '通信OK
+
+                        tuushinOKDsNo(addr) = True
+                        ErrorNo(addr) = 0
+                        DataKB(addr, i) = False
+                        ComStat = (ComStat And (Not &H8))
+                        ComStat = (ComStat And (Not &H1000))
+                        ' The reply is parsed as hexadecimal. "01F4" gives 500.
+                        DataRD(addr, i) = Val("&H" & JIRPort.GetNData(Nothing, 1))
+                        If i = 46 Then
+                            STATUS1(addr) = CShort(DataRD(addr, i))
+                            'JIRSSU
+                            If (STATUS1(addr) And &H8000S) Then
+                                If kmkneedreadflg = False Then
+
+                                    kmkneedreadflg = True
+                                    kmkneedreaddaisu = CShort(addr)
+                                End If
+                            End If
+                        End If
+
+                    Else
+                        If ErrorNo(addr) < 4 Then ErrorNo(addr) += 1
+                        DataKB(addr, i) = True
+                        ' A failed item is cleared, and the display code shows "0" or blank for
+                        ' it.
+                        DataRD(addr, i) = ""
+                        ' A unit is marked down once its error count goes past 3.
+                        If ErrorNo(addr) > 3 Then
+                            tuushinOKDsNo(addr) = False
+                        End If
+
+                    End If
+                Next j
+            Next addr
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Public Sub mainkmkdisp()
+
+        For addr As Integer = 0 To (ConnectNo - 1)
+            ' AL-4 is hidden in demo mode and for old units, matching the polling, which never
+            ' reads item 12 for them.
+            If DemoFlg = True Or NewOrOld(addr) = False Then
+                UctCh(addr).lbla4.Visible = False
+                UctCh(addr).lbla4val.Visible = False
+            Else
+                UctCh(addr).lbla4.Visible = True
+                UctCh(addr).lbla4val.Visible = True
+            End If
+
+
+        Next
+
+    End Sub
+
+    Private Sub VersionInformationVToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VersionInformationVToolStripMenuItem.Click
+        ToolStripStatusLabelLogStatus.Text = My.Resources.MainDisp17
+        SubAbout.Show()
+        If SubAbout.WindowState = FormWindowState.Minimized Then SubAbout.WindowState = FormWindowState.Normal
+        SubAbout.BringToFront()
+    End Sub
+
+    Private Sub AlarmHistoryAToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlarmHistoryAToolStripMenuItem.Click
+        SubAlarmHistory.Show()
+        If SubAlarmHistory.WindowState = FormWindowState.Minimized Then SubAlarmHistory.WindowState = FormWindowState.Normal
+        SubAlarmHistory.BringToFront()
+    End Sub
+
+    Private Sub SettingCommunicationCToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SettingCommunicationCToolStripMenuItem.Click
+
+        Dim strPort As String
+
+        strPort = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Port", "COM1")
+        ' An unknown stored port selects the first entry. An unknown speed selects 9600, which is
+        ' index 2.
+        If strPort = "COM1" Then
+            cmbPort.SelectedIndex = 0
+        ElseIf strPort = "COM2" Then
+            cmbPort.SelectedIndex = 1
+        ElseIf strPort = "COM3" Then
+            cmbPort.SelectedIndex = 2
+        ElseIf strPort = "COM4" Then
+            cmbPort.SelectedIndex = 3
+        ElseIf strPort = "COM5" Then
+            cmbPort.SelectedIndex = 4
+        ElseIf strPort = "COM6" Then
+            cmbPort.SelectedIndex = 5
+        ElseIf strPort = "COM7" Then
+            cmbPort.SelectedIndex = 6
+        ElseIf strPort = "COM8" Then
+            cmbPort.SelectedIndex = 7
+        Else
+            cmbPort.SelectedIndex = 0
+        End If
+        Dim strSpeed As String
+
+        strSpeed = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Speed", "9600")
+        If strSpeed = "2400" Then
+            cmbSpeed.SelectedIndex = 0
+        ElseIf strSpeed = "4800" Then
+            cmbSpeed.SelectedIndex = 1
+        ElseIf strSpeed = "9600" Then
+            cmbSpeed.SelectedIndex = 2
+        ElseIf strSpeed = "19200" Then
+            cmbSpeed.SelectedIndex = 3
+        Else
+            cmbSpeed.SelectedIndex = 2
+        End If
+
+        Dim strRead As String
+        strRead = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "ValueRead", "Yes")
+        ' Any stored value other than "Yes" or "No" leaves the combo selection unchanged.
+        If strRead = "Yes" Then
+            cmbValueRead.SelectedIndex = 0
+        ElseIf strRead = "No" Then
+            cmbValueRead.SelectedIndex = 1
+        End If
+
+        pnlCommCondition.Visible = True
+        pnlCommCondition.BringToFront()
+    End Sub
+
+    Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
+        Dim blFlag As Boolean = False
+        If cmbPort.Text <> PortPr.Port Then
+            PortPr.Port = cmbPort.Text
+            blFlag = True
+        End If
+
+        If cmbSpeed.Text <> PortPr.Speed Then
+            PortPr.Speed = cmbSpeed.Text
+            blFlag = True
+        End If
+
+        ' ValueReadFlg flips when the combo text no longer matches the resource text for its
+        ' current state.
+        If ValueReadFlg = True Then
+            If cmbValueRead.Text <> My.Resources.com04 Then
+                ValueReadFlg = False
+                blFlag = True
+            End If
+        Else
+            If cmbValueRead.Text <> My.Resources.com05 Then
+                ValueReadFlg = True
+                blFlag = True
+            End If
+        End If
+        ' Settings are saved and the message shown only when something actually changed.
+        If blFlag Then
+            Comchk.savecomset()
+            MessageBox.Show(My.Resources.msgbox013, My.Resources.msg000)
+        End If
+
+        pnlCommCondition.Visible = False
+    End Sub
+
+    Private Sub PasswordRegistrationPToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PasswordRegistrationPToolStripMenuItem.Click
+        SubPassSet.Show()
+        If SubPassSet.WindowState = FormWindowState.Minimized Then
+            SubPassSet.WindowState = FormWindowState.Normal
+        End If
+        SubPassSet.BringToFront()
+    End Sub
+
+    Private Sub PerChannelToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PerChannelToolStripMenuItem.Click
+        SubLoadSave.Show()
+        If SubLoadSave.WindowState = FormWindowState.Minimized Then
+            SubLoadSave.WindowState = FormWindowState.Normal
+        End If
+        SubLoadSave.BringToFront()
+    End Sub
+
+    Private Sub AllChannelAToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AllChannelAToolStripMenuItem.Click
+        SubLoadSavemulti.Show()
+        If SubLoadSavemulti.WindowState = FormWindowState.Minimized Then
+            SubLoadSavemulti.WindowState = FormWindowState.Normal
+        End If
+        SubLoadSavemulti.BringToFront()
+    End Sub
+
+    Private Sub ChannelNameRegistrationNToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ChannelNameRegistrationNToolStripMenuItem.Click
+        Dim registePasssS As String
+        ' An empty stored password means no password is set, so the target window opens directly.
+        registePasssS = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "NowPass", "")
+        ' txtFOpen records which menu asked for the password. 0 is used here and 1 is used for
+        ' settings.
+        SubPassInput.txtFOpen.Text = 0
+        If registePasssS <> "" Then
+            SubPassInput.BringToFront()
+            SubPassInput.Owner = Me
+            SubPassInput.Show()
+            If SubPassInput.WindowState = FormWindowState.Minimized Then
+                SubPassInput.WindowState = FormWindowState.Normal
+            End If
+            SubPassInput.BringToFront()
+        Else
+            SubSetName.Show()
+            If SubSetName.WindowState = FormWindowState.Minimized Then
+                SubSetName.WindowState = FormWindowState.Normal
+            End If
+            SubSetName.BringToFront()
+        End If
+    End Sub
+
+    Private Sub SettingOperationSToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SettingOperationSToolStripMenuItem.Click
+        Dim registePasssS As String
+        registePasssS = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "NowPass", "")
+        SubPassInput.txtFOpen.Text = 1
+
+        If registePasssS <> "" Then
+            SubPassInput.Owner = Me
+            SubPassInput.Show()
+            If SubPassInput.WindowState = FormWindowState.Minimized Then
+                SubPassInput.WindowState = FormWindowState.Normal
+            End If
+            SubPassInput.BringToFront()
+        Else
+            SubSetting.Show()
+            SubSetting.BringToFront()
+            SubsettingFormOpenFlg = True
+
+            ' A full read of the selected channel is requested only when it has not been read yet
+            ' and its unit is communicating.
+            If ValueReadedFlg(SettingChanNoSelect) = False AndAlso tuushinOKDsNo(SettingChanNoSelect) = True Then
+                kmkneedreaddaisu = SettingChanNoSelect
+                allkmkneedreadflg = True
+
+            End If
+
+            ' The display calls run only after SubSetting.Load has finished, because they need its
+            ' initialisation.
+            If SubsettingFormLoaded = True Then 'タイミングにより、SubSetting.Load処理より先に表示更新処理しないよう。(初期化処理未実施の為エラー発生)
+
+                SubSetting.kmkDisplaySet() 'タイピングにより、subsettingを先に開いた場合のため
+                SubSetting.kmkEnableSet()
+                SubSetting.kmkDataDisplay()
+
+            End If
+            If SubSetting.WindowState = FormWindowState.Minimized Then
+                SubSetting.WindowState = FormWindowState.Normal
+            End If
+        End If
+    End Sub
+
+    Private Sub DataLoggingConditionsLToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DataLoggingConditionsLToolStripMenuItem.Click
+        SubLoggingSet.Show()
+        If SubLoggingSet.WindowState = FormWindowState.Minimized Then
+            SubLoggingSet.WindowState = FormWindowState.Normal
+        End If
+        SubLoggingSet.BringToFront()
+    End Sub
+    Public Sub StatusShow()
+        For addr As Integer = 0 To (ConnectNo - 1)
+            If NewOrOld(addr) = True Then
+                'PV,SV表示
+                If DataRD(addr, 42) = Nothing Then
+                    UctCh(addr).lblPV_Text = DataRD(addr, 42)   '42:
+                Else
+                    If (STATUS1(addr) And &H20) Then
+                        UctCh(addr).lblPV_Text = "----D"    '42:入力異常
+                    ElseIf (STATUS1(addr) And &H10) Then
+                        UctCh(addr).lblPV_Text = "----U"    '42:入力異常
+                    Else
+                        UctCh(addr).lblPV_Text = MakeText((addr), CInt(42), CShort(DataRD(addr, 42)), True)
+                    End If
+                End If
+            Else
+                If DataRD(addr, 42) = Nothing Then
+                    UctCh(addr).lblPV_Text = ""
+                Else
+                    If (STATUS1(addr) And &H10) Then
+                        UctCh(addr).lblPV_Text = "----D"
+                    ElseIf (STATUS1(addr) And &H8) Then
+                        UctCh(addr).lblPV_Text = "----U"
+                    Else
+                        UctCh(addr).lblPV_Text = MakeText((addr), CInt(42), CShort(DataRD(addr, 42)), True)
+                    End If
+                End If
+            End If
+
+            '単位,AL-1,AL-2,AL-3,AL-4表示
+            'ラベル4　 単位 DispUnit）
+            UctCh(addr).tanilbl_Text = MakeUnit(addr)
+
+            'ラベル5,7,9,11 a1val,a2val,a3val,a4val表示
+            'ラベル5  AL-1設定表示 Setting 1
+            If DataRD(addr, 9) = Nothing Then
+                UctCh(addr).lbla1val_Text = "0"
+            Else
+                UctCh(addr).lbla1val_Text = MakeText((addr), CInt(9), CShort(DataRD(addr, 9)), True)    '9:
+            End If
+
+            'ラベル7 　AL-2設定表示 Setting 2
+            If DataRD(addr, 10) = Nothing Then
+                UctCh(addr).lbla2val_Text = "0"
+            Else
+                UctCh(addr).lbla2val_Text = MakeText((addr), CInt(10), CShort(DataRD(addr, 10)), True)   '10:
+            End If
+
+            'ラベル9 　AL-3設定表示 Setting 3
+            If DataRD(addr, 11) = Nothing Then
+                UctCh(addr).lbla3val_Text = "0"
+            Else
+                UctCh(addr).lbla3val_Text = MakeText((addr), CInt(11), CShort(DataRD(addr, 11)), True)  '11:
+            End If
+
+            'ラベル11 　AL-4設定表示 Setting 4
+            If NewOrOld(addr) = True Then    '新キャビに対するステータス取得
+                If DataRD(addr, 12) = Nothing Then
+                    UctCh(addr).lbla4val_Text = "0"
+                Else
+                    UctCh(addr).lbla4val_Text = MakeText((addr), CInt(12), CShort(DataRD(addr, 12)), True)  '12:
+                End If
+            End If
+
+            'ラベル詳細ステータス----------------------------------------------------------------------	
+            'ラベル6	  Al-1	色変更	
+            UctCh(addr).lbla1.BackColor = IIf((STATUS1(addr) And &H1) <> 0, Color.Red, Color.White) '01H：Set Point 1動作中 Working
+            'ラベル8	  Al-2	色変更	
+            UctCh(addr).lbla2.BackColor = IIf((STATUS1(addr) And &H2) <> 0, Color.Red, Color.White) '02H：Set Point 2動作中 Working
+            'ラベル10	  Al-3	色変更	
+            UctCh(addr).lbla3.BackColor = IIf((STATUS1(addr) And &H4) <> 0, Color.Red, Color.White) '04H：Set Point 3動作中 Working
+            'ラベル12	  Al-4	色変更	
+            If NewOrOld(addr) = True Then    '新キャビに対するステータス取得
+                UctCh(addr).lbla4.BackColor = IIf((STATUS1(addr) And &H8) <> 0, Color.Red, Color.White) '08H：Set Point 4動作中 Working
+            End If
+        Next addr
+    End Sub
+
+    Private Sub HelpMToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HelpMToolStripMenuItem.Click
+        Dim their_culture As System.Globalization.CultureInfo
+        Dim strHelpFileName As String
+        Dim ctrControl As New Control
+        their_culture = System.Threading.Thread.CurrentThread.CurrentUICulture
+        ctrControl = Nothing
+
+        Dim culturename As String = their_culture.IetfLanguageTag
+
+        'Help
+        If culturename = "ja-JP" Then
+            strHelpFileName = My.Application.Info.DirectoryPath & "\Help\JP\VELDEVEX-JIR01M_J.chm"
+        Else
+            strHelpFileName = My.Application.Info.DirectoryPath & "\Help\ENG\VELDEVEX-JIR01M_E.chm"
+        End If
+
+        HelpProvider1.HelpNamespace = strHelpFileName
+
+        System.Windows.Forms.Help.ShowHelp(New System.Windows.Forms.Control(), strHelpFileName)
+
+    End Sub
+End Class

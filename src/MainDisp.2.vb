@@ -1,5 +1,5 @@
 Imports System.Timers
-Imports TalvilioComm_V203
+Imports ShinkoComm_V203
 
 Partial Public Class MainDisp
     Inherits System.Windows.Forms.Form
@@ -155,7 +155,7 @@ Partial Public Class MainDisp
 
         VarDeclare.junban = 0
 
-        AddHandler Me.Resize, AddressOf g
+        AddHandler Me.Resize, AddressOf MainDisp_Resize
 
         If VarDeclare.DemoFlg Then
             VarDeclare.CommState = VarDeclare.CState.DOINIT
@@ -189,8 +189,8 @@ Partial Public Class MainDisp
             VarDeclare.loggingFlag = True
             SubLoggingSet.btnLogFoldSelect.Enabled = False
         End If
-        AddHandler MainTimer.Elapsed, AddressOf h
-        AddHandler LoggingTimer.Elapsed, AddressOf i
+        AddHandler MainTimer.Elapsed, AddressOf MainTimer_Tick
+        AddHandler LoggingTimer.Elapsed, AddressOf LoggingTimer_Tick
 
         ' The update timer runs only outside demo mode.
         If Not (VarDeclare.DemoFlg) Then

@@ -87,7 +87,7 @@ Partial Public Class MainDisp
                         ' The value is padded to four hex digits so it matches the table entries.
                         ' For example 0x18 gives "0018", and anything above FFFF keeps only its
                         ' low four digits.
-                        GetKmkName = Right("0000" & Hex(DataRD(kmkneedreaddaisu, 45)), 4)  '項目ナンバーを取得継電器コード（1801H）
+                        GetKmkName = Strings.Right("0000" & Hex(DataRD(kmkneedreaddaisu, 45)), 4)  '項目ナンバーを取得継電器コード（1801H）
                         If NewOrOld(kmkneedreaddaisu) Then
                             GetKmkNo = Array.IndexOf(Com_Kmknew, GetKmkName)    '継電器コードが存在している項目番号を取得
                         Else

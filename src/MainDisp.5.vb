@@ -398,7 +398,7 @@ Errproces:
     ''' Rescales every recorded control and its font to the ratio of the current form size to the
     ''' saved size.
     ''' </summary>
-    Private Sub MainDisp_Resize() Handles Me.Resize
+    Private Sub MainDisp_Resize()
 
         Dim FontSizeF As Single
         Dim Indx As Integer

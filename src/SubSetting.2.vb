@@ -180,7 +180,7 @@ Partial Public Class SubSetting
         junban = 0
         ' The handler is attached last, so any resize that happens while the form is loading never
         ' reaches j.
-        AddHandler Me.Resize, AddressOf j
+        AddHandler Me.Resize, AddressOf Setting_Resize
     End Sub
     ''' <summary>
     ''' Builds two lists that share the same index: ListStrName holds each label's plain caption,

@@ -14,7 +14,7 @@ Partial Public Class SubSetting
     ''' nesting depth has its own table, so every control at that depth needs an entry with a
     ''' matching Name. Otherwise the lookup runs past the end of the array and throws.
     ''' </summary>
-    Private Sub Setting_Resize() Handles MyBase.Resize
+    Private Sub Setting_Resize()
         Dim index As Integer
         Dim FitSize As Integer
         Dim FitHeight As Integer

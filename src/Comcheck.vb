@@ -53,6 +53,7 @@ Public Class Comcheck
             Case Else
                 PortPr.Speed = "9600"
         End Select
+        ValueReadFlg = (GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "ValueRead", "No") = "Yes")
 
     End Sub
 

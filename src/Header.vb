@@ -65,13 +65,13 @@ Module Header
 
         strMyPath = path + "\Setdata"
         'Logファイル保存時間取得
-        Loging_Time = GetSetting("SHINKO LORBEVIO", "VELDEVEX-JIR01M", "Logtime", 1)
+        Loging_Time = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Logtime", 1)
 
         'Log保存用ファイル名取得
-        Loging_savefile = GetSetting("SHINKO LORBEVIO", "VELDEVEX-JIR01M", "Loging_savefile", "")
+        Loging_savefile = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Loging_savefile", "")
 
         'ログ保存フラグの取得
-        loggingFlag = GetSetting("SHINKO LORBEVIO", "VELDEVEX-JIR01M", "loggingFlag", False)
+        loggingFlag = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "loggingFlag", False)
         ' An empty saved name equals Nothing here, so a new name is built from the current time.
         ' The parts are not zero-padded, so hour 9 gives "9", not "09".
         If Loging_savefile = Nothing Then
@@ -84,7 +84,7 @@ Module Header
                         + CStr(DateTime.Now.Minute) + "_" _
                         + CStr(DateTime.Now.Second) + ".csv"
         End If
-        ContinueDTFlag = GetSetting("SHINKO LORBEVIO", "VELDEVEX-JIR01M", "LogContinue", False)
+        ContinueDTFlag = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "LogContinue", False)
 
         ' Whatever ContinueDTFlag holds, logging on keeps the saved name as Old_FileName and
         ' logging off clears the file name.

@@ -211,6 +211,20 @@ Partial Public Class MainDisp
 
     End Sub
 
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    Private Sub MainDisp_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        MainTimer.Stop()
+        LoggingTimer.Stop()
+        TimerKoushin.Stop()
+        JIRPort.PortClose()
+        '二重起動防止の解除
+        objMutex.ReleaseMutex()
+        objMutex.Close()
+    End Sub
+
     Private Sub VersionInformationVToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VersionInformationVToolStripMenuItem.Click
         ToolStripStatusLabelLogStatus.Text = My.Resources.MainDisp17
         SubAbout.Show()

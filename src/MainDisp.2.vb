@@ -60,6 +60,7 @@ Partial Public Class MainDisp
         Dim ch As Integer
 
         _alarmHistory = New SubAlarmHistory                                                             ' アラーム履歴シーケンサ用タスクスレッド作成
+        OCK.Sdt.Hysct = Val(GetSetting("SHINKO LORBEVIO", "SET_Hystory", VarDeclare.RegNAMEHysct, "0"))
 
         Me.Text = My.Resources.msg000
         lblCommPort.Text = My.Resources.com01

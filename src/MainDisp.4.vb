@@ -211,6 +211,88 @@ Partial Public Class MainDisp
 
     End Sub
 
+    '******************************************************************************
+    '機能    : 画面更新タイマー (UI スレッド)。MainTimer_Tick の更新要求に応え、
+    '          通信エラー、ユニット状態、警報履歴を表示する
+    '******************************************************************************
+    Private Sub TimerKoushin_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles TimerKoushin.Tick
+        Static wasDown As Boolean
+        Dim stat As Short
+        Dim almOn As Boolean
+
+        '設定画面の表示更新 (MainTimer_Tick は kmkkoushinendflg を待っている)
+        If (kmkneedkoushinflg OrElse kankeikmkkoushinflg OrElse allkmkkoushinflg) AndAlso kmkkoushinendflg = False Then
+            If SubsettingFormOpenFlg AndAlso SettingChanNoSelect = kmkneedkoushindaisu Then
+                If kmkneedkoushinflg Then
+                    updatekmkdata(kmkneedkoushindaisu, kmkneedkoushin, DataRD(kmkneedkoushindaisu, kmkneedkoushin))
+                    SubSetting.kmkDisplayUpdate(kmkneedkoushin)
+                ElseIf kankeikmkkoushinflg Then
+                    SubSetting.kmkDataDisplay_KankeiUpdate(kankeikmkkoushin)
+                Else
+                    SubSetting.kmkDisplaySet()
+                    SubSetting.kmkEnableSet()
+                    SubSetting.kmkDataDisplay()
+                End If
+            End If
+            kmkkoushinendflg = True
+        End If
+
+        '設定画面の通信エラー表示
+        If SubsettingFormOpenFlg Then
+            If writting_comerror OrElse reading_comerror Then
+                SubSetting.ErrorShow()
+                reading_comerror = False
+            End If
+            If tuushinOKDsNo(SettingChanNoSelect) = False OrElse wasDown Then
+                SubSetting.ErrorShow_tuushinijou()
+            End If
+            wasDown = Not tuushinOKDsNo(SettingChanNoSelect)
+        End If
+
+        For addr As Integer = 0 To ConnectNo - 1
+            'ユニット状態 (警報有無 &H1-&H8, HOLD &H10, 通信異常 &H20)
+            stat = OPUSE(addr) And &HF
+            For bit As Integer = 0 To 3
+                If (stat And (1 << bit)) <> 0 AndAlso Val(DataRD(addr, 26 + bit)) <> 0 Then stat = stat Or &H10
+            Next
+            If tuushinOKDsNo(addr) = False Then stat = stat Or &H20
+            UctCh(addr).UctChannelStatus = stat
+
+            '警報履歴 (AL4 は新品番のみ)
+            For bit As Integer = 0 To IIf(NewOrOld(addr), 3, 2)
+                almOn = (STATUS1(addr) And (1 << bit)) <> 0
+                If almOn AndAlso Not CBool(AlmState(bit, addr)) Then
+                    AlarmHysAdd(channelname(addr), Choose(bit + 1, My.Resources.SubSetting_grbAlarm1, My.Resources.SubSetting_grbAlarm2, My.Resources.SubSetting_grbAlarm3, My.Resources.SubSetting_grbAlarm4))
+                End If
+                AlmState(bit, addr) = almOn
+            Next
+        Next
+        mainkmkdisp()
+
+    End Sub
+
+    '警報履歴の登録 (レジストリ 100 件リング、履歴画面、History CSV)
+    Private Sub AlarmHysAdd(ByVal Name As String, ByVal content As String)
+        Dim Dat As String = DateTime.Now.ToString("yyyy/MM/dd")
+        Dim Tim As String = DateTime.Now.ToString("HH:mm:ss")
+        Dim n As Integer = OCK.Sdt.Hysct
+
+        SaveSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmDate" & n.ToString, Dat)
+        SaveSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmTime" & n.ToString, Tim)
+        SaveSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmName" & n.ToString, Name)
+        SaveSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmContent" & n.ToString, content)
+        ' The open history screen added the last 100 labels of each list.
+        If SubAlarmHistoryOpeningFlg AndAlso AlmDateArr.Count >= 100 Then
+            AlmDateArr(AlmDateArr.Count - 100 + n).Text = Dat
+            AlmTimeArr(AlmTimeArr.Count - 100 + n).Text = Tim
+            AlmNameArr(AlmNameArr.Count - 100 + n).Text = Name
+            AlmContentArr(AlmContentArr.Count - 100 + n).Text = content
+        End If
+        OCK.Sdt.Hysct = (n + 1) Mod 100
+        SaveSetting("SHINKO LORBEVIO", "SET_Hystory", RegNAMEHysct, OCK.Sdt.Hysct.ToString)
+        HysSave(Dat, Tim, Name, content)
+    End Sub
+
     Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
         Me.Close()
     End Sub

@@ -103,7 +103,6 @@ Module Header
         End If
         ' The definition file is opened by a relative name, so the current folder must be the
         ' program folder first.
-        ChDrive(My.Application.Info.DirectoryPath)
         ChDir(My.Application.Info.DirectoryPath)
         If File.Exists("DadrJIR.dat") Then
             Dim paraReader As New FileIO.TextFieldParser("DadrJIR.dat")

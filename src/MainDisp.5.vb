@@ -228,10 +228,8 @@ Errproces:
         ' This also sets the shared path value as a side effect.
         path = System.Windows.Forms.Application.StartupPath
 
-        ' Moves the current drive and directory to the application folder, so later relative paths
-        ' resolve there.
-        ChDrive(My.Application.Info.DirectoryPath)
-
+        ' Moves the current directory (and on Windows the drive) to the application folder, so later
+        ' relative paths resolve there.
         ChDir(My.Application.Info.DirectoryPath)
 
         strFolder = My.Application.Info.DirectoryPath & "\Logging\"                                                                  'フォルダー名称の作成

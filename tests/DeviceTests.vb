@@ -37,6 +37,7 @@ Public Class DeviceTests
         Comchk.LoadComSet()
         Comchk.Protocol_Update1()
         ConnectNo = 2
+        kmkneedreadflg = False
         NewOrOld(0) = True
         NewOrOld(1) = False
     End Sub
@@ -126,7 +127,6 @@ Public Class DeviceTests
         Dim item = Array.IndexOf(Com_Kmknew, Right("0000" & Hex(Val("&H" + JIRPort.GetNData(Nothing, 1))), 4))
         Comchk.AllData_RD(0, item)
         Assert.Equal({"22", "300", "0"}, {CStr(item), DataRD(0, 22), CStr(STATUS1(0))})
-        kmkneedreadflg = False
         m.Dispose()
     End Sub
 

@@ -1,0 +1,52 @@
+Imports System.Threading
+
+' The program keeps its state in modules and its forms are default instances per thread: the tests
+' run one at a time, each on a thread of its own.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Friend Module UiThread
+
+    ''' <summary>Runs body on a new STA thread and rethrows what it threw.</summary>
+    Friend Sub Run(body As Action)
+        Dim failure As Exception = Nothing
+        Dim t As New Thread(Sub()
+                                Try
+                                    body()
+                                Catch ex As Exception
+                                    failure = ex
+                                End Try
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        If Not t.Join(120000) Then Throw New TimeoutException("UI thread did not finish")
+        If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
+    End Sub
+
+    ''' <summary>Pumps messages until cond holds; False when ms run out first.</summary>
+    Friend Function PumpUntil(cond As Func(Of Boolean), Optional ms As Integer = 10000) As Boolean
+        Dim sw = Stopwatch.StartNew()
+        While Not cond()
+            If sw.ElapsedMilliseconds > ms Then Return False
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Starts a UI timer that answers the program's message boxes (the default button) and runs
+    ''' onTick on each tick; the caller disposes it.
+    ''' </summary>
+    Friend Function AutoAnswer(Optional onTick As Action = Nothing) As Windows.Forms.Timer
+        Dim tm As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                    If f.GetType().Name.Contains("MessageBox") Then f.Close()
+                                Next
+                                If onTick IsNot Nothing Then onTick()
+                            End Sub
+        tm.Start()
+        Return tm
+    End Function
+
+End Module

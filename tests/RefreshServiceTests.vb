@@ -45,7 +45,7 @@ Public Class RefreshServiceTests
     <Fact>
     Public Sub An_alarm_that_comes_on_is_recorded_once_in_the_history_and_its_CSV()
         Dim after As Integer, afterStaying As Integer
-        Dim historyDir As String = Path.Combine(Path.GetDirectoryName(GetType(MainDisp).Assembly.Location), "History")
+        Dim historyDir As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(MainDisp).Assembly.Location), "History")
         Dim unitName As String = "Tank-" & Guid.NewGuid().ToString("N")
         Directory.CreateDirectory(historyDir)
         WithMainWindow(

@@ -386,31 +386,31 @@ Partial Public Class SubSetting
 
         ' The Bitmap constructor throws if the file is missing or unreadable, so all eight image
         ' files must exist under Image next to the executable.
-        filePath = String.Concat(Application.StartupPath, "\Image\AlarmGIF.gif")
+        filePath = IO.Path.Combine(My.Application.Info.DirectoryPath, "Image", "AlarmGIF.gif")
         ' Adds append to the existing lists, which this method does not create. The move images
         ' and the leave images must each end up in the same order as lstDisplay1Buttons: alarm,
         ' input, transmission, other.
         lstDisplay1MoveImage.Add(New System.Drawing.Bitmap(filePath))
 
-        filePath = String.Concat(Application.StartupPath, "\Image\InputGIF.gif")
+        filePath = IO.Path.Combine(My.Application.Info.DirectoryPath, "Image", "InputGIF.gif")
         lstDisplay1MoveImage.Add(New System.Drawing.Bitmap(filePath))
 
-        filePath = String.Concat(Application.StartupPath, "\Image\transmissionGIF.gif")
+        filePath = IO.Path.Combine(My.Application.Info.DirectoryPath, "Image", "transmissionGIF.gif")
         lstDisplay1MoveImage.Add(New System.Drawing.Bitmap(filePath))
 
-        filePath = String.Concat(Application.StartupPath, "\Image\OtherGIF.gif")
+        filePath = IO.Path.Combine(My.Application.Info.DirectoryPath, "Image", "OtherGIF.gif")
         lstDisplay1MoveImage.Add(New System.Drawing.Bitmap(filePath))
 
-        filePath = String.Concat(Application.StartupPath, "\Image\AlarmPNG.png")
+        filePath = IO.Path.Combine(My.Application.Info.DirectoryPath, "Image", "AlarmPNG.png")
         lstDisplay1LeaveImage.Add(New System.Drawing.Bitmap(filePath))
 
-        filePath = String.Concat(Application.StartupPath, "\Image\InputPNG.png")
+        filePath = IO.Path.Combine(My.Application.Info.DirectoryPath, "Image", "InputPNG.png")
         lstDisplay1LeaveImage.Add(New System.Drawing.Bitmap(filePath))
 
-        filePath = String.Concat(Application.StartupPath, "\Image\transmissionPNG.png")
+        filePath = IO.Path.Combine(My.Application.Info.DirectoryPath, "Image", "transmissionPNG.png")
         lstDisplay1LeaveImage.Add(New System.Drawing.Bitmap(filePath))
 
-        filePath = String.Concat(Application.StartupPath, "\Image\OtherPNG.png")
+        filePath = IO.Path.Combine(My.Application.Info.DirectoryPath, "Image", "OtherPNG.png")
         lstDisplay1LeaveImage.Add(New System.Drawing.Bitmap(filePath))
 
         ' All four buttons share one Click, one MouseMove and one MouseLeave handler.

@@ -234,7 +234,7 @@ Partial Class MainDisp
         '
         Me.ToolStripStatusLabelLogStatus.Name = "ToolStripStatusLabelLogStatus"
         Me.ToolStripStatusLabelLogStatus.AutoSize = False
-        Me.ToolStripStatusLabelLogStatus.Size = New System.Drawing.Size(120, 17)
+        Me.ToolStripStatusLabelLogStatus.Size = New System.Drawing.Size(200, 17)
         '
         'TabControl1
         '

@@ -1,14 +1,11 @@
-Imports DRAROTEC.VarDeclare
-
+' The screens open with their texts from My.Resources, their icons from their .resx files and
+' the settings screen's images from Image\ beside the program.
 Public Class ResourcesTests
 
     ' One demo channel, as Header.Main sets it up when Demo is chosen.
-    Private Sub DemoChannel()
+    Private Shared Sub DemoChannel()
         path = Application.StartupPath
-        ConnectNo = 1
-        SettingChanNoSelect = 0
-        DemoFlg = True
-        NewOrOld(0) = True
+        ConnectNo = 1 : SettingChanNoSelect = 0 : DemoFlg = True : NewOrOld(0) = True
         ReDim OCK.UDS(0), OCK.SHI(0)
         KatameChk()
         ParaChk()
@@ -19,42 +16,48 @@ Public Class ResourcesTests
     End Function
 
     <Fact>
-    Public Sub SettingsScreenOpensWithItsTextsAndImages()
-        DemoChannel()
-        Dim f As New SubSetting
-        Try
-            f.Show()    ' Load reads the Image\ files; a missing one throws here
-            Assert.Equal(4, f.lstDisplay1MoveImage.Count)
-            Assert.Equal(4, f.lstDisplay1LeaveImage.Count)
-            Assert.NotNull(f.Icon)
-            For Each b In {"btnAlarmDisplay", "btnInputDisplay", "btnTransDisplay", "btnOtherDisplay"}
-                Assert.NotNull(CType(Find(f, b), Button).Image)
-                Assert.NotEmpty(Find(f, b).Text.Trim())
-            Next
-            Assert.NotEmpty(f.Text)
-            Assert.NotEmpty(f.AT_cmbInputName.Text)
-            Assert.NotEmpty(Find(f, "grbAlarm1").Text)
-            Assert.Equal(36, f.AT_cmbInput.Items.Count)   ' the demo unit's list
-            Assert.Equal(6, f.AT_cmbA4.Items.Count)
-            Assert.All(f.AT_cmbInput.Items.Cast(Of Object), Sub(s) Assert.False(String.IsNullOrEmpty(CStr(s))))
-        Finally
-            f.Close()
-        End Try
+    Public Sub Settings_screen_opens_with_its_texts_and_images()
+        UiThread.Run(
+            Sub()
+                DemoChannel()
+                Dim f As New SubSetting
+                Try
+                    f.Show()    ' its Load reads the eight Image\ files; one missing stops the lists short
+                    Assert.Equal(4, f.lstDisplay1MoveImage.Count)
+                    Assert.Equal(4, f.lstDisplay1LeaveImage.Count)
+                    Assert.NotNull(f.Icon)
+                    For Each b In {"btnAlarmDisplay", "btnInputDisplay", "btnTransDisplay", "btnOtherDisplay"}
+                        Assert.NotNull(CType(Find(f, b), Button).Image)
+                        Assert.NotEmpty(Find(f, b).Text.Trim())
+                    Next
+                    Assert.NotEmpty(f.Text)
+                    Assert.NotEmpty(f.AT_cmbInputName.Text)
+                    Assert.NotEmpty(Find(f, "grbAlarm1").Text)
+                    Assert.Equal(36, f.AT_cmbInput.Items.Count)   ' the demo unit's list
+                    Assert.Equal(6, f.AT_cmbA4.Items.Count)
+                    Assert.All(f.AT_cmbInput.Items.Cast(Of Object), Sub(s) Assert.False(String.IsNullOrEmpty(CStr(s))))
+                Finally
+                    f.Close()
+                End Try
+            End Sub)
     End Sub
 
     <Fact>
-    Public Sub UnitScreenOpensWithItsTexts()
-        DemoChannel()
-        Dim f As New SubTani
-        Try
-            f.Show()
-            Assert.NotNull(f.Icon)
-            Assert.NotEmpty(f.Text)
-            Assert.NotEmpty(f.GroupBox1.Text)
-            Assert.NotEmpty(f.button1.Text)
-        Finally
-            f.Close()
-        End Try
+    Public Sub Unit_screen_opens_with_its_texts_and_icon()
+        UiThread.Run(
+            Sub()
+                DemoChannel()
+                Dim f As New SubTani
+                Try
+                    f.Show()
+                    Assert.NotNull(f.Icon)
+                    Assert.NotEmpty(f.Text)
+                    Assert.NotEmpty(f.GroupBox1.Text)
+                    Assert.NotEmpty(f.button1.Text)
+                Finally
+                    f.Close()
+                End Try
+            End Sub)
     End Sub
 
 End Class

@@ -39,4 +39,17 @@ Public Class MainDispTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Help_menu_hands_the_help_viewer_an_existing_help_file()
+        Dim helpFile As String = Nothing
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", "true")
+        UiThread.WithMainWindow(1,
+            Sub(f)
+                f.HelpMToolStripMenuItem.PerformClick()
+                helpFile = f.HelpProvider1.HelpNamespace
+            End Sub)
+        Assert.EndsWith("VELDEVEX-JIR01M_E.chm", helpFile)
+        Assert.True(IO.File.Exists(helpFile))
+    End Sub
+
 End Class

@@ -4,33 +4,10 @@ Imports System.IO
 ' the panels, and the alarm history.
 Public Class RefreshServiceTests
 
-    ' A loaded main window with one new-model unit, its refresh service running.
-    Private Shared Sub WithMainWindow(body As Action(Of MainDisp))
-        UiThread.Run(
-            Sub()
-                ConnectNo = 1 : DemoFlg = True : NewOrOld(0) = True
-                UctCh.Clear()
-                ReDim OCK.UDS(0), OCK.SHI(0)
-                JIRPort = New ShinkoComm_V203.STDComm
-                objMutex = New Threading.Mutex(False, "DRAROTEC-test-" & Guid.NewGuid().ToString())
-                objMutex.WaitOne(0)
-                Dim f As New MainDisp
-                f.Show()
-                UiThread.PumpUntil(Function() CommState = CState.DOONLINEREAD, 3000)
-                tuushinOKDsNo(0) = True : STATUS1(0) = 0
-                f.TimerKoushin.Start()
-                Try
-                    body(f)
-                Finally
-                    f.Close()
-                End Try
-            End Sub)
-    End Sub
-
     <Fact>
     Public Sub A_raised_refresh_request_is_answered_so_the_polling_goes_on()
         Dim served As Boolean
-        WithMainWindow(
+        UiThread.WithMainWindow(1, 
             Sub(f)
                 SubsettingFormOpenFlg = False
                 kmkneedkoushindaisu = 0
@@ -48,7 +25,7 @@ Public Class RefreshServiceTests
         Dim historyDir As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(MainDisp).Assembly.Location), "History")
         Dim unitName As String = "Tank-" & Guid.NewGuid().ToString("N")
         Directory.CreateDirectory(historyDir)
-        WithMainWindow(
+        UiThread.WithMainWindow(1, 
             Sub(f)
                 channelname(0) = unitName
                 OCK.Sdt.Hysct = 42
@@ -71,7 +48,7 @@ Public Class RefreshServiceTests
     <Fact>
     Public Sub A_unit_that_stops_answering_shows_its_error_on_its_panel()
         Dim shown As Boolean
-        WithMainWindow(
+        UiThread.WithMainWindow(1, 
             Sub(f)
                 tuushinOKDsNo(0) = False
                 shown = UiThread.PumpUntil(Function() UctCh(0).lblError.Visible, 3000)

@@ -18,6 +18,8 @@ Public Class StartTests
                 MyProject.Forms.SubLoggingSet.Close()
                 ContinueDTFlag = False
                 ConnectNo = 0 : DemoFlg = False : AllDataLoadedFlg = False
+                ' The start looks for its folders in the current folder and makes them beside the program.
+                ChDir(Application.StartupPath)
 
                 Using UiThread.AutoAnswer(
                     Sub()
@@ -45,6 +47,7 @@ Public Class StartTests
             Sub()
                 ConnectNo = 0 : waitendflg = False
                 JIRPort = New ShinkoComm_V203.STDComm
+                Comchk.getcomproperty()
                 MyProject.Forms.SubOpenDisp.Show()
                 MyProject.Forms.SubOpenDisp.pnlCommCondition.Visible = True
                 Using UiThread.AutoAnswer()

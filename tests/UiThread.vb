@@ -49,4 +49,27 @@ Friend Module UiThread
         Return tm
     End Function
 
+    ''' <summary>A loaded main window (demo data) with that many new-model units, its refresh service running.</summary>
+    Friend Sub WithMainWindow(units As Integer, body As Action(Of MainDisp))
+        UiThread.Run(
+            Sub()
+                ConnectNo = units : DemoFlg = True : NewOrOld(0) = True : NewOrOld(1) = True
+                UctCh.Clear()
+                ReDim OCK.UDS(units - 1), OCK.SHI(units - 1)
+                JIRPort = New ShinkoComm_V203.STDComm
+                objMutex = New Threading.Mutex(False, "DRAROTEC-test-" & Guid.NewGuid().ToString())
+                objMutex.WaitOne(0)
+                Dim f As New MainDisp
+                f.Show()
+                UiThread.PumpUntil(Function() CommState = CState.DOONLINEREAD, 3000)
+                tuushinOKDsNo(0) = True : STATUS1(0) = 0
+                f.TimerKoushin.Start()
+                Try
+                    body(f)
+                Finally
+                    If Not f.IsDisposed Then f.Close()
+                End Try
+            End Sub)
+    End Sub
+
 End Module

@@ -344,12 +344,11 @@ Partial Public Class SubSetting
                 ' The tag is the slot index as four digits, for example "0005" for AT_cmbA1.
                 ' Handlers shared by all combos can only tell them apart through this tag.
                 FIXcmbArr(I).Tag = Format(I, "0000")
-                ' DropDownList stops free text, so TextChanged fires only when a listed item is
-                ' chosen.
+                ' DropDownList stops free text, so only a listed item can be chosen.
                 FIXcmbArr(I).DropDownStyle = ComboBoxStyle.DropDownList
                 ' AddHandler adds to any earlier subscription rather than replacing it. If initial
                 ' runs a second time, each of these events calls its handler twice.
-                AddHandler FIXcmbArr(I).TextChanged, AddressOf cmbSets_SelectedIndexChanged
+                AddHandler FIXcmbArr(I).SelectedIndexChanged, AddressOf cmbSets_SelectedIndexChanged
                 AddHandler FIXcmbArr(I).KeyPress, AddressOf AT_cmbName_KeyPress
                 AddHandler FIXcmbArr(I).KeyDown, AddressOf AT_cmbInput_KeyDown
                 ' KeyUp and KeyDown go to the same handler, so it runs once for each press and

@@ -1,0 +1,298 @@
+Imports UnitSim
+
+' The settings screen per channel (Setting > Setting operation: SubPassInput, SubSetting, SubSetDisp),
+' the unit text (SubTani), demo mode and the window scaling of the main and settings windows.
+<Collection("Device")>
+Public Class ScreenSettingsTests
+
+    ' Header.Main's loading of the item table.
+    Private Shared Sub LoadItemTable()
+        Dim i = 0
+        Using r As New FileIO.TextFieldParser(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DadrJIR.dat"))
+            r.SetDelimiters(",")
+            While Not r.EndOfData
+                Dim f = r.ReadFields()
+                Com_Mno(i) = f(0) : Com_Kmkold(i) = f(1) : Com_Kmknew(i) = f(2)
+                Com_Sbt(i) = Val("&H" + f(3)) : Com_Tbt(i) = Val("&H" + f(4))
+                Com_Min(i) = Val(f(5)) : Com_Max(i) = Val(f(6)) : Com_Skc(i) = Val(f(7))
+                i += 1
+            End While
+        End Using
+    End Sub
+
+    ' n new-model units, none read yet; the settings screen's lists are module state, filled by its
+    ' first Load.
+    Private Shared Sub Channels(n As Integer, demo As Boolean)
+        LoadItemTable()
+        path = Application.StartupPath
+        ConnectNo = n : DemoFlg = demo : SettingChanNoSelect = 0 : MonStat = 0 : SubsettingFormLoaded = False
+        For i = 0 To n - 1
+            NewOrOld(i) = True : ValueReadedFlg(i) = False : tuushinOKDsNo(i) = Not demo : channelname(i) = "CH" & i
+        Next
+        UctCh.Clear() : FIXArr.Clear() : FIXcmbArr.Clear() : ListStrName.Clear() : FIXArrName.Clear()
+        ReDim OCK.UDS(n - 1), OCK.SHI(n - 1)
+        JIRPort = New ShinkoComm_V203.STDComm
+        SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "NowPass", "")
+    End Sub
+
+    Private Shared Function NewMainWindow() As MainDisp
+        objMutex = New Threading.Mutex(False, "DRAROTEC-test-" & Guid.NewGuid().ToString())
+        objMutex.WaitOne(0)
+        Dim f As New MainDisp
+        f.Show()
+        Return f
+    End Function
+
+    ' Closes it once no polling step runs: a step in progress would start its timer again.
+    Private Shared Sub CloseMainWindow(f As MainDisp)
+        Dim field = Function(n As String) GetType(MainDisp).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+        Dim timer = CType(field("MainTimer"), Timers.Timer)
+        Do
+            timer.Stop()
+            UiThread.PumpUntil(Function() False, 300)
+        Loop While CBool(field("MainTimerFlag")) OrElse timer.Enabled
+        f.Close()
+    End Sub
+
+    ' Answers the program's message boxes, keeping their texts, and posts stepAction on each tick
+    ' (not again while one is running; a message box it opens is answered by a later tick).
+    Private Shared Function Answer(texts As List(Of String), Optional stepAction As Action = Nothing) As Windows.Forms.Timer
+        Dim busy As Boolean
+        Dim tm As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                    If f.GetType().Name.Contains("MessageBox") Then
+                                        texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                                        f.Close()
+                                    End If
+                                Next
+                                If stepAction IsNot Nothing AndAlso Not busy Then
+                                    busy = True
+                                    Application.OpenForms(0).BeginInvoke(Sub()
+                                                                             Try
+                                                                                 stepAction()
+                                                                             Finally
+                                                                                 busy = False
+                                                                             End Try
+                                                                         End Sub)
+                                End If
+                            End Sub
+        tm.Start()
+        Return tm
+    End Function
+
+    ' A user's press of a keypad button: it takes the focus, then clicks.
+    Private Shared Function Key(d As SubSetDisp, name As String) As Button
+        Dim b = CType(d.Controls.Find(name, True)(0), Button)
+        b.Focus()
+        Return b
+    End Function
+
+    ' A user's click on a control that has no PerformClick.
+    Private Shared Sub Click(c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub A_value_typed_in_the_keypad_is_written_to_the_unit_and_shown_back()
+        Dim shownBefore As String = Nothing, range As String = Nothing, shownAfter As String = Nothing
+        Dim texts As New List(Of String)
+        Dim queued As Boolean, written As Boolean
+        Using line As New UnitLine(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DadrJIR.dat"), 0, True)
+            line.SetWord(0, 5, 1)       ' AL1 on
+            line.SetWord(0, 22, 7)      ' AL1 delay
+            UiThread.Run(
+                Sub()
+                    Channels(1, False)
+                    PortPr.Port = "127.0.0.1:" & line.Port : PortPr.Speed = "9600" : PortPr.Protocol = 0 : PortPr.SendAdr = "0"
+                    Comchk.LoadComSet()
+                    Comchk.Protocol_Update1()
+                    MyProject.Forms.SubOpenDisp.OpenPrgBar.Maximum = 1000
+                    ReadAllData()
+                    KatameChk()
+                    ParaChk()
+                    Dim f = NewMainWindow()
+                    Try
+                        f.SettingOperationSToolStripMenuItem.PerformClick()
+                        Dim s = MyProject.Forms.SubSetting
+                        shownBefore = s.AT_DelayA1.Text
+                        Dim stage = 0
+                        Using Answer(texts,
+                            Sub()
+                                Dim d = Application.OpenForms.OfType(Of SubSetDisp).FirstOrDefault()
+                                If d Is Nothing Then Return
+                                range = d.lblRange.Text
+                                Key(d, "cmdCe").PerformClick()
+                                For Each c In If(stage = 0, "10001", "250")
+                                    Key(d, "cmd" & c).PerformClick()
+                                Next
+                                Key(d, "cmdOk").Focus()
+                                If stage = 1 Then Key(d, "cmdOk").PerformClick()
+                                stage += 1
+                            End Sub)
+                            Click(s.AT_DelayA1)
+                            queued = OCK.Sdt.shtKmk = 22 AndAlso OCK.Sdt.strData = "00FA" AndAlso kmkneedsetdaisu = 0
+                            written = UiThread.PumpUntil(Function() line.GetWord(0, 22) = 250 AndAlso (MonStat And &H400) = 0 AndAlso s.AT_DelayA1.Text = "250", 10000)
+                            shownAfter = s.AT_DelayA1.Text
+                        End Using
+                    Finally
+                        CloseMainWindow(f)
+                    End Try
+                End Sub)
+        End Using
+        Assert.Equal("7", shownBefore)
+        Assert.Equal("0 " & DRAROTEC.My.Resources.Resources.msg003 & " 10000", range)
+        Assert.NotEmpty(texts)
+        Assert.All(texts, Sub(t) Assert.Equal(DRAROTEC.My.Resources.Resources.msgbox009, t))
+        Assert.True(queued)
+        Assert.True(written)
+        Assert.Equal("250", shownAfter)
+    End Sub
+
+    <Fact>
+    Public Sub A_combo_change_queues_a_write_for_the_selected_unit()
+        Dim queued As Boolean, texts As New List(Of String)
+        UiThread.Run(
+            Sub()
+                Channels(2, False)
+                For i = 1 To 48
+                    DataRD(1, i) = CStr(Com_Skc(i))
+                Next
+                DataRD(1, 49) = "63" : OPUSENew(1) = 63 : ValueReadedFlg(1) = True
+                KatameChk()
+                ParaChk()
+                SettingChanNoSelect = 1
+                Dim s = MyProject.Forms.SubSetting
+                Using Answer(texts)
+                    s.Show()
+                    s.AT_cmbA1.SelectedIndex = 2
+                    queued = OCK.Sdt.shtKmk = 5 AndAlso OCK.Sdt.strData = "0002" AndAlso kmkneedsetdaisu = 1 AndAlso (MonStat And &H400) <> 0
+                    s.Close()
+                End Using
+            End Sub)
+        Assert.Empty(texts)
+        Assert.True(queued)
+    End Sub
+
+    <Fact>
+    Public Sub With_a_password_stored_the_settings_open_only_after_it_is_given()
+        Dim texts As New List(Of String)
+        Dim openOnWrong, openOnRight As Boolean
+        UiThread.Run(
+            Sub()
+                Channels(1, True)
+                Dim f = NewMainWindow()
+                Try
+                    SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "NowPass", "pw1")
+                    f.SettingOperationSToolStripMenuItem.PerformClick()
+                    Dim p = MyProject.Forms.SubPassInput, s = MyProject.Forms.SubSetting
+                    Using Answer(texts)
+                        p.txtPassword.Text = "pw2"
+                        p.btnOK.PerformClick()
+                        openOnWrong = s.Visible
+                        p.txtPassword.Text = "pw1"
+                        p.btnOK.PerformClick()
+                        openOnRight = s.Visible
+                    End Using
+                Finally
+                    SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "NowPass", "")
+                    CloseMainWindow(f)
+                End Try
+            End Sub)
+        Assert.Equal({DRAROTEC.My.Resources.Resources.msgbox010}, texts)
+        Assert.False(openOnWrong)
+        Assert.True(openOnRight)
+    End Sub
+
+    <Fact>
+    Public Sub A_unit_text_is_saved_per_channel_shown_for_sensors_30_to_37_and_read_back_at_the_next_start()
+        Dim unitShown As Boolean, label As String = Nothing, panel As String = Nothing, readBack As String = Nothing
+        UiThread.Run(
+            Sub()
+                Channels(1, True)
+                SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "ChannelUnit0", "")
+                SetUnit(0) = ""
+                Dim f = NewMainWindow()
+                UiThread.PumpUntil(Function() CommState = CState.DOONLINEREAD, 3000)
+                DataRD(0, 1) = "30" : ValueReadedFlg(0) = True
+                ParaChk()
+                f.SettingOperationSToolStripMenuItem.PerformClick()
+                Dim s = MyProject.Forms.SubSetting
+                CType(s.Controls.Find("btnInputDisplay", True)(0), Button).PerformClick()
+                unitShown = s.AT_Unit.Visible
+                Click(s.AT_Unit)
+                MyProject.Forms.SubTani.TextBox1.Text = "m3/h"
+                MyProject.Forms.SubTani.btnOK.PerformClick()
+                label = s.AT_SCLHName.Text
+                panel = UctCh(0).tanilbl_Text
+                CloseMainWindow(f)
+
+                SetUnit(0) = "" : UctCh.Clear()
+                f = NewMainWindow()
+                readBack = SetUnit(0)
+                CloseMainWindow(f)
+            End Sub)
+        Assert.True(unitShown)
+        Assert.Equal("m3/h", GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "ChannelUnit0", ""))
+        Assert.EndsWith(" [m3/h]", label)
+        Assert.Equal("m3/h", panel)
+        Assert.Equal("m3/h", readBack)
+    End Sub
+
+    <Fact>
+    Public Sub Demo_mode_shows_the_table_values_read_only_and_disables_loading_and_saving()
+        Dim filter As String = Nothing, state As String = Nothing, inputEnabled As Boolean = True
+        Dim buttonsEnabled As New List(Of Boolean), texts As New List(Of String)
+        UiThread.Run(
+            Sub()
+                Channels(1, True)
+                Com_Skc(33) = 25      ' PV filter 2.5 s, as a table of initial values could give
+                Dim f = NewMainWindow()
+                UiThread.PumpUntil(Function() CommState = CState.DOONLINEREAD, 3000)
+                f.SettingOperationSToolStripMenuItem.PerformClick()
+                Dim s = MyProject.Forms.SubSetting
+                filter = s.AT_Filter.Text
+                state = s.lbljoutai.Text
+                inputEnabled = s.AT_cmbInput.Enabled
+                Using Answer(texts)
+                    f.PerChannelToolStripMenuItem.PerformClick()
+                    f.AllChannelAToolStripMenuItem.PerformClick()
+                End Using
+                With MyProject.Forms.SubLoadSave
+                    buttonsEnabled.AddRange({.BtnMove.Enabled, .OpenLogFolderbtn.Enabled, .btnLoad.Enabled})
+                End With
+                With MyProject.Forms.SubLoadSavemulti
+                    buttonsEnabled.AddRange({.OpenLogFolderbtn.Enabled, .LoadBtnMul.Enabled})
+                End With
+                CloseMainWindow(f)
+            End Sub)
+        Assert.Empty(texts)
+        Assert.Equal("2.5", filter)
+        Assert.Equal(DRAROTEC.My.Resources.Resources.msg005, state)
+        Assert.False(inputEnabled)
+        Assert.Equal({False, False, False, False, False}, buttonsEnabled)
+    End Sub
+
+    <Fact>
+    Public Sub Resizing_the_main_window_and_the_settings_screen_rescales_their_controls()
+        Dim mainScaled, settingScaled As Boolean
+        UiThread.Run(
+            Sub()
+                Channels(1, True)
+                Dim f = NewMainWindow()
+                Dim w0 = f.TabControl1.Width
+                f.Size = New Drawing.Size(f.Width * 2, f.Height * 2)
+                mainScaled = f.TabControl1.Width > w0 * 1.5
+                f.SettingOperationSToolStripMenuItem.PerformClick()
+                Dim s = MyProject.Forms.SubSetting
+                Dim b = s.Controls.Find("btnInputDisplay", True)(0)
+                Dim b0 = b.Width
+                s.Size = New Drawing.Size(s.Width * 3 \ 2, s.Height * 3 \ 2)
+                settingScaled = b.Width > b0 * 1.3
+                CloseMainWindow(f)
+            End Sub)
+        Assert.True(mainScaled)
+        Assert.True(settingScaled)
+    End Sub
+
+End Class

@@ -58,6 +58,8 @@ Public Class ScreenSettingsTests
     ' (not again while one is running; a message box it opens is answered by a later tick).
     Private Shared Function Answer(texts As List(Of String), Optional stepAction As Action = Nothing) As Windows.Forms.Timer
         Dim busy As Boolean
+        Dim poster As New Control
+        poster.CreateControl()
         Dim tm As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler tm.Tick, Sub()
                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
@@ -68,7 +70,7 @@ Public Class ScreenSettingsTests
                                 Next
                                 If stepAction IsNot Nothing AndAlso Not busy Then
                                     busy = True
-                                    Application.OpenForms(0).BeginInvoke(Sub()
+                                    poster.BeginInvoke(Sub()
                                                                              Try
                                                                                  stepAction()
                                                                              Finally

@@ -45,8 +45,8 @@ Public Class SubLoadSavemulti
 
     End Sub
     Private Sub SaveFileDTMul(ByVal ch As Short, ByVal Filename As String)
-        ' Written as Shift-JIS to match ReadFileMul, which reads with the same encoding.
-        Dim objSW As StreamWriter = New StreamWriter(Filename, False, System.Text.Encoding.GetEncoding("Shift-JIS"))
+        ' Written as Shift-JIS with CrLf line ends (also under Mono) to match ReadFileMul, which reads with the same encoding and splits at CrLf.
+        Dim objSW As StreamWriter = New StreamWriter(Filename, False, System.Text.Encoding.GetEncoding("Shift-JIS")) With {.NewLine = vbCrLf}
         Dim I, J As Integer
         Dim s, t As String
         Dim sb As StringBuilder

@@ -12,6 +12,7 @@ Public Class StartTests
             Sub()
                 ' SubLoggingSet saves the continue choice; the start must read it back.
                 SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "loggingFlag", False)
+                Loging_Time = 1 : DemoFlg = False : UctCh.Clear()
                 MyProject.Forms.SubLoggingSet.Show()
                 MyProject.Forms.SubLoggingSet.chkboxContinueDT.Checked = Not MyProject.Forms.SubLoggingSet.chkboxContinueDT.Checked
                 MyProject.Forms.SubLoggingSet.chkboxContinueDT.Checked = True

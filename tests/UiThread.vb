@@ -15,6 +15,10 @@ Friend Module UiThread
                                 Catch ex As Exception
                                     failure = ex
                                 End Try
+                                ' Forms left open on a finished thread stall the next test's windows.
+                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                    If Not f.InvokeRequired Then f.Dispose()
+                                Next
                             End Sub)
         t.SetApartmentState(ApartmentState.STA)
         t.Start()

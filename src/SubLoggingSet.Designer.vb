@@ -76,7 +76,6 @@ Partial Class SubLoggingSet
         Me.numUDLogTime.Name = "numUDLogTime"
         Me.numUDLogTime.Size = New System.Drawing.Size(120, 29)
         Me.numUDLogTime.TabIndex = 21
-        Me.numUDLogTime.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.numUDLogTime.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'chkboxContinueDT

@@ -36,6 +36,7 @@ Public Class SubLoggingSet
 
                     Loging_savefile = Obj.FileName
                     textboxLogName.Text = Loging_savefile
+                    SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Loging_savefile", Loging_savefile)
                     Old_FileName = Loging_savefile
 
                 End If

@@ -17,6 +17,7 @@ Public Class ScreenUserTests
                 JIRPort = New ShinkoComm_V203.STDComm
                 objMutex = New Mutex(False, "DRAROTEC-test-" & Guid.NewGuid().ToString())
                 objMutex.WaitOne(0)
+                Dim others = Application.OpenForms.Cast(Of Form).ToList()   ' left by other tests' threads
                 Dim f As New MainDisp
                 f.Show()
                 UiThread.PumpUntil(Function() CommState = CState.DOONLINEREAD, 3000)
@@ -24,7 +25,7 @@ Public Class ScreenUserTests
                     body(f)
                 Finally
                     For Each o As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                        If o IsNot f Then o.Close()
+                        If o IsNot f AndAlso Not others.Contains(o) Then o.Close()
                     Next
                     f.Close()
                 End Try
@@ -79,8 +80,9 @@ Public Class ScreenUserTests
                 End Using
                 stillOpen = MyProject.Forms.SubSetName.Visible
                 shown = UctCh.Select(Function(u) u.grbChannel_Text).ToArray()
-                MyProject.Forms.SubSetName.button1.PerformClick()
-                closedByCancel = Not Application.OpenForms.OfType(Of SubSetName).Any()
+                Dim d = MyProject.Forms.SubSetName
+                d.button1.PerformClick()
+                closedByCancel = d.IsDisposed
             End Sub)
 
         Assert.Equal({DRAROTEC.My.Resources.Resources.msg000, DRAROTEC.My.Resources.Resources.msg000}, seen)
@@ -96,8 +98,9 @@ Public Class ScreenUserTests
         SaveSetting(App, Sect, "NowPass", "pw")
         WithMainWindow(1,
             Sub(f)
+                Dim namesBefore = Application.OpenForms.OfType(Of SubSetName).Count()
                 f.ChannelNameRegistrationNToolStripMenuItem.PerformClick()
-                nameOpenedEarly = Application.OpenForms.OfType(Of SubSetName).Any()
+                nameOpenedEarly = Application.OpenForms.OfType(Of SubSetName).Count() > namesBefore
                 Using Answer(seen)
                     MyProject.Forms.SubPassInput.txtPassword.Text = "wrong"
                     MyProject.Forms.SubPassInput.btnOK.PerformClick()
@@ -173,14 +176,15 @@ Public Class ScreenUserTests
         WithMainWindow(1,
             Sub(f)
                 f.AlarmHistoryAToolStripMenuItem.PerformClick()
-                With MyProject.Forms.SubAlarmHistory
+                Dim h = MyProject.Forms.SubAlarmHistory
+                With h
                     Dim row5 = Function() Enumerable.Range(0, 4).Select(Function(c) .TableLayoutPanel1.GetControlFromPosition(c, 5).Text.Trim()).ToArray()
                     listed = row5()
                     .btnClear.PerformClick()
                     cleared = row5()
                     .btnReturn.PerformClick()
                 End With
-                closed = Not Application.OpenForms.OfType(Of SubAlarmHistory).Any()
+                closed = h.IsDisposed
             End Sub)
 
         Assert.Equal({"2024/01/02", "03:04:05", "Oven A", "Alarm 2"}, listed)
@@ -207,14 +211,15 @@ Public Class ScreenUserTests
                                        .btnOK.PerformClick()
                                    End With
                                End Sub
+                Dim settingsBefore = Application.OpenForms.OfType(Of SubSetting).Count()
                 register("", "pw")
                 stored = GetSetting(App, Sect, "NowPass", "")
                 f.SettingOperationSToolStripMenuItem.PerformClick()
-                gated = MyProject.Forms.SubPassInput.Visible AndAlso Not Application.OpenForms.OfType(Of SubSetting).Any()
+                gated = MyProject.Forms.SubPassInput.Visible AndAlso Application.OpenForms.OfType(Of SubSetting).Count() = settingsBefore
                 MyProject.Forms.SubPassInput.Close()
                 register("pw", "")
                 f.SettingOperationSToolStripMenuItem.PerformClick()
-                settingsOpened = Application.OpenForms.OfType(Of SubSetting).Any()
+                settingsOpened = Application.OpenForms.OfType(Of SubSetting).Count() > settingsBefore
             End Sub)
 
         Assert.Equal("pw", stored)

@@ -35,9 +35,10 @@ Public Class ScreenUserTests
     ' Closes the program's message boxes and notes their captions.
     Private Shared Function Answer(seen As List(Of String)) As Windows.Forms.Timer
         Dim tm As New Windows.Forms.Timer With {.Interval = 100}
+        Dim closed As New HashSet(Of Form)
         AddHandler tm.Tick, Sub()
                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                    If f.GetType().Name.Contains("MessageBox") Then seen.Add(f.Text) : f.Close()
+                                    If f.GetType().Name.Contains("MessageBox") AndAlso closed.Add(f) Then seen.Add(f.Text) : f.Close()
                                 Next
                             End Sub
         tm.Start()

@@ -15,18 +15,7 @@ Public Class DeviceTests
     Private ReadOnly line As UnitLine
 
     Public Sub New()
-        ' Header.Main's loading of the item table.
-        Dim i = 0
-        Using paraReader As New FileIO.TextFieldParser(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DadrJIR.dat"))
-            paraReader.SetDelimiters(",")
-            While Not paraReader.EndOfData
-                Dim r = paraReader.ReadFields()
-                Com_Mno(i) = r(0) : Com_Kmkold(i) = r(1) : Com_Kmknew(i) = r(2)
-                Com_Sbt(i) = Val("&H" + r(3)) : Com_Tbt(i) = Val("&H" + r(4))
-                Com_Min(i) = Val(r(5)) : Com_Max(i) = Val(r(6)) : Com_Skc(i) = Val(r(7))
-                i += 1
-            End While
-        End Using
+        UiThread.LoadItemTable()
         line = New UnitLine(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DadrJIR.dat"), 0, True, False)
         JIRPort = New ShinkoComm_V203.STDComm
         ComStat = 0

@@ -34,12 +34,7 @@ Public Class ScreenFilesTests
         Using line As New UnitLine(IO.Path.Combine(BinDir, "DadrJIR.dat"), 0, True, True)
             UiThread.Run(
                 Sub()
-                    For Each r In IO.File.ReadAllLines(IO.Path.Combine(BinDir, "DadrJIR.dat")).Select(Function(l) l.Split(","c))
-                        Dim i = CInt(r(0))
-                        Com_Mno(i) = r(0) : Com_Kmkold(i) = r(1) : Com_Kmknew(i) = r(2)
-                        Com_Sbt(i) = Val("&H" + r(3)) : Com_Tbt(i) = Val("&H" + r(4))
-                        Com_Min(i) = Val(r(5)) : Com_Max(i) = Val(r(6)) : Com_Skc(i) = Val(r(7))
-                    Next
+                    UiThread.LoadItemTable()
                     JIRPort = New ShinkoComm_V203.STDComm
                     ComStat = 0
                     PortPr.Port = "127.0.0.1:" & line.Port : PortPr.Speed = "9600" : PortPr.Protocol = 0 : PortPr.SendAdr = "0"
@@ -61,7 +56,7 @@ Public Class ScreenFilesTests
                     Try
                         body(line, f)
                     Finally
-                        f.Close()
+                        UiThread.CloseMainWindow(f)
                         ComStat = 0
                     End Try
                 End Sub)

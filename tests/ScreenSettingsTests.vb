@@ -5,25 +5,10 @@ Imports UnitSim
 <Collection("Device")>
 Public Class ScreenSettingsTests
 
-    ' Header.Main's loading of the item table.
-    Private Shared Sub LoadItemTable()
-        Dim i = 0
-        Using r As New FileIO.TextFieldParser(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DadrJIR.dat"))
-            r.SetDelimiters(",")
-            While Not r.EndOfData
-                Dim f = r.ReadFields()
-                Com_Mno(i) = f(0) : Com_Kmkold(i) = f(1) : Com_Kmknew(i) = f(2)
-                Com_Sbt(i) = Val("&H" + f(3)) : Com_Tbt(i) = Val("&H" + f(4))
-                Com_Min(i) = Val(f(5)) : Com_Max(i) = Val(f(6)) : Com_Skc(i) = Val(f(7))
-                i += 1
-            End While
-        End Using
-    End Sub
-
     ' n new-model units, none read yet; the settings screen's lists are module state, filled by its
     ' first Load.
     Private Shared Sub Channels(n As Integer, demo As Boolean)
-        LoadItemTable()
+        UiThread.LoadItemTable()
         path = Application.StartupPath
         ConnectNo = n : DemoFlg = demo : SettingChanNoSelect = 0 : MonStat = 0 : SubsettingFormLoaded = False
         For i = 0 To n - 1
@@ -42,17 +27,6 @@ Public Class ScreenSettingsTests
         f.Show()
         Return f
     End Function
-
-    ' Closes it once no polling step runs: a step in progress would start its timer again.
-    Private Shared Sub CloseMainWindow(f As MainDisp)
-        Dim field = Function(n As String) GetType(MainDisp).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
-        Dim timer = CType(field("MainTimer"), Timers.Timer)
-        Do
-            timer.Stop()
-            UiThread.PumpUntil(Function() False, 300)
-        Loop While CBool(field("MainTimerFlag")) OrElse timer.Enabled
-        f.Close()
-    End Sub
 
     ' Answers the program's message boxes, keeping their texts, and posts stepAction on each tick
     ' (not again while one is running; a message box it opens is answered by a later tick).
@@ -138,7 +112,7 @@ Public Class ScreenSettingsTests
                             shownAfter = s.AT_DelayA1.Text
                         End Using
                     Finally
-                        CloseMainWindow(f)
+                        UiThread.CloseMainWindow(f)
                     End Try
                 End Sub)
         End Using
@@ -198,7 +172,7 @@ Public Class ScreenSettingsTests
                     End Using
                 Finally
                     SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "NowPass", "")
-                    CloseMainWindow(f)
+                    UiThread.CloseMainWindow(f)
                 End Try
             End Sub)
         Assert.Equal({DRAROTEC.My.Resources.Resources.msgbox010}, texts)
@@ -227,12 +201,12 @@ Public Class ScreenSettingsTests
                 MyProject.Forms.SubTani.btnOK.PerformClick()
                 label = s.AT_SCLHName.Text
                 panel = UctCh(0).tanilbl_Text
-                CloseMainWindow(f)
+                UiThread.CloseMainWindow(f)
 
                 SetUnit(0) = "" : UctCh.Clear()
                 f = NewMainWindow()
                 readBack = SetUnit(0)
-                CloseMainWindow(f)
+                UiThread.CloseMainWindow(f)
             End Sub)
         Assert.True(unitShown)
         Assert.Equal("m3/h", GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "ChannelUnit0", ""))
@@ -266,7 +240,7 @@ Public Class ScreenSettingsTests
                 With MyProject.Forms.SubLoadSavemulti
                     buttonsEnabled.AddRange({.OpenLogFolderbtn.Enabled, .LoadBtnMul.Enabled})
                 End With
-                CloseMainWindow(f)
+                UiThread.CloseMainWindow(f)
             End Sub)
         Assert.Empty(texts)
         Assert.Equal("2.5", filter)
@@ -291,7 +265,7 @@ Public Class ScreenSettingsTests
                 Dim b0 = b.Width
                 s.Size = New Drawing.Size(s.Width * 3 \ 2, s.Height * 3 \ 2)
                 settingScaled = b.Width > b0 * 1.3
-                CloseMainWindow(f)
+                UiThread.CloseMainWindow(f)
             End Sub)
         Assert.True(mainScaled)
         Assert.True(settingScaled)

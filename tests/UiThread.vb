@@ -53,6 +53,32 @@ Friend Module UiThread
         Return tm
     End Function
 
+    ''' <summary>Header.Main's loading of the item table DadrJIR.dat into the Com_* tables.</summary>
+    Friend Sub LoadItemTable()
+        Dim i = 0
+        Using r As New FileIO.TextFieldParser(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DadrJIR.dat"))
+            r.SetDelimiters(",")
+            While Not r.EndOfData
+                Dim f = r.ReadFields()
+                Com_Mno(i) = f(0) : Com_Kmkold(i) = f(1) : Com_Kmknew(i) = f(2)
+                Com_Sbt(i) = Val("&H" + f(3)) : Com_Tbt(i) = Val("&H" + f(4))
+                Com_Min(i) = Val(f(5)) : Com_Max(i) = Val(f(6)) : Com_Skc(i) = Val(f(7))
+                i += 1
+            End While
+        End Using
+    End Sub
+
+    ''' <summary>Closes a main window once no polling step runs: a step in progress would start its timer again.</summary>
+    Friend Sub CloseMainWindow(f As MainDisp)
+        Dim field = Function(n As String) GetType(MainDisp).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+        Dim timer = CType(field("MainTimer"), Timers.Timer)
+        Do
+            timer.Stop()
+            UiThread.PumpUntil(Function() False, 300)
+        Loop While CBool(field("MainTimerFlag")) OrElse timer.Enabled
+        f.Close()
+    End Sub
+
     ''' <summary>A loaded main window (demo data) with that many new-model units, its refresh service running.</summary>
     Friend Sub WithMainWindow(units As Integer, body As Action(Of MainDisp))
         UiThread.Run(
@@ -71,7 +97,7 @@ Friend Module UiThread
                 Try
                     body(f)
                 Finally
-                    If Not f.IsDisposed Then f.Close()
+                    If Not f.IsDisposed Then CloseMainWindow(f)
                 End Try
             End Sub)
     End Sub

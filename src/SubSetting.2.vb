@@ -179,7 +179,7 @@ Partial Public Class SubSetting
         SaveSizeSetting(Me)
         junban = 0
         ' The handler is attached last, so any resize that happens while the form is loading never
-        ' reaches j.
+        ' reaches Setting_Resize.
         AddHandler Me.Resize, AddressOf Setting_Resize
     End Sub
     ''' <summary>

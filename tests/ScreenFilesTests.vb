@@ -49,10 +49,7 @@ Public Class ScreenFilesTests
                     UctCh.Clear()
                     ReDim OCK.UDS(1), OCK.SHI(1)
                     IO.Directory.CreateDirectory(IO.Path.Combine(BinDir, "Setdata"))
-                    objMutex = New Threading.Mutex(False, "DRAROTEC-test-" & Guid.NewGuid().ToString())
-                    objMutex.WaitOne(0)
-                    Dim f As New MainDisp
-                    f.Show()
+                    Dim f = UiThread.NewMainWindow()
                     Try
                         body(line, f)
                     Finally

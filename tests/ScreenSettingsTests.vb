@@ -20,14 +20,6 @@ Public Class ScreenSettingsTests
         SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "NowPass", "")
     End Sub
 
-    Private Shared Function NewMainWindow() As MainDisp
-        objMutex = New Threading.Mutex(False, "DRAROTEC-test-" & Guid.NewGuid().ToString())
-        objMutex.WaitOne(0)
-        Dim f As New MainDisp
-        f.Show()
-        Return f
-    End Function
-
     ' Answers the program's message boxes, keeping their texts, and posts stepAction on each tick
     ' (not again while one is running; a message box it opens is answered by a later tick).
     Private Shared Function Answer(texts As List(Of String), Optional stepAction As Action = Nothing) As Windows.Forms.Timer
@@ -87,7 +79,7 @@ Public Class ScreenSettingsTests
                     ReadAllData()
                     KatameChk()
                     ParaChk()
-                    Dim f = NewMainWindow()
+                    Dim f = UiThread.NewMainWindow()
                     Try
                         f.SettingOperationSToolStripMenuItem.PerformClick()
                         Dim s = MyProject.Forms.SubSetting
@@ -157,7 +149,7 @@ Public Class ScreenSettingsTests
         UiThread.Run(
             Sub()
                 Channels(1, True)
-                Dim f = NewMainWindow()
+                Dim f = UiThread.NewMainWindow()
                 Try
                     SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "NowPass", "pw1")
                     f.SettingOperationSToolStripMenuItem.PerformClick()
@@ -188,7 +180,7 @@ Public Class ScreenSettingsTests
                 Channels(1, True)
                 SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "ChannelUnit0", "")
                 SetUnit(0) = ""
-                Dim f = NewMainWindow()
+                Dim f = UiThread.NewMainWindow()
                 UiThread.PumpUntil(Function() CommState = CState.DOONLINEREAD, 3000)
                 DataRD(0, 1) = "30" : ValueReadedFlg(0) = True
                 ParaChk()
@@ -204,7 +196,7 @@ Public Class ScreenSettingsTests
                 UiThread.CloseMainWindow(f)
 
                 SetUnit(0) = "" : UctCh.Clear()
-                f = NewMainWindow()
+                f = UiThread.NewMainWindow()
                 readBack = SetUnit(0)
                 UiThread.CloseMainWindow(f)
             End Sub)
@@ -223,7 +215,7 @@ Public Class ScreenSettingsTests
             Sub()
                 Channels(1, True)
                 Com_Skc(33) = 25      ' PV filter 2.5 s, as a table of initial values could give
-                Dim f = NewMainWindow()
+                Dim f = UiThread.NewMainWindow()
                 UiThread.PumpUntil(Function() CommState = CState.DOONLINEREAD, 3000)
                 f.SettingOperationSToolStripMenuItem.PerformClick()
                 Dim s = MyProject.Forms.SubSetting
@@ -255,7 +247,7 @@ Public Class ScreenSettingsTests
         UiThread.Run(
             Sub()
                 Channels(1, True)
-                Dim f = NewMainWindow()
+                Dim f = UiThread.NewMainWindow()
                 Dim w0 = f.TabControl1.Width
                 f.Size = New Drawing.Size(f.Width * 2, f.Height * 2)
                 mainScaled = f.TabControl1.Width > w0 * 1.5

@@ -1,5 +1,3 @@
-Imports System.Threading
-
 ' The screens a user reaches from the main window's menus: channel names, data logging, alarm
 ' history, password registration and the communication panel.
 Public Class ScreenUserTests
@@ -7,7 +5,8 @@ Public Class ScreenUserTests
     Private Const App As String = "TALVILIO LORBEVIO"
     Private Const Sect As String = "VELDEVEX-JIR01M"
 
-    ' A loaded main window in demo mode with count units, closed after body.
+    ' A loaded main window in demo mode with count units, closed after body (its refresh timer not
+    ' running, unlike UiThread.WithMainWindow's).
     Private Shared Sub WithMainWindow(count As Integer, body As Action(Of MainDisp))
         UiThread.Run(
             Sub()
@@ -15,11 +14,8 @@ Public Class ScreenUserTests
                 UctCh.Clear()
                 ReDim OCK.UDS(count - 1), OCK.SHI(count - 1)
                 JIRPort = New ShinkoComm_V203.STDComm
-                objMutex = New Mutex(False, "DRAROTEC-test-" & Guid.NewGuid().ToString())
-                objMutex.WaitOne(0)
                 Dim others = Application.OpenForms.Cast(Of Form).ToList()   ' left by other tests' threads
-                Dim f As New MainDisp
-                f.Show()
+                Dim f = UiThread.NewMainWindow()
                 UiThread.PumpUntil(Function() CommState = CState.DOONLINEREAD, 3000)
                 Try
                     body(f)

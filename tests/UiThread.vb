@@ -68,6 +68,15 @@ Friend Module UiThread
         End Using
     End Sub
 
+    ''' <summary>Shows a new main window, holding the single-instance mutex its closing releases.</summary>
+    Friend Function NewMainWindow() As MainDisp
+        objMutex = New Threading.Mutex(False, "DRAROTEC-test-" & Guid.NewGuid().ToString())
+        objMutex.WaitOne(0)
+        Dim f As New MainDisp
+        f.Show()
+        Return f
+    End Function
+
     ''' <summary>Closes a main window once no polling step runs: a step in progress would start its timer again.</summary>
     Friend Sub CloseMainWindow(f As MainDisp)
         Dim field = Function(n As String) GetType(MainDisp).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
@@ -87,10 +96,7 @@ Friend Module UiThread
                 UctCh.Clear()
                 ReDim OCK.UDS(units - 1), OCK.SHI(units - 1)
                 JIRPort = New ShinkoComm_V203.STDComm
-                objMutex = New Threading.Mutex(False, "DRAROTEC-test-" & Guid.NewGuid().ToString())
-                objMutex.WaitOne(0)
-                Dim f As New MainDisp
-                f.Show()
+                Dim f = NewMainWindow()
                 UiThread.PumpUntil(Function() CommState = CState.DOONLINEREAD, 3000)
                 tuushinOKDsNo(0) = True : STATUS1(0) = 0
                 f.TimerKoushin.Start()

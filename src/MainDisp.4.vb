@@ -228,6 +228,7 @@ Partial Public Class MainDisp
                     SubSetting.kmkDisplayUpdate(kmkneedkoushin)
                 ElseIf kankeikmkkoushinflg Then
                     SubSetting.kmkDataDisplay_KankeiUpdate(kankeikmkkoushin)
+                    SubSetting.kmkDisplayUpdate(kankeikmkkoushin)
                 Else
                     SubSetting.kmkDisplaySet()
                     SubSetting.kmkEnableSet()

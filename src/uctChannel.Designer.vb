@@ -146,7 +146,7 @@ Partial Class uctchannel
         Me.tanilbl.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.tanilbl.Location = New System.Drawing.Point(197, 28)
         Me.tanilbl.Name = "tanilbl"
-        Me.tanilbl.Size = New System.Drawing.Size(44, 16)
+        Me.tanilbl.Size = New System.Drawing.Size(44, 20)
         Me.tanilbl.TabIndex = 10
         Me.tanilbl.Text = "℃"
         Me.tanilbl.TextAlign = System.Drawing.ContentAlignment.TopRight

@@ -69,11 +69,14 @@ Public Class DeviceTests
         line.SetWord(0, 42, 1234)
         line.SetWord(1, 22, 300)
         line.SetWord(1, 42, 567)
+        line.SetWord(1, 49, 23)
         DRAROTEC.My.MyProject.Forms.SubOpenDisp.OpenPrgBar.Maximum = 1000
         DRAROTEC.My.MyProject.Forms.SubOpenDisp.OpenPrgBar.Value = 0
         ReadAllData()
         Assert.Equal({"-200", "1234", "63"}, {DataRD(0, 9), DataRD(0, 42), DataRD(0, 49)})
-        Assert.Equal({"300", "567", CStr(Com_Skc(8))}, {DataRD(1, 22), DataRD(1, 42), DataRD(1, 8)})
+        Assert.Equal({"300", "567", CStr(Com_Skc(8)), "23"}, {DataRD(1, 22), DataRD(1, 42), DataRD(1, 8), DataRD(1, 49)})
+        ' The start's model check (ConnectDaisu_Read): the old unit refuses item 49's new code.
+        Assert.NotEqual(Ecst._OK, CType(Comchk.ComErrMk(Comchk.SendDT("!", " ", " ", Com_Kmknew(AdrNo_all - 1), "", 3)), Ecst))
     End Sub
 
     <Fact>

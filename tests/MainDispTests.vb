@@ -19,7 +19,7 @@ Public Class MainDispTests
 
                 Dim f As New MainDisp
                 f.Show()
-                UiThread.PumpUntil(Function() CommState = CState.DOONLINEREAD, 3000)
+                UiThread.WaitForPolling()
                 panels = f.TabPage1.Controls.OfType(Of uctchannel).Count()
                 exitText = f.ExitToolStripMenuItem.Text
 

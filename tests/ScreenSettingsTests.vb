@@ -20,6 +20,31 @@ Public Class ScreenSettingsTests
         SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "NowPass", "")
     End Sub
 
+    ' The settings screen on channel, opened from a main window that polls n new-model units on the
+    ' stand-in's line, read as the start reads them with "read values" on.
+    Private Shared Sub WithSettingsOnTheLine(line As UnitLine, n As Integer, channel As Integer, body As Action(Of SubSetting))
+        UiThread.Run(
+            Sub()
+                Channels(n, False)
+                ComStat = 0
+                PortPr.Port = "127.0.0.1:" & line.Port : PortPr.Speed = "9600" : PortPr.Protocol = 0 : PortPr.SendAdr = "0"
+                Comchk.LoadComSet()
+                Comchk.Protocol_Update1()
+                MyProject.Forms.SubOpenDisp.OpenPrgBar.Maximum = 1000
+                ReadAllData()
+                KatameChk()
+                ParaChk()
+                SettingChanNoSelect = channel
+                Dim f = UiThread.NewMainWindow()
+                Try
+                    f.SettingOperationSToolStripMenuItem.PerformClick()
+                    body(MyProject.Forms.SubSetting)
+                Finally
+                    UiThread.CloseMainWindow(f)
+                End Try
+            End Sub)
+    End Sub
+
     ' Answers the program's message boxes, keeping their texts, and posts stepAction on each tick
     ' (not again while one is running; a message box it opens is answered by a later tick).
     Private Shared Function Answer(texts As List(Of String), Optional stepAction As Action = Nothing) As Windows.Forms.Timer
@@ -28,23 +53,23 @@ Public Class ScreenSettingsTests
         poster.CreateControl()
         Dim tm As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler tm.Tick, Sub()
-                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                    If f.GetType().Name.Contains("MessageBox") Then
-                                        texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
-                                        f.Close()
-                                    End If
-                                Next
-                                If stepAction IsNot Nothing AndAlso Not busy Then
-                                    busy = True
-                                    poster.BeginInvoke(Sub()
-                                                                             Try
-                                                                                 stepAction()
-                                                                             Finally
-                                                                                 busy = False
-                                                                             End Try
-                                                                         End Sub)
-                                End If
-                            End Sub
+                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                            If f.GetType().Name.Contains("MessageBox") Then
+                                texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                                f.Close()
+                            End If
+                        Next
+                        If stepAction IsNot Nothing AndAlso Not busy Then
+                            busy = True
+                            poster.BeginInvoke(Sub()
+                                                                     Try
+                                                                         stepAction()
+                                                                     Finally
+                                                                         busy = False
+                                                                     End Try
+                                                                 End Sub)
+                        End If
+                    End Sub
         tm.Start()
         Return tm
     End Function
@@ -69,43 +94,28 @@ Public Class ScreenSettingsTests
         Using line As New UnitLine(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DadrJIR.dat"), 0, True)
             line.SetWord(0, 5, 1)       ' AL1 on
             line.SetWord(0, 22, 7)      ' AL1 delay
-            UiThread.Run(
-                Sub()
-                    Channels(1, False)
-                    PortPr.Port = "127.0.0.1:" & line.Port : PortPr.Speed = "9600" : PortPr.Protocol = 0 : PortPr.SendAdr = "0"
-                    Comchk.LoadComSet()
-                    Comchk.Protocol_Update1()
-                    MyProject.Forms.SubOpenDisp.OpenPrgBar.Maximum = 1000
-                    ReadAllData()
-                    KatameChk()
-                    ParaChk()
-                    Dim f = UiThread.NewMainWindow()
-                    Try
-                        f.SettingOperationSToolStripMenuItem.PerformClick()
-                        Dim s = MyProject.Forms.SubSetting
-                        shownBefore = s.AT_DelayA1.Text
-                        Dim stage = 0
-                        Using Answer(texts,
-                            Sub()
-                                Dim d = Application.OpenForms.OfType(Of SubSetDisp).FirstOrDefault()
-                                If d Is Nothing Then Return
-                                range = d.lblRange.Text
-                                Key(d, "cmdCe").PerformClick()
-                                For Each c In If(stage = 0, "10001", "250")
-                                    Key(d, "cmd" & c).PerformClick()
-                                Next
-                                Key(d, "cmdOk").Focus()
-                                If stage = 1 Then Key(d, "cmdOk").PerformClick()
-                                stage += 1
-                            End Sub)
-                            Click(s.AT_DelayA1)
-                            queued = OCK.Sdt.shtKmk = 22 AndAlso OCK.Sdt.strData = "00FA" AndAlso kmkneedsetdaisu = 0
-                            written = UiThread.PumpUntil(Function() line.GetWord(0, 22) = 250 AndAlso (MonStat And &H400) = 0 AndAlso s.AT_DelayA1.Text = "250", 10000)
-                            shownAfter = s.AT_DelayA1.Text
-                        End Using
-                    Finally
-                        UiThread.CloseMainWindow(f)
-                    End Try
+            WithSettingsOnTheLine(line, 1, 0,
+                Sub(s)
+                    shownBefore = s.AT_DelayA1.Text
+                    Dim stage = 0
+                    Using Answer(texts,
+                        Sub()
+                            Dim d = Application.OpenForms.OfType(Of SubSetDisp).FirstOrDefault()
+                            If d Is Nothing Then Return
+                            range = d.lblRange.Text
+                            Key(d, "cmdCe").PerformClick()
+                            For Each c In If(stage = 0, "10001", "250")
+                                Key(d, "cmd" & c).PerformClick()
+                            Next
+                            Key(d, "cmdOk").Focus()
+                            If stage = 1 Then Key(d, "cmdOk").PerformClick()
+                            stage += 1
+                        End Sub)
+                        Click(s.AT_DelayA1)
+                        queued = OCK.Sdt.shtKmk = 22 AndAlso OCK.Sdt.strData = "00FA" AndAlso kmkneedsetdaisu = 0
+                        written = UiThread.PumpUntil(Function() line.GetWord(0, 22) = 250 AndAlso (MonStat And &H400) = 0 AndAlso s.AT_DelayA1.Text = "250", 10000)
+                        shownAfter = s.AT_DelayA1.Text
+                    End Using
                 End Sub)
         End Using
         Assert.Equal("7", shownBefore)
@@ -118,28 +128,23 @@ Public Class ScreenSettingsTests
     End Sub
 
     <Fact>
-    Public Sub A_combo_change_queues_a_write_for_the_selected_unit()
-        Dim queued As Boolean, texts As New List(Of String)
-        UiThread.Run(
-            Sub()
-                Channels(2, False)
-                For i = 1 To 48
-                    DataRD(1, i) = CStr(Com_Skc(i))
-                Next
-                DataRD(1, 49) = "63" : OPUSENew(1) = 63 : ValueReadedFlg(1) = True
-                KatameChk()
-                ParaChk()
-                SettingChanNoSelect = 1
-                Dim s = MyProject.Forms.SubSetting
-                Using Answer(texts)
-                    s.Show()
-                    s.AT_cmbA1.SelectedIndex = 2
-                    queued = OCK.Sdt.shtKmk = 5 AndAlso OCK.Sdt.strData = "0002" AndAlso kmkneedsetdaisu = 1 AndAlso (MonStat And &H400) <> 0
-                    s.Close()
-                End Using
-            End Sub)
+    Public Sub A_combo_change_queues_a_write_for_the_selected_unit_and_then_shows_the_alarms_rows()
+        Dim queued As Boolean, hiddenBefore As Boolean, shown As Boolean, texts As New List(Of String)
+        Using line As New UnitLine(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DadrJIR.dat"), 0, True, True)
+            WithSettingsOnTheLine(line, 2, 1,
+                Sub(s)
+                    hiddenBefore = Not s.AT_SETA1.Visible         ' A1 action "none", as the table starts it
+                    Using Answer(texts)
+                        s.AT_cmbA1.SelectedIndex = 2
+                        queued = OCK.Sdt.shtKmk = 5 AndAlso OCK.Sdt.strData = "0002" AndAlso kmkneedsetdaisu = 1 AndAlso (MonStat And &H400) <> 0
+                        shown = UiThread.PumpUntil(Function() line.GetWord(1, 5) = 2 AndAlso (MonStat And &H400) = 0 AndAlso s.AT_SETA1.Visible, 10000)
+                    End Using
+                End Sub)
+        End Using
         Assert.Empty(texts)
+        Assert.True(hiddenBefore)
         Assert.True(queued)
+        Assert.True(shown)
     End Sub
 
     <Fact>
@@ -181,7 +186,7 @@ Public Class ScreenSettingsTests
                 SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "ChannelUnit0", "")
                 SetUnit(0) = ""
                 Dim f = UiThread.NewMainWindow()
-                UiThread.PumpUntil(Function() CommState = CState.DOONLINEREAD, 3000)
+                UiThread.WaitForPolling()
                 DataRD(0, 1) = "30" : ValueReadedFlg(0) = True
                 ParaChk()
                 f.SettingOperationSToolStripMenuItem.PerformClick()
@@ -216,7 +221,7 @@ Public Class ScreenSettingsTests
                 Channels(1, True)
                 Com_Skc(33) = 25      ' PV filter 2.5 s, as a table of initial values could give
                 Dim f = UiThread.NewMainWindow()
-                UiThread.PumpUntil(Function() CommState = CState.DOONLINEREAD, 3000)
+                UiThread.WaitForPolling()
                 f.SettingOperationSToolStripMenuItem.PerformClick()
                 Dim s = MyProject.Forms.SubSetting
                 filter = s.AT_Filter.Text

@@ -16,7 +16,7 @@ Public Class ScreenUserTests
                 JIRPort = New ShinkoComm_V203.STDComm
                 Dim others = Application.OpenForms.Cast(Of Form).ToList()   ' left by other tests' threads
                 Dim f = UiThread.NewMainWindow()
-                UiThread.PumpUntil(Function() CommState = CState.DOONLINEREAD, 3000)
+                UiThread.WaitForPolling()
                 Try
                     body(f)
                 Finally
@@ -133,9 +133,11 @@ Public Class ScreenUserTests
                 DataRD(1, 42) = "5" : STATUS1(1) = &H10          ' old model: input below range
                 ' Continue mode: Start names the file itself (no file dialog).
                 loggingFlag = False : Loging_savefile = "" : ContinueDTFlag = True : Loging_Time = 5
+                Dim polling = UiThread.StopPolling(f)              ' no polling step while no unit answers
                 DemoFlg = False                                     ' the screen as it opens with a unit on the line
                 f.DataLoggingConditionsLToolStripMenuItem.PerformClick()
                 DemoFlg = True
+                polling.Start()
                 With MyProject.Forms.SubLoggingSet
                     .numUDLogTime.Value = 2
                     .ValidateChildren()                            ' focus leaving the interval box

@@ -77,14 +77,25 @@ Friend Module UiThread
         Return f
     End Function
 
-    ''' <summary>Closes a main window once no polling step runs: a step in progress would start its timer again.</summary>
-    Friend Sub CloseMainWindow(f As MainDisp)
+    ''' <summary>Waits until a new main window's polling has loaded its data and reached the online step; fails if it does not.</summary>
+    Friend Sub WaitForPolling()
+        Assert.True(PumpUntil(Function() CommState = CState.DOONLINEREAD), "the main window's polling did not reach DOONLINEREAD")
+    End Sub
+
+    ''' <summary>Stops a main window's polling once no polling step runs: a step in progress would start its timer again.</summary>
+    Friend Function StopPolling(f As MainDisp) As Timers.Timer
         Dim field = Function(n As String) GetType(MainDisp).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
         Dim timer = CType(field("MainTimer"), Timers.Timer)
         Do
             timer.Stop()
             UiThread.PumpUntil(Function() False, 300)
         Loop While CBool(field("MainTimerFlag")) OrElse timer.Enabled
+        Return timer
+    End Function
+
+    ''' <summary>Closes a main window once no polling step runs.</summary>
+    Friend Sub CloseMainWindow(f As MainDisp)
+        StopPolling(f)
         f.Close()
     End Sub
 
@@ -97,7 +108,7 @@ Friend Module UiThread
                 ReDim OCK.UDS(units - 1), OCK.SHI(units - 1)
                 JIRPort = New ShinkoComm_V203.STDComm
                 Dim f = NewMainWindow()
-                UiThread.PumpUntil(Function() CommState = CState.DOONLINEREAD, 3000)
+                WaitForPolling()
                 tuushinOKDsNo(0) = True : STATUS1(0) = 0
                 f.TimerKoushin.Start()
                 Try

@@ -1,7 +1,8 @@
 ' Stand-in for the units on the program's serial line (the maker's indicators), which cannot be had
 ' here. A small TCP server on 127.0.0.1 that answers STDComm's frames (shared/PROTOCOL.md, no BCC)
 ' for units at addresses 0, 1, ...: each holds its product number (new model 1820, old model 19017)
-' and one 16-bit word per item of DadrJIR.dat, starting from the table's initial values.
+' and one 16-bit word per item of DadrJIR.dat, starting from the table's initial values; a new unit
+' knows the items by the table's new codes, an old one by its old codes.
 ' Tests use it as a library; as a program it serves for trying by hand:
 '   UnitSim <port, 0 = any> <path of DadrJIR.dat> new|old ...
 Imports System.Collections.Generic
@@ -17,8 +18,8 @@ Namespace UnitSim
     Public Class UnitLine
         Implements IDisposable
 
-        ' Items the old model does not have: it answers their codes with NAK "2".
-        Private Shared ReadOnly OldLacks As Integer() = {8, 12, 13, 17, 21, 25, 26, 27, 28, 29, 31, 36, 37, 38, 39, 43, 44, 47, 49}
+        ' Items the old model does not have (the program's skip list for it): it answers their codes with NAK "2".
+        Private Shared ReadOnly OldLacks As Integer() = {8, 12, 13, 17, 21, 25, 26, 27, 28, 29, 31, 36, 37, 38, 39, 40, 43, 44, 47}
 
         Public Class Unit
             Public IsNew As Boolean
@@ -30,13 +31,13 @@ Namespace UnitSim
         End Class
 
         Public ReadOnly Units As New List(Of Unit)
-        Private ReadOnly codes(50) As String, sbt(50), min(50), max(50) As Integer
+        Private ReadOnly codes(50), oldCodes(50) As String, sbt(50), min(50), max(50) As Integer
         Private ReadOnly listener As TcpListener
 
         Public Sub New(datPath As String, port As Integer, ParamArray newModel As Boolean())
             Dim rows = File.ReadAllLines(datPath).Select(Function(r) r.Split(","c)).ToArray()
             For i = 0 To 50
-                codes(i) = rows(i)(2) : sbt(i) = Convert.ToInt32(rows(i)(3), 16) : min(i) = CInt(rows(i)(5)) : max(i) = CInt(rows(i)(6))
+                codes(i) = rows(i)(2) : oldCodes(i) = rows(i)(1) : sbt(i) = Convert.ToInt32(rows(i)(3), 16) : min(i) = CInt(rows(i)(5)) : max(i) = CInt(rows(i)(6))
             Next
             For Each isNew In newModel
                 Dim u As New Unit With {.IsNew = isNew}
@@ -73,7 +74,7 @@ Namespace UnitSim
             SyncLock Me
                 Dim w = Units(unit).Words
                 w(item) = value
-                w(45) = Convert.ToInt16(codes(item), 16)
+                w(45) = Convert.ToInt16(CodesOf(Units(unit))(item), 16)
                 w(46) = w(46) Or &H8000S
             End SyncLock
         End Sub
@@ -128,7 +129,7 @@ Namespace UnitSim
                 If start < 0 Then Return nak("2"c)
                 If cmd = " " Then Return ChrW(6) & adr & Read(u, start) & ChrW(3)
                 Dim cnt = If(cmd = "P", 1, Convert.ToInt32(payload.Substring(0, 4), 16))
-                Dim first = Convert.ToInt32(codes(start), 16)
+                Dim first = Convert.ToInt32(CodesOf(u)(start), 16)
                 Dim items = Enumerable.Range(first, cnt).Select(Function(c) ItemOf(u, c.ToString("X4"))).ToArray()
                 If cmd = "$" Then Return ChrW(6) & adr & String.Concat(items.Select(Function(i) Read(u, i))) & ChrW(3)
                 ' "P" DATA(4) | "T" CNT(4) BYTES(2) DATA(4*CNT)
@@ -147,9 +148,13 @@ Namespace UnitSim
         End Function
 
         Private Function ItemOf(u As Unit, code As String) As Integer
-            Dim i = Array.IndexOf(codes, code)
+            Dim i = Array.IndexOf(CodesOf(u), code)
             If i >= 0 AndAlso Not u.IsNew AndAlso OldLacks.Contains(i) Then Return -1
             Return i
+        End Function
+
+        Private Function CodesOf(u As Unit) As String()
+            Return If(u.IsNew, codes, oldCodes)
         End Function
 
         ' One word as 4 hex digits (0000 for a code the unit lacks); reading item 45 clears STATUS1 bit 15.

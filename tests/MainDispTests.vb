@@ -26,6 +26,7 @@ Public Class MainDispTests
                 f.ExitToolStripMenuItem.PerformClick()
                 closed = f.IsDisposed
                 timersStopped = Not f.LoggingTimer.Enabled AndAlso Not f.TimerKoushin.Enabled
+                UiThread.StopPolling(f)     ' a polling step that was running starts its timer again
             End Sub)
 
         Assert.Equal(2, panels)

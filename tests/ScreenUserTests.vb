@@ -23,7 +23,7 @@ Public Class ScreenUserTests
                     For Each o As Form In Application.OpenForms.Cast(Of Form).ToArray()
                         If o IsNot f AndAlso Not others.Contains(o) Then o.Close()
                     Next
-                    f.Close()
+                    UiThread.CloseMainWindow(f)
                 End Try
             End Sub)
     End Sub

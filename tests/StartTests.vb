@@ -7,7 +7,7 @@ Public Class StartTests
     <Fact>
     Public Sub Demo_on_the_open_screen_starts_demo_mode_with_the_saved_logging_settings()
         Dim shownConnectNo As Integer = -1
-        Dim shownPoint As String = Nothing
+        Dim shownPoint As String = Nothing, shownMain As MainDisp = Nothing
         UiThread.Run(
             Sub()
                 ' SubLoggingSet saves the continue choice; the start must read it back.
@@ -29,11 +29,13 @@ Public Class StartTests
                         If main IsNot Nothing AndAlso CommState = CState.DOONLINEREAD Then
                             shownConnectNo = ConnectNo
                             shownPoint = DataRD(0, 2)
+                            shownMain = main
                             main.Close()
                         End If
                     End Sub)
                     Header.Main()
                 End Using
+                UiThread.StopPolling(shownMain)      ' a polling step that was running starts its timer again
             End Sub)
 
         Assert.Equal(1, shownConnectNo)

@@ -11,6 +11,7 @@ Public Class ScreenUserTests
         UiThread.Run(
             Sub()
                 ConnectNo = count : DemoFlg = True : SubsettingFormLoaded = False
+                Array.Clear(tuushinOKDsNo, 0, count)      ' no unit has answered, as at the demo start
                 UctCh.Clear()
                 ReDim OCK.UDS(count - 1), OCK.SHI(count - 1)
                 JIRPort = New ShinkoComm_V203.STDComm

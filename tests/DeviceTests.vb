@@ -17,14 +17,7 @@ Public Class DeviceTests
     Public Sub New()
         UiThread.LoadItemTable()
         line = New UnitLine(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DadrJIR.dat"), 0, True, False)
-        JIRPort = New ShinkoComm_V203.STDComm
-        ComStat = 0
-        PortPr.Port = "127.0.0.1:" & line.Port
-        PortPr.Speed = "9600"
-        PortPr.Protocol = 0
-        PortPr.SendAdr = "0"
-        Comchk.LoadComSet()
-        Comchk.Protocol_Update1()
+        UiThread.ConnectTo(line)
         ConnectNo = 2
         kmkneedreadflg = False
         NewOrOld(0) = True

@@ -35,11 +35,7 @@ Public Class ScreenFilesTests
             UiThread.Run(
                 Sub()
                     UiThread.LoadItemTable()
-                    JIRPort = New ShinkoComm_V203.STDComm
-                    ComStat = 0
-                    PortPr.Port = "127.0.0.1:" & line.Port : PortPr.Speed = "9600" : PortPr.Protocol = 0 : PortPr.SendAdr = "0"
-                    Comchk.LoadComSet()
-                    Comchk.Protocol_Update1()
+                    UiThread.ConnectTo(line)
                     ConnectNo = 2 : DemoFlg = False : SettingChanNoSelect = 0 : SubsettingFormOpenFlg = False
                     MonStat = 0 : kmkneedreadflg = False : allkmkneedreadflg = False : loggingFlag = False
                     For u = 0 To 1

@@ -26,10 +26,7 @@ Public Class ScreenSettingsTests
         UiThread.Run(
             Sub()
                 Channels(n, False)
-                ComStat = 0
-                PortPr.Port = "127.0.0.1:" & line.Port : PortPr.Speed = "9600" : PortPr.Protocol = 0 : PortPr.SendAdr = "0"
-                Comchk.LoadComSet()
-                Comchk.Protocol_Update1()
+                UiThread.ConnectTo(line)
                 MyProject.Forms.SubOpenDisp.OpenPrgBar.Maximum = 1000
                 ReadAllData()
                 KatameChk()

@@ -68,6 +68,15 @@ Friend Module UiThread
         End Using
     End Sub
 
+    ''' <summary>The program's communication set-up (Comcheck.LoadComSet, Protocol_Update1) on a new port to the units' stand-in.</summary>
+    Friend Sub ConnectTo(line As UnitSim.UnitLine)
+        JIRPort = New ShinkoComm_V203.STDComm
+        ComStat = 0
+        PortPr.Port = "127.0.0.1:" & line.Port : PortPr.Speed = "9600" : PortPr.Protocol = 0 : PortPr.SendAdr = "0"
+        Comchk.LoadComSet()
+        Comchk.Protocol_Update1()
+    End Sub
+
     ''' <summary>Shows a new main window, holding the single-instance mutex its closing releases.</summary>
     Friend Function NewMainWindow() As MainDisp
         objMutex = New Threading.Mutex(False, "DRAROTEC-test-" & Guid.NewGuid().ToString())

@@ -354,6 +354,7 @@ Public Class Comcheck
 
         If (OCK.GetOK = Ecst._OK) Then
             writting_comerror = False
+            ComStat = ComStat And Not &H40
 
             If (RDChk = True) Then
                 Try
@@ -376,7 +377,6 @@ Public Class Comcheck
                 End If
             End If
             OneKmkSet = True
-            ComStat = ComStat And Not &H40
             keyoperatingflg = False
 
         ElseIf (OCK.GetOK = Ecst._KeyStat) Then

@@ -53,13 +53,13 @@ Module Header
         '設定データの取得
         Dim currentRow As String()
         path = Application.StartupPath
-        If Dir("Logging", FileAttribute.Directory) = "" Then
+        If Dir(path + "\Logging", FileAttribute.Directory) = "" Then
             MkDir(path + "\Logging")
         End If
-        If Dir("Setdata", FileAttribute.Directory) = "" Then
+        If Dir(path + "\Setdata", FileAttribute.Directory) = "" Then
             MkDir(path + "\Setdata")
         End If
-        If Dir("History", FileAttribute.Directory) = "" Then
+        If Dir(path + "\History", FileAttribute.Directory) = "" Then
             MkDir(path + "\History")
         End If
 
@@ -360,7 +360,7 @@ Module Header
                         ' Three reads per unit, one progress step each.
                         SubOpenDisp.OpenPrgBar.Maximum = ConnectNo * 3
                         SubOpenDisp.OpenPrgBar.Value = 0
-                        For ii = 0 To ConnectOKNo - 1
+                        For ii = 0 To ConnectNo - 1
 
                             If NewOrOld(ii) = True Then '新品番の場合
                                 OCK.Sdt.strKoumoku = Com_Kmknew(49)
@@ -1247,6 +1247,27 @@ Module Header
 
     End Function
 
+    '******************************************************************************
+    '機能    : パスワードの保存形式 (塩付き PBKDF2-SHA256 "塩:ハッシュ"、空はパスワード無し)
+    '******************************************************************************
+    Public Function PassHash(ByVal pass As String, Optional ByVal salt As Byte() = Nothing) As String
+        If pass = "" Then Return ""
+        If salt Is Nothing Then
+            ReDim salt(15)
+            Security.Cryptography.RandomNumberGenerator.Create().GetBytes(salt)
+        End If
+        Using kdf As New Security.Cryptography.Rfc2898DeriveBytes(pass, salt, 10000, Security.Cryptography.HashAlgorithmName.SHA256)
+            Return Convert.ToBase64String(salt) & ":" & Convert.ToBase64String(kdf.GetBytes(32))
+        End Using
+    End Function
 
+    '******************************************************************************
+    '機能    : 入力パスワードと保存値の照合 (以前の平文の保存値もそのまま照合する)
+    '******************************************************************************
+    Public Function PassMatch(ByVal stored As String, ByVal pass As String) As Boolean
+        Dim parts As String() = stored.Split(":"c)
+        If parts.Length <> 2 OrElse parts(1).Length <> 44 Then Return pass = stored
+        Return PassHash(pass, Convert.FromBase64String(parts(0))) = stored
+    End Function
 
 End Module

@@ -163,6 +163,10 @@ Partial Public Class MainDisp
         Else
             VarDeclare.CommState = VarDeclare.CState.DOSHOW
         End If
+        ' The handlers are attached before the one-shot timers start, so a slow load cannot let
+        ' the first Elapsed pass unhandled.
+        AddHandler MainTimer.Elapsed, AddressOf MainTimer_Tick
+        AddHandler LoggingTimer.Elapsed, AddressOf LoggingTimer_Tick
         'タイマ起動時に初期表示を行う
         MainTimer.Interval = 100
         ' With AutoReset off, Elapsed fires only once unless the timer is started again.
@@ -190,8 +194,6 @@ Partial Public Class MainDisp
             VarDeclare.loggingFlag = True
             SubLoggingSet.btnLogFoldSelect.Enabled = False
         End If
-        AddHandler MainTimer.Elapsed, AddressOf MainTimer_Tick
-        AddHandler LoggingTimer.Elapsed, AddressOf LoggingTimer_Tick
 
         ' The update timer runs only outside demo mode.
         If Not (VarDeclare.DemoFlg) Then

@@ -74,6 +74,7 @@ Partial Public Class MainDisp
                                 If OCK.GetOK = Ecst._NonRespon Then
                                 End If
                             Catch ex As Exception
+                                OCK.strRecv = ""
                             End Try
                             OCK.GetOK = Comchk.ComErrMk(OCK.strRecv)    '変数.strRecvを読む
                             If OCK.GetOK = Ecst._OK Then
@@ -216,10 +217,10 @@ Partial Public Class MainDisp
                             Else
                                 DataKB(kmkneedreaddaisu, GetKmkNo) = True
                                 ComStat = ComStat Or 64              'データを受信できなかった場合はエラー処理
-                                ' kmkneedreadflg stays True on this path, so the Do loop sends the
-                                ' same read again at once instead of leaving. The CommState set
-                                ' here only takes effect once a later pass clears the flag.
+                                ' kmkneedreadflg stays True, so the read is tried again after the
+                                ' next online poll rather than at once in this loop.
                                 CommState = CState.DOONLINEREAD
+                                Exit Do
                             End If
                         Else
                             kmkneedreadflg = False
@@ -460,12 +461,12 @@ Partial Public Class MainDisp
 
                         End If
                         ' This waits for the screen to confirm the refresh. After a failed write,
-                        ' the listed items ask for their own item to be redisplayed; any other
-                        ' item ends the wait at once. Without a failure or a pending refresh flag,
-                        ' the loop only ends once kmkkoushinendflg is set elsewhere.
+                        ' the listed items ask once for their own item to be redisplayed; any other
+                        ' item ends the wait at once. With no refresh flag raised (the screen is
+                        ' closed or shows another unit) there is nothing to wait for.
                         Dim exitflag As Boolean = False
                         Do
-                            If seterror Then
+                            If seterror AndAlso Not kmkneedkoushinflg Then
                                 Select Case OCK.Sdt.shtKmk
                                     Case 1, 4, 5, 6, 7, 8, 18, 19, 20, 21, 26, 27, 28, 29, 30, 38
                                         kmkneedkoushin = CShort(OCK.Sdt.shtKmk)
@@ -492,6 +493,8 @@ Partial Public Class MainDisp
                                 exitflag = True
                                 allkmkkoushinflg = False
                                 kmkneedkoushindaisu = 0
+                            ElseIf Not (kmkneedkoushinflg OrElse kankeikmkkoushinflg OrElse allkmkkoushinflg) Then
+                                exitflag = True
                             End If
                         Loop While exitflag = False
                         ' Bit 1024 is cleared only after the write and the wait, so one request

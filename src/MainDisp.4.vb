@@ -45,6 +45,9 @@ Partial Public Class MainDisp
                 End If
             Else
                 timeflg1 = False
+                ' A due time still ahead means midnight is behind us, so a wrapped time no longer
+                ' belongs to the next day.
+                timeflg2 = False
             End If
         End If
         LoggingTimer.Start()
@@ -120,6 +123,7 @@ Partial Public Class MainDisp
                         End If
 
                     Catch ex As Exception
+                        OCK.strRecv = ""
                         ' For these error numbers, a failed ComHandleChk ends the whole poll. All
                         ' units are marked down and the main timer is restarted.
                         If Err.Number = 8018 OrElse Err.Number = 8021 OrElse Err.Number = 5 Then
@@ -149,7 +153,7 @@ Partial Public Class MainDisp
                         End If
                     End Try
                     ' The reply is classified again here because the exception path above can fall
-                    ' through without returning.
+                    ' through without returning; it then counts as no reply.
                     OCK.GetOK = Comchk.ComErrMk(OCK.strRecv)
 
                     If OCK.GetOK = Ecst._OK Then
@@ -175,7 +179,8 @@ Partial Public Class MainDisp
                         End If
 
                     Else
-                        If ErrorNo(addr) < 4 Then ErrorNo(addr) += 1
+                        ' A missing reply was already counted above.
+                        If ErrorNo(addr) < 4 AndAlso OCK.GetOK <> Ecst._NonRespon Then ErrorNo(addr) += 1
                         DataKB(addr, i) = True
                         ' A failed item is cleared, and the display code shows "0" or blank for
                         ' it.

@@ -189,6 +189,8 @@ Partial Public Class MainDisp
         End If
         Exit Sub
 Errproces:
+        ' The file opened above is closed here too, or a later FileOpen of it fails.
+        FileClose(fileno)
         '/////////////////////////////////////////////////////////////////////////////////////////////////////////////////
         '  LogErrflg1=FALSE/50:ファイルnot open   58:ファイルが既存 42:存在しないファイルのクローズ     75:ディレクトリがない
         '  LogErrflg2=FALSE/上記以外のエラー 
@@ -550,6 +552,7 @@ Errproces:
         ' The status label is not in the saved arrays, so its width is scaled separately from its
         ' own stored base.
         ToolStripStatusLabelLogStatus.Width = ToolStip_Wei(0) * x_scale
+        Me.ResumeLayout()
 
     End Sub
 

@@ -119,7 +119,7 @@ Public Class SubAlarmHistory
 
             LblTime(LblIdx) = New Label
             With LblTime(LblIdx)
-                .Name = "LblDate" & Format(LblIdx, "00")
+                .Name = "LblTime" & Format(LblIdx, "00")
                 .AutoSize = False
                 .BackColor = Color.White
                 .BorderStyle = BorderStyle.None

@@ -69,7 +69,7 @@ Public Class SubLoadSave
             End With
 
         Catch ex As Exception
-
+            MsgBox(My.Resources.msgbox015, MsgBoxStyle.OkCancel, My.Resources.msg000)
         End Try
 
     End Sub
@@ -88,7 +88,7 @@ Public Class SubLoadSave
         '***************************************************************************
 
         ' 書き込み用に Stream Writer を開く
-        Dim writer As New StreamWriter(Filename, _
+        Using writer As New StreamWriter(Filename, _
                                       False, _
                                       System.Text.Encoding.GetEncoding("Shift-JIS"))
 
@@ -122,7 +122,7 @@ Public Class SubLoadSave
         writer.WriteLine(str)
 
         ' StreamWriter を閉じる
-        writer.Dispose()
+        End Using
 
         ' Saved files are made read-only. Overwriting or loading clears this attribute again.
         System.IO.File.SetAttributes(Filename, FileAttributes.ReadOnly)  'Access
@@ -206,18 +206,18 @@ Public Class SubLoadSave
                 'ダイアログを表示する
                 If .ShowDialog() = DialogResult.OK Then
 
+                    ' If fileSizeCheck returns True, the method returns before the file is read
+                    ' and the channel flagged for sending.
+                    If Header.fileSizeCheck(FileLen(op.FileName)) Then
+
+                        F4hantei = MsgBox(My.Resources.msgbox017, _
+                               MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.Critical, _
+                               My.Resources.msg000)
+                        Exit Sub
+                    End If
+
                     'OKボタンがクリックされたとき、ファイルを読み込む
                     ReadFile(VarDeclare.saveloadchno, .FileName)
-                End If
-
-                ' If fileSizeCheck returns True, the method returns before the channel is flagged
-                ' for sending.
-                If Header.fileSizeCheck(FileLen(op.FileName)) Then
-
-                    F4hantei = MsgBox(My.Resources.msgbox017, _
-                           MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.Critical, _
-                           My.Resources.msg000)
-                    Exit Sub
                 End If
 
             End With
@@ -299,11 +299,10 @@ Public Class SubLoadSave
 
             C1 = C.Split(CType(",", Char))
 
-            ' A file with fewer than AdrNo_all - 1 values raises an exception here. The Catch then
-            ' returns False with CommState DOSHOW.
+            ' Values a shorter file lacks (or leaves empty) take their initial values.
             For i = 1 To AdrNo_all - 1
 
-                If C1(i - 1) IsNot Nothing Then
+                If C1.ElementAtOrDefault(i - 1) <> Nothing Then
 
                     VarDeclare.SETDATA(dsno1, (i - 1)) = C1(i - 1)  'コメントNo7,20111026
 

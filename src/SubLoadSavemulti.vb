@@ -39,6 +39,7 @@ Public Class SubLoadSavemulti
                 End If
 
             Catch ex As Exception
+                MsgBox(My.Resources.msgbox015, MsgBoxStyle.OkCancel, My.Resources.msg000)
                 Exit Sub
             End Try
         End With
@@ -46,7 +47,7 @@ Public Class SubLoadSavemulti
     End Sub
     Private Sub SaveFileDTMul(ByVal ch As Short, ByVal Filename As String)
         ' Written as Shift-JIS with CrLf line ends (also under Mono) to match ReadFileMul, which reads with the same encoding and splits at CrLf.
-        Dim objSW As StreamWriter = New StreamWriter(Filename, False, System.Text.Encoding.GetEncoding("Shift-JIS")) With {.NewLine = vbCrLf}
+        Using objSW As StreamWriter = New StreamWriter(Filename, False, System.Text.Encoding.GetEncoding("Shift-JIS")) With {.NewLine = vbCrLf}
         Dim I, J As Integer
         Dim s, t As String
         Dim sb As StringBuilder
@@ -70,7 +71,7 @@ Public Class SubLoadSavemulti
             objSW.WriteLine(t)
         Next
 
-        objSW.Dispose()
+        End Using
         ' The file is left read-only, so a later overwrite has to clear this attribute first.
         System.IO.File.SetAttributes(Filename, FileAttributes.ReadOnly)
     End Sub
@@ -103,13 +104,12 @@ Public Class SubLoadSavemulti
                 .DefaultExt = ".dat"
                 .FileName = ""
                 If .ShowDialog() = Windows.Forms.DialogResult.OK Then
+                    'ファイルチェック (読み込む前に)
+                    If Header.fileSizeCheck(FileLen(dialog.FileName)) <> 1 Then
+                        retsize = MsgBox(My.Resources.msgbox019, MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, My.Resources.msg000)
+                        Exit Sub
+                    End If
                     ReadFileMul(.FileName)
-                End If
-
-                'ファイルチェック
-                If Header.fileSizeCheck(FileLen(dialog.FileName)) <> 1 Then
-                    retsize = MsgBox(My.Resources.msgbox019, MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, My.Resources.msg000)
-                    Exit Sub
                 End If
 
             Catch ex As Exception
@@ -148,7 +148,7 @@ Public Class SubLoadSavemulti
             For current_i = 0 To ConnectNo - 1
                 For current_j = 1 To AdrNo_all - 1
                     '    数合わせ
-                    If dataarray(current_i * (AdrNo_all - 1) + current_j - 1) IsNot Nothing Then
+                    If dataarray.ElementAtOrDefault(current_i * (AdrNo_all - 1) + current_j - 1) <> Nothing Then
                         ' File address j is stored at SETDATA index j - 1.
                         SETDATA(current_i, current_j - 1) = dataarray(current_i * (AdrNo_all - 1) + current_j - 1)
                     Else

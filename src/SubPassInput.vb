@@ -45,7 +45,7 @@ Public Class SubPassInput
     '■ＯＫボタンクリック時の処理
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
-        If Pass <> txtPassword.Text Then
+        If Not PassMatch(Pass, txtPassword.Text) Then
             MsgBox(My.Resources.msgbox010, MsgBoxStyle.OkOnly, My.Resources.msgbox011)
             txtPassword.Focus()
             txtPassword.SelectAll()

@@ -1,5 +1,6 @@
 Public Class SubPassSet
     Dim NowPass As String
+    Dim MasterPass As String
     Dim NewPass1 As String
     Dim NewPass2 As String
 
@@ -18,13 +19,15 @@ Public Class SubPassSet
     Private Sub Sub_Password_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
         NowPass = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "NowPass", "")
+        ' The master password is a setting of its own; unset (empty) it opens nothing.
+        MasterPass = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "MasterPass", "")
 
     End Sub
 
     '■ＯＫボタンクリック時の処理
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
-        If txtNowPassword.Text = NowPass OrElse txtNowPassword.Text = "MASTER_PASSWORD_PLACEHOLDER" Then
+        If PassMatch(NowPass, txtNowPassword.Text) OrElse (MasterPass <> "" AndAlso PassMatch(MasterPass, txtNowPassword.Text)) Then
             If txtNewPassword1.Visible = False Then
                 txtNewPassword1.Visible = True
                 lblNewPassword1.Visible = True
@@ -37,7 +40,7 @@ Public Class SubPassSet
                     txtNewPassword1.Focus()
                     txtNewPassword2.SelectAll()
                 Else
-                    SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "NowPass", txtNewPassword1.Text)
+                    SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "NowPass", PassHash(txtNewPassword1.Text))
                     Me.Close()
 
 

@@ -76,7 +76,7 @@ Partial Class SubSetName
         '
         'button1
         '
-        Me.button1.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.button1.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.button1.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.button1.Location = New System.Drawing.Point(418, 381)
         Me.button1.Name = "button1"

@@ -8,9 +8,9 @@ Partial Public Class SubSetting
     ''' shown at the end of the model block are hidden again when that alarm's type is 0.
     ''' </summary>
     Sub kmkDisplaySet()
-        ' DemoFlg forces the reduced layout even when NewOrOld is true. The later blocks re-show
-        ' holding, Enzan and Cutoff fields on NewOrOld alone, so in demo on a new-model channel
-        ' those fields can appear again.
+        ' DemoFlg forces the reduced layout even when NewOrOld is true. The alarm blocks below
+        ' re-show the holding fields only for a new-model channel outside demo; Enzan and Cutoff
+        ' are re-shown by the sensor block, which needs values read.
         If DemoFlg Or Not NewOrOld(SettingChanNoSelect) Then
             grbAlarm4.Visible = False
             AT_cmbHoujiA1.Visible = False
@@ -194,7 +194,7 @@ Partial Public Class SubSetting
             AT_HYSA1Name.Visible = True
             AT_DelayA1.Visible = True
             AT_DelayA1Name.Visible = True
-            If NewOrOld(SettingChanNoSelect) Then
+            If NewOrOld(SettingChanNoSelect) AndAlso Not DemoFlg Then
                 AT_cmbHoujiA1.Visible = True
                 AT_cmbHoujiA1Name.Visible = True
             End If
@@ -220,7 +220,7 @@ Partial Public Class SubSetting
             AT_HYSA2Name.Visible = True
             AT_DelayA2.Visible = True
             AT_DelayA2Name.Visible = True
-            If NewOrOld(SettingChanNoSelect) Then
+            If NewOrOld(SettingChanNoSelect) AndAlso Not DemoFlg Then
                 AT_cmbHoujiA2.Visible = True
                 AT_cmbHoujiA2Name.Visible = True
             End If
@@ -247,7 +247,7 @@ Partial Public Class SubSetting
             AT_HYSA3Name.Visible = True
             AT_DelayA3.Visible = True
             AT_DelayA3Name.Visible = True
-            If NewOrOld(SettingChanNoSelect) Then
+            If NewOrOld(SettingChanNoSelect) AndAlso Not DemoFlg Then
                 AT_cmbHoujiA3.Visible = True
                 AT_cmbHoujiA3Name.Visible = True
             End If
@@ -279,7 +279,7 @@ Partial Public Class SubSetting
             AT_HYSA4Name.Visible = True
             AT_DelayA4.Visible = True
             AT_DelayA4Name.Visible = True
-            If NewOrOld(SettingChanNoSelect) Then
+            If NewOrOld(SettingChanNoSelect) AndAlso Not DemoFlg Then
                 AT_cmbHoujiA4.Visible = True
                 AT_cmbHoujiA4Name.Visible = True
             End If
@@ -294,7 +294,7 @@ Partial Public Class SubSetting
             AT_HYSA4Name.Visible = True
             AT_DelayA4.Visible = True
             AT_DelayA4Name.Visible = True
-            If NewOrOld(SettingChanNoSelect) Then
+            If NewOrOld(SettingChanNoSelect) AndAlso Not DemoFlg Then
                 AT_cmbHoujiA4.Visible = True
                 AT_cmbHoujiA4Name.Visible = True
             End If
@@ -444,54 +444,54 @@ Partial Public Class SubSetting
             For i = 0 To FIXArr.Count - 1
                 If Not IsNothing(FIXArr(i)) Then
                     ' Com_Skc is indexed by the same parameter number as DataRD. The sixth-item
-                    ' test below still reads DataRD, not Com_Skc.
+                    ' test below reads the same Com_Skc values that are shown.
                     FIXArr(i).Text = MakeText(SettingChanNoSelect, i, Com_Skc(i), False)
                 End If
             Next
             '表示コンボボックス
-            If DataRD(SettingChanNoSelect, 5) = 1 AndAlso DataRD(SettingChanNoSelect, 6) = 2 Then
+            If Com_Skc(5) = 1 AndAlso Com_Skc(6) = 2 Then
                 If Not IsNothing(FIXcmbArr(7)) Then
                     If FIXcmbArr(7).Items.Count = 5 Then
                         FIXcmbArr(7).Items.Add(My.Resources.SubDisp_Set_New_005_AT_cmbA1_Items05)
                     End If
                 End If
-            ElseIf DataRD(SettingChanNoSelect, 5) = 1 AndAlso DataRD(SettingChanNoSelect, 6) = 4 Then
+            ElseIf Com_Skc(5) = 1 AndAlso Com_Skc(6) = 4 Then
                 If Not IsNothing(FIXcmbArr(7)) Then
                     If FIXcmbArr(7).Items.Count = 5 Then
                         FIXcmbArr(7).Items.Add(My.Resources.SubDisp_Set_New_005_AT_cmbA1_Items05)
                     End If
                 End If
-            ElseIf DataRD(SettingChanNoSelect, 5) = 2 AndAlso DataRD(SettingChanNoSelect, 6) = 1 Then
+            ElseIf Com_Skc(5) = 2 AndAlso Com_Skc(6) = 1 Then
                 If Not IsNothing(FIXcmbArr(7)) Then
                     If FIXcmbArr(7).Items.Count = 5 Then
                         FIXcmbArr(7).Items.Add(My.Resources.SubDisp_Set_New_005_AT_cmbA1_Items05)
                     End If
                 End If
-            ElseIf DataRD(SettingChanNoSelect, 5) = 2 AndAlso DataRD(SettingChanNoSelect, 6) = 3 Then
+            ElseIf Com_Skc(5) = 2 AndAlso Com_Skc(6) = 3 Then
                 If Not IsNothing(FIXcmbArr(7)) Then
                     If FIXcmbArr(7).Items.Count = 5 Then
                         FIXcmbArr(7).Items.Add(My.Resources.SubDisp_Set_New_005_AT_cmbA1_Items05)
                     End If
                 End If
-            ElseIf DataRD(SettingChanNoSelect, 5) = 3 AndAlso DataRD(SettingChanNoSelect, 6) = 2 Then
+            ElseIf Com_Skc(5) = 3 AndAlso Com_Skc(6) = 2 Then
                 If Not IsNothing(FIXcmbArr(7)) Then
                     If FIXcmbArr(7).Items.Count = 5 Then
                         FIXcmbArr(7).Items.Add(My.Resources.SubDisp_Set_New_005_AT_cmbA1_Items05)
                     End If
                 End If
-            ElseIf DataRD(SettingChanNoSelect, 5) = 3 AndAlso DataRD(SettingChanNoSelect, 6) = 4 Then
+            ElseIf Com_Skc(5) = 3 AndAlso Com_Skc(6) = 4 Then
                 If Not IsNothing(FIXcmbArr(7)) Then
                     If FIXcmbArr(7).Items.Count = 5 Then
                         FIXcmbArr(7).Items.Add(My.Resources.SubDisp_Set_New_005_AT_cmbA1_Items05)
                     End If
                 End If
-            ElseIf DataRD(SettingChanNoSelect, 5) = 4 AndAlso DataRD(SettingChanNoSelect, 6) = 1 Then
+            ElseIf Com_Skc(5) = 4 AndAlso Com_Skc(6) = 1 Then
                 If Not IsNothing(FIXcmbArr(7)) Then
                     If FIXcmbArr(7).Items.Count = 5 Then
                         FIXcmbArr(7).Items.Add(My.Resources.SubDisp_Set_New_005_AT_cmbA1_Items05)
                     End If
                 End If
-            ElseIf DataRD(SettingChanNoSelect, 5) = 4 AndAlso DataRD(SettingChanNoSelect, 6) = 3 Then
+            ElseIf Com_Skc(5) = 4 AndAlso Com_Skc(6) = 3 Then
                 If Not IsNothing(FIXcmbArr(7)) Then
                     If FIXcmbArr(7).Items.Count = 5 Then
                         FIXcmbArr(7).Items.Add(My.Resources.SubDisp_Set_New_005_AT_cmbA1_Items05)

@@ -270,15 +270,16 @@ Partial Public Class SubSetting
     End Sub
 
     ''' <summary>
-    ''' Closing only hides the window. Cancelling keeps the same instance so it can be shown again,
-    ''' and the flag records that it is no longer open.
+    ''' Closing by the user or by code only hides the window. Cancelling keeps the same instance so
+    ''' it can be shown again, and the flag records that it is no longer open. A close for any other
+    ''' reason (program or Windows shutting down) is let through.
     ''' </summary>
     Private Sub SubSetting_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         Me.Hide()
         SubsettingFormOpenFlg = False
 
-        e.Cancel = True
+        e.Cancel = (e.CloseReason = CloseReason.UserClosing)
 
     End Sub
 

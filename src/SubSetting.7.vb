@@ -131,6 +131,7 @@ Partial Public Class SubSetting
                 Next
             End If
         Next
+        Me.ResumeLayout()
     End Sub
 
     ''' <summary>

@@ -32,7 +32,7 @@ Partial Class SubTani
         '
         'button1
         '
-        Me.button1.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.button1.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.button1.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.button1.Location = New System.Drawing.Point(209, 104)
         Me.button1.Name = "button1"

@@ -134,14 +134,11 @@ Public Class uctchannel
     End Property
     Public Property lbla4_Visible() As String
         Get
-            grbchan.lbla1val = lbla1val.Text
-
-            Return grbchan.lbla1val
+            Return lbla4.Visible
         End Get
         Set(ByVal value As String)
-            grbchan.lbla1val = value
-
-            lblA1_txt(value)
+            lbla4.Visible = value
+            lbla4val.Visible = value
         End Set
     End Property
 

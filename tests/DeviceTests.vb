@@ -116,6 +116,27 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
+    Public Sub ChangedItemRead_FromAUnitThatStoppedAnswering_LetsThePollingGoOn()
+        Dim shown As Boolean
+        UiThread.Run(
+            Sub()
+                ConnectNo = 3 : DemoFlg = False : NewOrOld(2) = True        ' nothing answers at address 2
+                For u = 0 To 2 : DataRD(u, 1) = 0 : DataRD(u, 4) = 0 : Next
+                UctCh.Clear() : ReDim OCK.UDS(2), OCK.SHI(2)
+                ParaChk()
+                ' Unit 2 named item 22 as changed at its keys (STATUS1 bit 15), then stopped answering.
+                DataRD(2, 45) = Val("&H" & Com_Kmknew(22)) : kmkneedreaddaisu = 2 : kmkneedreadflg = True
+                Dim f = UiThread.NewMainWindow()
+                Assert.True(UiThread.PumpUntil(Function() CommState = CState.DOREAD))
+                line.SetWord(0, 42, 1234)
+                shown = UiThread.PumpUntil(Function() UctCh(0).lblPV_Text = "1234", 20000)
+                kmkneedreadflg = False
+                UiThread.CloseMainWindow(f)
+            End Sub)
+        Assert.True(shown)
+    End Sub
+
+    <Fact>
     Public Sub ReadMainKmk_StatusShow_ShowPvAndRangeOnPanels()
         ReDim OCK.UDS(1), OCK.SHI(1)
         DataRD(0, 1) = 0 : DataRD(0, 4) = 0 : DataRD(1, 1) = 0 : DataRD(1, 4) = 0

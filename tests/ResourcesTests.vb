@@ -6,6 +6,9 @@ Public Class ResourcesTests
     Private Shared Sub DemoChannel()
         path = Application.StartupPath
         ConnectNo = 1 : SettingChanNoSelect = 0 : DemoFlg = True : NewOrOld(0) = True
+        channelname(0) = "CH0"      ' as the main window's load names it
+        ' The settings screen's lists are module state, filled by its first Load.
+        SubsettingFormLoaded = False : FIXArr.Clear() : FIXcmbArr.Clear() : ListStrName.Clear() : FIXArrName.Clear()
         ReDim OCK.UDS(0), OCK.SHI(0)
         KatameChk()
         ParaChk()

@@ -92,21 +92,33 @@ Public Class ScreenFilesTests
     End Sub
 
     <Fact>
-    Public Sub PerChannel_Load_refuses_an_all_channel_file_with_its_message()
-        Dim shown As New List(Of String)
-        Remove("two.dat")
+    Public Sub Load_refuses_a_file_of_the_other_kind_with_its_message_and_takes_none_of_its_values()
+        Dim shown As New List(Of String), untouched As New List(Of Boolean)
+        Remove("two.dat") : Remove("one.dat")
         IO.File.WriteAllText(IO.Path.Combine(BinDir, "Setdata", "two.dat"), String.Join(vbCrLf, Enumerable.Repeat("1000", 98)) & vbCrLf)
+        IO.File.WriteAllText(IO.Path.Combine(BinDir, "Setdata", "one.dat"), String.Join(vbCrLf, Enumerable.Repeat("7", 49)) & vbCrLf)
         UiThread.Run(
             Sub()
                 ConnectNo = 2 : DemoFlg = False : SettingChanNoSelect = 0 : MonStat = 0 : channelname(0) = "A" : channelname(1) = "B"
+                SETDATA(0, 0) = Nothing
                 Dim s = MyProject.Forms.SubLoadSave
                 s.Show()
                 Using Answer("two.dat", shown)
                     s.btnLoad.PerformClick()
                 End Using
                 s.Close()
+                untouched.Add(SETDATA(0, 0) Is Nothing)
+                Dim m = MyProject.Forms.SubLoadSavemulti
+                m.Show()
+                Using Answer("one.dat", shown)
+                    m.LoadBtnMul.PerformClick()
+                End Using
+                m.Close()
+                untouched.Add(SETDATA(0, 0) Is Nothing)
             End Sub)
-        Assert.Equal({DRAROTEC.My.Resources.Resources.msgbox016, DRAROTEC.My.Resources.Resources.msgbox017}, shown)
+        Assert.Equal({DRAROTEC.My.Resources.Resources.msgbox016, DRAROTEC.My.Resources.Resources.msgbox017,
+                      DRAROTEC.My.Resources.Resources.msgbox018, DRAROTEC.My.Resources.Resources.msgbox019}, shown)
+        Assert.Equal({True, True}, untouched)
         Assert.Equal(0, MonStat And &H420)
     End Sub
 
@@ -125,9 +137,18 @@ Public Class ScreenFilesTests
                     UiThread.PumpUntil(Function() line.GetWord(1, 22) = 260 AndAlso (MonStat And &H400) = 0)
                 End Using
                 Assert.Equal({250S, 260S, -150S}, {line.GetWord(0, 22), line.GetWord(1, 22), line.GetWord(1, 2)})
+                ' A shorter file (the second channel ends after its settings, items 1 to 39) loads too.
+                Dim items = Function(count As Integer, changed As Integer, value As String) Enumerable.Range(1, count).Select(Function(i) If(i = changed, value, CStr(Com_Skc(i))))
+                Remove("short.dat")
+                IO.File.WriteAllText(IO.Path.Combine(BinDir, "Setdata", "short.dat"), String.Join(vbCrLf, items(49, 22, "240").Concat(items(39, 22, "230"))) & vbCrLf)
+                Using Answer("short.dat", shown)
+                    s.LoadBtnMul.PerformClick()
+                    UiThread.PumpUntil(Function() line.GetWord(1, 22) = 230 AndAlso (MonStat And &H400) = 0)
+                End Using
+                Assert.Equal({240S, 230S}, {line.GetWord(0, 22), line.GetWord(1, 22)})
                 s.Close()
             End Sub)
-        Assert.Equal({DRAROTEC.My.Resources.Resources.msgbox018}, shown)
+        Assert.Equal({DRAROTEC.My.Resources.Resources.msgbox018, DRAROTEC.My.Resources.Resources.msgbox018}, shown)
     End Sub
 
 End Class

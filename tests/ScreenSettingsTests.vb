@@ -126,7 +126,7 @@ Public Class ScreenSettingsTests
 
     <Fact>
     Public Sub A_combo_change_queues_a_write_for_the_selected_unit_and_then_shows_the_alarms_rows()
-        Dim queued As Boolean, hiddenBefore As Boolean, shown As Boolean, texts As New List(Of String)
+        Dim queued As Boolean, hiddenBefore As Boolean, shown As Boolean, writtenAfterClose As Boolean, texts As New List(Of String)
         Using line As New UnitLine(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DadrJIR.dat"), 0, True, True)
             WithSettingsOnTheLine(line, 2, 1,
                 Sub(s)
@@ -135,6 +135,10 @@ Public Class ScreenSettingsTests
                         s.AT_cmbA1.SelectedIndex = 2
                         queued = OCK.Sdt.shtKmk = 5 AndAlso OCK.Sdt.strData = "0002" AndAlso kmkneedsetdaisu = 1 AndAlso (MonStat And &H400) <> 0
                         shown = UiThread.PumpUntil(Function() line.GetWord(1, 5) = 2 AndAlso (MonStat And &H400) = 0 AndAlso s.AT_SETA1.Visible, 10000)
+                        ' A change made just before the screen is closed is written all the same.
+                        s.AT_cmbA2.SelectedIndex = 1
+                        s.Close()
+                        writtenAfterClose = UiThread.PumpUntil(Function() line.GetWord(1, 6) = 1 AndAlso (MonStat And &H400) = 0, 10000)
                     End Using
                 End Sub)
         End Using
@@ -142,6 +146,27 @@ Public Class ScreenSettingsTests
         Assert.True(hiddenBefore)
         Assert.True(queued)
         Assert.True(shown)
+        Assert.True(writtenAfterClose)
+    End Sub
+
+    <Fact>
+    Public Sub An_unread_unit_that_stopped_answering_shows_the_table_values_and_the_alarm_3_types_they_allow()
+        Dim a3Types As Integer
+        Using silent As New UnitLine(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DadrJIR.dat"), 0)
+            UiThread.Run(
+                Sub()
+                    Channels(1, False)
+                    UiThread.ConnectTo(silent)
+                    DataRD(0, 5) = 1 : DataRD(0, 6) = 2         ' alarm 1 and 2 types read after a change at its keys
+                    tuushinOKDsNo(0) = False
+                    Dim f = UiThread.NewMainWindow()
+                    UiThread.StopPolling(f)                     ' the screen alone is looked at
+                    f.SettingOperationSToolStripMenuItem.PerformClick()
+                    a3Types = MyProject.Forms.SubSetting.AT_cmbA3.Items.Count
+                    UiThread.CloseMainWindow(f)
+                End Sub)
+        End Using
+        Assert.Equal(5, a3Types)    ' as for the shown table types of alarms 1 and 2 (none)
     End Sub
 
     <Fact>
@@ -245,7 +270,7 @@ Public Class ScreenSettingsTests
 
     <Fact>
     Public Sub Resizing_the_main_window_and_the_settings_screen_rescales_their_controls()
-        Dim mainScaled, settingScaled As Boolean
+        Dim mainScaled, settingScaled, stripDocked As Boolean
         UiThread.Run(
             Sub()
                 Channels(1, True)
@@ -253,6 +278,7 @@ Public Class ScreenSettingsTests
                 Dim w0 = f.TabControl1.Width
                 f.Size = New Drawing.Size(f.Width * 2, f.Height * 2)
                 mainScaled = f.TabControl1.Width > w0 * 1.5
+                stripDocked = f.StatusStrip1.Bottom = f.ClientSize.Height
                 f.SettingOperationSToolStripMenuItem.PerformClick()
                 Dim s = MyProject.Forms.SubSetting
                 Dim b = s.Controls.Find("btnInputDisplay", True)(0)
@@ -262,6 +288,7 @@ Public Class ScreenSettingsTests
                 UiThread.CloseMainWindow(f)
             End Sub)
         Assert.True(mainScaled)
+        Assert.True(stripDocked)
         Assert.True(settingScaled)
     End Sub
 

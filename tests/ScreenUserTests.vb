@@ -166,6 +166,27 @@ Public Class ScreenUserTests
     End Sub
 
     <Fact>
+    Public Sub Logging_due_just_after_midnight_is_written_even_when_its_second_is_missed()
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
+        Dim logged As Boolean
+        WithMainWindow(1,
+            Sub(f)
+                ' Midnight has just passed and the next row, scheduled before it, is due in 2 s.
+                nowtime = DateTime.Now.Hour * 3600 + DateTime.Now.Minute * 60 + DateTime.Now.Second
+                addtim = nowtime + 2 : timeflg1 = False : timeflg2 = True
+                Loging_savefile = file : LogStartflg = False : ContinueDTFlag = False : loggingFlag = True
+                f.LoggingTimer.Start()
+                UiThread.PumpUntil(Function() False, 1000)
+                loggingFlag = False                                 ' no tick is served in the due second
+                UiThread.PumpUntil(Function() False, 2500)
+                loggingFlag = True
+                logged = UiThread.PumpUntil(Function() IO.File.Exists(file), 2000)
+                loggingFlag = False
+            End Sub)
+        Assert.True(logged)
+    End Sub
+
+    <Fact>
     Public Sub Alarm_history_lists_the_recorded_entries_Clear_empties_list_and_store_Return_closes()
         Dim listed As String() = Nothing, cleared As String() = Nothing, closed As Boolean
         SaveSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmDate5", "2024/01/02")
@@ -222,7 +243,8 @@ Public Class ScreenUserTests
                 settingsOpened = Application.OpenForms.OfType(Of SubSetting).Count() > settingsBefore
             End Sub)
 
-        Assert.Equal("pw", stored)
+        Assert.NotEmpty(stored)
+        Assert.NotEqual("pw", stored)       ' kept as a salted hash, not as typed
         Assert.True(gated)
         Assert.Equal("", GetSetting(App, Sect, "NowPass", "x"))
         Assert.True(settingsOpened)

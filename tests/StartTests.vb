@@ -19,8 +19,11 @@ Public Class StartTests
                 MyProject.Forms.SubLoggingSet.Close()
                 ContinueDTFlag = False
                 ConnectNo = 0 : DemoFlg = False : AllDataLoadedFlg = False
-                ' The start looks for its folders in the current folder and makes them beside the program.
-                ChDir(Application.StartupPath)
+                ' Started from another folder, with its folders already beside the program.
+                For Each d In {"Logging", "Setdata", "History"}
+                    IO.Directory.CreateDirectory(IO.Path.Combine(Application.StartupPath, d))
+                Next
+                ChDir(IO.Path.GetTempPath())
 
                 Using UiThread.AutoAnswer(
                     Sub()

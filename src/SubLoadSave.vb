@@ -92,34 +92,34 @@ Public Class SubLoadSave
                                       False, _
                                       System.Text.Encoding.GetEncoding("Shift-JIS"))
 
-        Dim result As New StringBuilder(VarDeclare.AdrNo_all - 1)
+            Dim result As New StringBuilder(VarDeclare.AdrNo_all - 1)
 
-        Dim str As String
-        Dim Ver As String = My.Application.Info.Version.ToString
-        Ver = Replace(Ver, ".", "")
-        VarDeclare.DataRD(ch, 48) = CStr(CShort(Ver))
+            Dim str As String
+            Dim Ver As String = My.Application.Info.Version.ToString
+            Ver = Replace(Ver, ".", "")
+            VarDeclare.DataRD(ch, 48) = CStr(CShort(Ver))
 
-        ' Slot 0 is never written. Values are separated by CrLf, and the last one is followed only
-        ' by WriteLine's newline.
-        For i As Integer = 1 To VarDeclare.AdrNo_all - 1
+            ' Slot 0 is never written. Values are separated by CrLf, and the last one is followed only
+            ' by WriteLine's newline.
+            For i As Integer = 1 To VarDeclare.AdrNo_all - 1
 
-            If VarDeclare.DataRD(ch, i) = Nothing Then
-                ' Nothing is written as 0, and the change also stays in DataRD.
-                VarDeclare.DataRD(ch, i) = 0  'エラー解除用にNothingになった場合
+                If VarDeclare.DataRD(ch, i) = Nothing Then
+                    ' Nothing is written as 0, and the change also stays in DataRD.
+                    VarDeclare.DataRD(ch, i) = 0  'エラー解除用にNothingになった場合
 
-            End If
+                End If
 
-            result.Append(CStr(VarDeclare.DataRD(ch, i)))
+                result.Append(CStr(VarDeclare.DataRD(ch, i)))
 
-            If i <> VarDeclare.AdrNo_all - 1 Then
-                result.Append(CStr(vbCrLf))
-            End If
+                If i <> VarDeclare.AdrNo_all - 1 Then
+                    result.Append(CStr(vbCrLf))
+                End If
 
-        Next
+            Next
 
-        str = result.ToString()
+            str = result.ToString()
 
-        writer.WriteLine(str)
+            writer.WriteLine(str)
 
         ' StreamWriter を閉じる
         End Using

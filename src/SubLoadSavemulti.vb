@@ -48,28 +48,28 @@ Public Class SubLoadSavemulti
     Private Sub SaveFileDTMul(ByVal ch As Short, ByVal Filename As String)
         ' Written as Shift-JIS with CrLf line ends (also under Mono) to match ReadFileMul, which reads with the same encoding and splits at CrLf.
         Using objSW As StreamWriter = New StreamWriter(Filename, False, System.Text.Encoding.GetEncoding("Shift-JIS")) With {.NewLine = vbCrLf}
-        Dim I, J As Integer
-        Dim s, t As String
-        Dim sb As StringBuilder
+            Dim I, J As Integer
+            Dim s, t As String
+            Dim sb As StringBuilder
 
-        s = My.Application.Info.Version.ToString
-        s = Replace(s, ".", vbNullString)   'versionは"2.0.0.1"なのでドットを抜く
-        For I = 0 To ConnectNo - 1
-            DataRD(I, 48) = CStr(CShort(s))
-            sb = New StringBuilder(AdrNo_all - 1)
-            For J = 1 To AdrNo_all - 1
+            s = My.Application.Info.Version.ToString
+            s = Replace(s, ".", vbNullString)   'versionは"2.0.0.1"なのでドットを抜く
+            For I = 0 To ConnectNo - 1
+                DataRD(I, 48) = CStr(CShort(s))
+                sb = New StringBuilder(AdrNo_all - 1)
+                For J = 1 To AdrNo_all - 1
 
-                ' Empty values are written as 0 so every channel always has AdrNo_all - 1 lines.
-                If DataRD(I, J) = vbNullString Then DataRD(I, J) = 0
-                sb.Append(DataRD(I, J))
-                '最後は改行を行わない
-                If J <> AdrNo_all - 1 Then
-                    sb.Append(vbNewLine)
-                End If
+                    ' Empty values are written as 0 so every channel always has AdrNo_all - 1 lines.
+                    If DataRD(I, J) = vbNullString Then DataRD(I, J) = 0
+                    sb.Append(DataRD(I, J))
+                    '最後は改行を行わない
+                    If J <> AdrNo_all - 1 Then
+                        sb.Append(vbNewLine)
+                    End If
+                Next
+                t = sb.ToString
+                objSW.WriteLine(t)
             Next
-            t = sb.ToString
-            objSW.WriteLine(t)
-        Next
 
         End Using
         ' The file is left read-only, so a later overwrite has to clear this attribute first.

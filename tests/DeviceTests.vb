@@ -127,11 +127,14 @@ Public Class DeviceTests
                 ' Unit 2 named item 22 as changed at its keys (STATUS1 bit 15), then stopped answering.
                 DataRD(2, 45) = Val("&H" & Com_Kmknew(22)) : kmkneedreaddaisu = 2 : kmkneedreadflg = True
                 Dim f = UiThread.NewMainWindow()
-                Assert.True(UiThread.PumpUntil(Function() CommState = CState.DOREAD))
-                line.SetWord(0, 42, 1234)
-                shown = UiThread.PumpUntil(Function() UctCh(0).lblPV_Text = "1234", 20000)
-                kmkneedreadflg = False
-                UiThread.CloseMainWindow(f)
+                Try
+                    Assert.True(UiThread.PumpUntil(Function() CommState = CState.DOREAD))
+                    line.SetWord(0, 42, 1234)
+                    shown = UiThread.PumpUntil(Function() UctCh(0).lblPV_Text = "1234", 20000)
+                Finally
+                    kmkneedreadflg = False
+                    UiThread.CloseMainWindow(f)
+                End Try
             End Sub)
         Assert.True(shown)
     End Sub

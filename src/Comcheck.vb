@@ -20,7 +20,7 @@ Public Class Comcheck
         PortPr.Protocol = 0
         PortPr.SendAdr = CStr(0)
         ' Only COM1 to COM8 are accepted. A missing or other value falls back to COM1.
-        Select Case GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Port", "COM1")
+        Select Case GetSetting("TALVILIO LORBEVIO", REGNAME2, "Port", "COM1")
             Case "COM1"
                 PortPr.Port = "COM1"
             Case "COM2"
@@ -41,7 +41,7 @@ Public Class Comcheck
                 PortPr.Port = "COM1"
         End Select
         ' Only 2400, 4800, 9600 and 19200 are accepted. Anything else falls back to 9600.
-        Select Case GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Speed", "9600")
+        Select Case GetSetting("TALVILIO LORBEVIO", REGNAME2, "Speed", "9600")
             Case "2400"
                 PortPr.Speed = "2400"
             Case "4800"
@@ -53,7 +53,7 @@ Public Class Comcheck
             Case Else
                 PortPr.Speed = "9600"
         End Select
-        ValueReadFlg = (GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "ValueRead", "No") = "Yes")
+        ValueReadFlg = (GetSetting("TALVILIO LORBEVIO", REGNAME2, "ValueRead", "No") = "Yes")
 
     End Sub
 
@@ -61,12 +61,12 @@ Public Class Comcheck
 
         ' Uses the same section and keys that getcomproperty reads, so saved values
         ' round-trip.
-        SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Port", PortPr.Port)
-        SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Speed", PortPr.Speed)
+        SaveSetting("TALVILIO LORBEVIO", REGNAME2, "Port", PortPr.Port)
+        SaveSetting("TALVILIO LORBEVIO", REGNAME2, "Speed", PortPr.Speed)
         If ValueReadFlg = True Then
-            SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "ValueRead", "Yes")
+            SaveSetting("TALVILIO LORBEVIO", REGNAME2, "ValueRead", "Yes")
         Else
-            SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "ValueRead", "No")
+            SaveSetting("TALVILIO LORBEVIO", REGNAME2, "ValueRead", "No")
         End If
     End Sub
 
@@ -135,17 +135,17 @@ Public Class Comcheck
         mStr = PortPr.Port
 
         nStr = System.IO.Ports.SerialPort.GetPortNames()
-        ' Bit &H2000 is set whenever any port exists, even if the configured port is not among
+        ' Bit B13 is set whenever any port exists, even if the configured port is not among
         ' them. It is cleared only when the system reports no ports.
         If nStr.Length > 0 Then
-            ComStat = ComStat Or &H2000                                      ' 通信中のセット
+            ComStat = ComStat Or B13                                      ' 通信中のセット
             For Each nmstr As String In nStr
                 If nmstr = mStr Then
                     Return True
                 End If
             Next nmstr
         Else
-            ComStat = ComStat And Not &H2000                                    ' 通信中のクリア
+            ComStat = ComStat And Not B13                                    ' 通信中のクリア
         End If
         Return False
 
@@ -164,19 +164,19 @@ Public Class Comcheck
         JIRPort.PortClose()
         If (JIRPort.PortOpen = True) Then
             Try
-                ComStat = ComStat Or 1
+                ComStat = ComStat Or B0
                 ' SendData
                 OCK.Sdt.strRecv = SendDT(OCK.Sdt.strAdr, OCK.Sdt.strSub, OCK.Sdt.strCommand.Read, "0000", "", CShort(OCK.Sdt.Retry), OCK.Sdt.strDatanum, OCK.Sdt.strBytenum)
             Catch Exp As Exception
                 CommErrorShow()
             End Try
             JIRPort.PortClose()
-            ComStat = ComStat And Not 1
+            ComStat = ComStat And Not B0
             OCK.Sdt.GetOK = ComErrMk(OCK.Sdt.strRecv)
             ' True only when the device answered with an ACK.
             If OCK.Sdt.GetOK = Ecst._OK Then Return True
         Else
-            ComStat = ComStat And Not 1             ' 通信中のクリア
+            ComStat = ComStat And Not B0             ' 通信中のクリア
         End If
         Return nReturn
 
@@ -196,7 +196,7 @@ Public Class Comcheck
         JIRPort.PortClose()
         If (JIRPort.PortOpen = True) Then
             Try
-                ComStat = ComStat Or 1
+                ComStat = ComStat Or B0
                 ' SendData
                 OCK.Sdt.strRecv = SendDT(OCK.Sdt.strAdr, OCK.Sdt.strSub, OCK.Sdt.strCommand.Read, "0000", "", CShort(OCK.Sdt.Retry), OCK.Sdt.strDatanum, OCK.Sdt.strBytenum)
             Catch Exp As Exception
@@ -205,7 +205,7 @@ Public Class Comcheck
             OCK.Sdt.GetOK = ComErrMk(OCK.Sdt.strRecv)
             If OCK.Sdt.GetOK = Ecst._OK Then Return True
         Else
-            ComStat = ComStat And Not 1             ' 通信中のクリア
+            ComStat = ComStat And Not B0             ' 通信中のクリア
         End If
         Return nReturn
 
@@ -218,14 +218,14 @@ Public Class Comcheck
         SendDT = ""
 
         '通信中でない時
-        If (ComStat And 1) = 0 Then
+        If (ComStat And B0) = 0 Then
 
             '通信ポートが開かない時は、リターンする
             JIRPort.PortClose()
             If (JIRPort.PortOpen = True) Then
-                ComStat = ComStat Or 1
+                ComStat = ComStat Or B0
             Else
-                ComStat = ComStat And Not 1
+                ComStat = ComStat And Not B0
                 SendDT = ""
                 Exit Function
             End If
@@ -258,12 +258,12 @@ Public Class Comcheck
             Call Beep()
             ' The message shows only while bit 1 is still set, and the bit is cleared first.
             ' Repeated failures therefore give one message until the port is reopened.
-            If (ComStat And 1) <> 0 Then
-                ComStat = ComStat And Not 1
+            If (ComStat And B0) <> 0 Then
+                ComStat = ComStat And Not B0
                 MsgBox(My.Resources.msgbox001 & vbCrLf & My.Resources.msgbox002, MsgBoxStyle.Critical, My.Resources.msg000)
             End If
             nReturn = True
-            ComStat = ComStat And Not &H2000        '通信中でない
+            ComStat = ComStat And Not B13        '通信中でない
         End If
         Return nReturn
 
@@ -354,7 +354,7 @@ Public Class Comcheck
 
         If (OCK.GetOK = Ecst._OK) Then
             writting_comerror = False
-            ComStat = ComStat And Not &H40
+            ComStat = ComStat And Not B6
 
             If (RDChk = True) Then
                 Try
@@ -373,7 +373,7 @@ Public Class Comcheck
                     ' must set it before calling.
                     DataRD(ds, CInt(OCK.Sdt.shtKmk)) = Val("&H" + JIRPort.GetNData((Nothing), 1))
                 Else
-                    ComStat = ComStat Or &H40
+                    ComStat = ComStat Or B6
                 End If
             End If
             OneKmkSet = True
@@ -545,19 +545,19 @@ Public Class Comcheck
                 ' can change during a long read.
                 Application.DoEvents()
 
-                ' With MonStat bit &H40 set, RunStat bit &H80 aborts and is left set.
-                ' Otherwise RunStat bit &H100 aborts and is cleared here.
-                If (MonStat And &H40) <> 0 Then
-                    If (RunStat And &H80) <> 0 Then GoTo AllData_RD_END ' 実行中で中断
+                ' With MonStat bit B6 set, RunStat bit B7 aborts and is left set.
+                ' Otherwise RunStat bit B8 aborts and is cleared here.
+                If (MonStat And B6) <> 0 Then
+                    If (RunStat And B7) <> 0 Then GoTo AllData_RD_END ' 実行中で中断
                 Else
-                    If (RunStat And &H100) <> 0 Then
-                        RunStat = RunStat And Not &H100
+                    If (RunStat And B8) <> 0 Then
+                        RunStat = RunStat And Not B8
                         GoTo AllData_RD_END ' 実行中で中断
                     End If
                 End If
 
                 ' エラーでの中断
-                If (ComStat And 1) = 0 Then
+                If (ComStat And B0) = 0 Then
                     GoTo AllData_RD_END ' 通信中でない
                 End If
 
@@ -603,7 +603,7 @@ NextKmkChk:
 
                 Catch Exp As Exception
                     CommErrorShow()
-                    ComStat = ComStat Or &H100
+                    ComStat = ComStat Or B8
                     reading_comerror = True
                     Exit Sub
                 End Try
@@ -614,9 +614,9 @@ NextKmkChk:
                 ' block still runs on Exit Sub.
                 If (OCK.GetOK = Ecst._NonRespon) Then
                     reading_comerror = True
-                    ComStat = ComStat Or &H100
-                    MonStat = MonStat And Not &H10
-                    RunStat = RunStat And Not &H100
+                    ComStat = ComStat Or B8
+                    MonStat = MonStat And Not B4
+                    RunStat = RunStat And Not B8
 
                     Exit Sub        ' データなし
 
@@ -674,12 +674,12 @@ NextAllRDKix:
 AllData_RD_END:
 
         Catch Exp As Exception
-            ComStat = ComStat Or &H100
+            ComStat = ComStat Or B8
         Finally
 
-            ' Runs on every exit path, including Exit Sub and the GoTo jumps, so bit &H100 of
+            ' Runs on every exit path, including Exit Sub and the GoTo jumps, so bit B8 of
             ' RunStat and Count are always reset after a read.
-            RunStat = RunStat And Not &H100
+            RunStat = RunStat And Not B8
             Count = 0
         End Try
 

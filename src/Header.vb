@@ -65,13 +65,13 @@ Module Header
 
         strMyPath = path + "\Setdata"
         'Logファイル保存時間取得
-        Loging_Time = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Logtime", 1)
+        Loging_Time = GetSetting("TALVILIO LORBEVIO", REGNAME2, "Logtime", 1)
 
         'Log保存用ファイル名取得
-        Loging_savefile = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Loging_savefile", "")
+        Loging_savefile = GetSetting("TALVILIO LORBEVIO", REGNAME2, "Loging_savefile", "")
 
         'ログ保存フラグの取得
-        loggingFlag = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "loggingFlag", False)
+        loggingFlag = GetSetting("TALVILIO LORBEVIO", REGNAME2, "loggingFlag", False)
         ' An empty saved name equals Nothing here, so a new name is built from the current time.
         ' The parts are not zero-padded, so hour 9 gives "9", not "09".
         If Loging_savefile = Nothing Then
@@ -84,7 +84,7 @@ Module Header
                         + CStr(DateTime.Now.Minute) + "_" _
                         + CStr(DateTime.Now.Second) + ".csv"
         End If
-        ContinueDTFlag = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "LogContinue", False)
+        ContinueDTFlag = GetSetting("TALVILIO LORBEVIO", REGNAME2, "LogContinue", False)
 
         ' Whatever ContinueDTFlag holds, logging on keeps the saved name as Old_FileName and
         ' logging off clears the file name.
@@ -104,8 +104,8 @@ Module Header
         ' The definition file is opened by a relative name, so the current folder must be the
         ' program folder first.
         ChDir(My.Application.Info.DirectoryPath)
-        If File.Exists("DadrJIR.dat") Then
-            Dim paraReader As New FileIO.TextFieldParser("DadrJIR.dat")
+        If File.Exists(DataFile1) Then
+            Dim paraReader As New FileIO.TextFieldParser(DataFile1)
             paraReader.SetDelimiters(",")
             While paraReader.EndOfData = False
                 ' Each row needs at least eight fields or indexing raises an error. Row order sets
@@ -227,8 +227,8 @@ Module Header
         Comchk.Protocol_Update1()
         'ポートオープン 
         If Comchk.ComHandleChk = True Then
-            ' Bit &H4000 of ComStat records that the port opened.
-            ComStat = (ComStat Or &H4000)
+            ' Bit B14 of ComStat records that the port opened.
+            ComStat = (ComStat Or B14)
             ' Addresses are probed from 0 upward and the scan stops at the first unit that does
             ' not answer, so units must sit on consecutive addresses from 0. Example: units at 0,
             ' 1 and 3 give ConnectOKNo = 2.
@@ -246,21 +246,21 @@ Module Header
                 End If
             Next
 
-            ' Bit &H80 of MonStat records that at least one unit answered.
+            ' Bit B7 of MonStat records that at least one unit answered.
             If ConnectOKNo > 0 Then
-                MonStat = (MonStat Or &H80)
+                MonStat = (MonStat Or B7)
             Else
-                MonStat = (MonStat And Not &H80)
+                MonStat = (MonStat And Not B7)
             End If
         Else
-            ComStat = (ComStat And Not &H4000)
+            ComStat = (ComStat And Not B14)
         End If
 
-        ' Reading continues only when bit &H2000 of ComStat is set. This routine itself changes
-        ' only &H4000 and &H1000.
-        If ComStat And &H2000 Then
+        ' Reading continues only when bit B13 of ComStat is set. This routine itself changes
+        ' only B14 and B12.
+        If ComStat And B13 Then
 
-            If MonStat And &H80 Then
+            If MonStat And B7 Then
                 '品番取得
                 For k = 0 To ConnectOKNo - 1
                     PortPr.SendAdr = k '初期表示時にIniファイルデータよりCH1からアクセス開始設定
@@ -276,7 +276,7 @@ Module Header
                             RD_PRS_number(k) = Val("&H" + JIRPort.GetNData(Nothing, 1))
                             '正式品番０１９０１７
 
-                            If RD_PRS_number(k) = 19017 Or RD_PRS_number(k) = 1274 Then
+                            If RD_PRS_number(k) = PRS_numberOld Or RD_PRS_number(k) = PRS_numberOld2 Then
 
                                 ' Product numbers 19017 and 1274 are marked as not new. 1820 and
                                 ' 1912 start as new and may be reset below. ConnectNo ends as one
@@ -286,7 +286,7 @@ Module Header
                                 NewOrOld(k) = False
                                 Exit For
 
-                            ElseIf RD_PRS_number(k) = 1820 Or RD_PRS_number(k) = 1912 Then
+                            ElseIf RD_PRS_number(k) = PRS_numberNew Or RD_PRS_number(k) = PRS_numberNew_Tokuchu Then
                                 ConnectNo = k + 1
                                 NewOrOld(k) = True
                                 Exit For
@@ -307,7 +307,7 @@ Module Header
                     Res = MsgBox(My.Resources.msgbox006 + vbNewLine + My.Resources.msgbox007, MsgBoxStyle.Critical, My.Resources.msg000)
                     SubOpenDisp.pnlCommCondition.Visible = True
                 Else
-                    ComStat = (ComStat And Not &H1000)
+                    ComStat = (ComStat And Not B12)
 
                     Dim ihyouji As Short
                     ihyouji = 0
@@ -698,10 +698,10 @@ Module Header
                                 OCK.SHI(Ds).HightSet = MakeText(Ds, nCom, Com_Max(nCom))
 
                             Else
-                                If NewOrOld(Ds) = False AndAlso RD_PRS_number(Ds) = 1820 Then
+                                If NewOrOld(Ds) = False AndAlso RD_PRS_number(Ds) = PRS_numberNew Then
                                     OCK.SHI(Ds).HightSet = MakeText(Ds, nCom, Com_Max(nCom))
                                 Else
-                                    If NewOrOld(Ds) = False AndAlso RD_PRS_number(Ds) = 1912 Then
+                                    If NewOrOld(Ds) = False AndAlso RD_PRS_number(Ds) = PRS_numberNew_Tokuchu Then
                                         OCK.SHI(Ds).HightSet = MakeText(Ds, nCom, Com_Max(nCom))
                                     Else
 
@@ -1201,14 +1201,14 @@ Module Header
                 OCK.UDS(ii).DispHigh = InpSensnew(isensor * 4 + 3) / 10 ^ OCK.UDS(ii).Point
                 OCK.UDS(ii).InputSpan = OCK.UDS(ii).RatedHigh - OCK.UDS(ii).RatedLow
 
-            ElseIf NewOrOld(ii) = False AndAlso RD_PRS_number(ii) = 1820 Then '22T2
+            ElseIf NewOrOld(ii) = False AndAlso RD_PRS_number(ii) = PRS_numberNew Then '22T2
                 OCK.UDS(ii).RatedLow = InpSensnew(isensor * 4) / 10 ^ OCK.UDS(ii).Point
                 OCK.UDS(ii).RatedHigh = InpSensnew(isensor * 4 + 1) / 10 ^ OCK.UDS(ii).Point
                 OCK.UDS(ii).DispLow = InpSensnew(isensor * 4 + 2) / 10 ^ OCK.UDS(ii).Point
                 OCK.UDS(ii).DispHigh = InpSensnew(isensor * 4 + 3) / 10 ^ OCK.UDS(ii).Point
                 OCK.UDS(ii).InputSpan = OCK.UDS(ii).RatedHigh - OCK.UDS(ii).RatedLow
 
-            ElseIf NewOrOld(ii) = False AndAlso RD_PRS_number(ii) = 1912 Then '22T3
+            ElseIf NewOrOld(ii) = False AndAlso RD_PRS_number(ii) = PRS_numberNew_Tokuchu Then '22T3
 
 
                 OCK.UDS(ii).RatedLow = InpSensnew(isensor * 4) / 10 ^ OCK.UDS(ii).Point

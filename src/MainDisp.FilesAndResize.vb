@@ -129,13 +129,13 @@ Partial Public Class MainDisp
                     Else
                         Write(fileno, DataRD(i, 42))        'データが無い時には相手のデータを書き込める
                     End If
-                ElseIf (STATUS1(i) And &H20) Then
+                ElseIf (STATUS1(i) And B5) Then
                     If i = ConnectNo - 1 Then
                         WriteLine(fileno, "DOWN")           'Ver100d
                     Else
                         Write(fileno, "DOWN")               'Ver100d
                     End If
-                ElseIf (STATUS1(i) And &H10) Then
+                ElseIf (STATUS1(i) And B4) Then
                     If i = ConnectNo - 1 Then
                         WriteLine(fileno, "UP")             'Ver100d
                     Else
@@ -157,13 +157,13 @@ Partial Public Class MainDisp
                     Else
                         Write(fileno, DataRD(i, 42))        'データが無い時には相手のデータを書き込める
                     End If
-                ElseIf (STATUS1(i) And &H10) Then
+                ElseIf (STATUS1(i) And B4) Then
                     If i = ConnectNo - 1 Then
                         WriteLine(fileno, "DOWN")            'Ver100d
                     Else
                         Write(fileno, "DOWN")                'Ver100d
                     End If
-                ElseIf (STATUS1(i) And &H8) Then
+                ElseIf (STATUS1(i) And B3) Then
                     If i = ConnectNo - 1 Then
                         WriteLine(fileno, "UP")              'Ver100d
                     Else

@@ -60,7 +60,7 @@ Partial Public Class MainDisp
         Dim ch As Integer
 
         _alarmHistory = New SubAlarmHistory                                                             ' アラーム履歴シーケンサ用タスクスレッド作成
-        OCK.Sdt.Hysct = Val(GetSetting("SHINKO LORBEVIO", "SET_Hystory", VarDeclare.RegNAMEHysct, "0"))
+        OCK.Sdt.Hysct = Val(GetSetting("SHINKO LORBEVIO", REGNAME6, VarDeclare.RegNAMEHysct, "0"))
 
         Me.Text = My.Resources.msg000
         lblCommPort.Text = My.Resources.com01
@@ -135,9 +135,9 @@ Partial Public Class MainDisp
         End Select
         For ch = 0 To VarDeclare.ConnectNo - 1
             ' When no name is saved, the default is msg001 followed by the channel number.
-            VarDeclare.channelname(ch) = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "ChannelName" & ch.ToString, My.Resources.msg001 & ch.ToString)
+            VarDeclare.channelname(ch) = GetSetting("TALVILIO LORBEVIO", REGNAME2, "ChannelName" & ch.ToString, My.Resources.msg001 & ch.ToString)
             ' When no unit is saved, the current SetUnit value is kept.
-            VarDeclare.SetUnit(ch) = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "ChannelUnit" & ch.ToString, VarDeclare.SetUnit(ch))
+            VarDeclare.SetUnit(ch) = GetSetting("TALVILIO LORBEVIO", REGNAME2, "ChannelUnit" & ch.ToString, VarDeclare.SetUnit(ch))
         Next
         ' This must follow the loop above, because each panel copies its label from channelname
         ' when it is created.

@@ -20,8 +20,8 @@ Partial Public Class MainDisp
                 Case CState.DOCHECK    'HD接続
 
                     If Comchk.ComHandleChk Then
-                        ' Bit 16384 is only ever OR'ed in here; this method never clears it.
-                        ComStat = ComStat Or 16384     'オフライン
+                        ' Bit B14 is only ever OR'ed in here; this method never clears it.
+                        ComStat = ComStat Or B14     'オフライン
                         If Comchk.SetComChk1 Then
                             ' If SetComChk1 fails, CommState stays DOCHECK and the check is
                             ' repeated on the next tick.
@@ -82,7 +82,7 @@ Partial Public Class MainDisp
                                 DataKB(kmkneedreaddaisu, 45) = False
                             Else
                                 DataKB(kmkneedreaddaisu, 45) = True
-                                ComStat = ComStat Or 64
+                                ComStat = ComStat Or B6
                             End If
                         End With
                         ' The value is padded to four hex digits so it matches the table entries.
@@ -216,7 +216,7 @@ Partial Public Class MainDisp
                                 kmkneedreaddaisu = 0
                             Else
                                 DataKB(kmkneedreaddaisu, GetKmkNo) = True
-                                ComStat = ComStat Or 64              'データを受信できなかった場合はエラー処理
+                                ComStat = ComStat Or B6              'データを受信できなかった場合はエラー処理
                                 ' kmkneedreadflg stays True, so the read is tried again after the
                                 ' next online poll rather than at once in this loop.
                                 CommState = CState.DOONLINEREAD
@@ -242,7 +242,7 @@ Partial Public Class MainDisp
                 Case CState.DOSET
                     '書込み（保護）はコマンド＝「P」、データの内容は00000～9999だが、上４けた目に1を加算する
 
-                    If (MonStat And 1024) <> 0 Then
+                    If (MonStat And B10) <> 0 Then
 
                         If NewOrOld(kmkneedsetdaisu) Then
                             With OCK.Sdt
@@ -497,9 +497,9 @@ Partial Public Class MainDisp
                                 exitflag = True
                             End If
                         Loop While exitflag = False
-                        ' Bit 1024 is cleared only after the write and the wait, so one request
+                        ' Bit B10 is cleared only after the write and the wait, so one request
                         ' leads to exactly one write.
-                        MonStat = MonStat And Not 1024
+                        MonStat = MonStat And Not B10
                         CommState = CState.DOONLINEREAD         '次の処理にコマンドで必要な監視を入れる
                     Else
                         CommState = CState.DOONLINEREAD         '次の処理にコマンドで必要な監視を入れる
@@ -548,10 +548,10 @@ Partial Public Class MainDisp
                             SETDATA(kmkneedsetdaisu, j) = Nothing             '全てのこうスウへの設定が終わった段階でグローバル変数をヌルにする
                         Next
                     End If
-                    ' Bits 32 and 1024 are both cleared so that DOONLINEREAD does not send control
+                    ' Bits B5 and B10 are both cleared so that DOONLINEREAD does not send control
                     ' back to DOALLSET.
-                    MonStat = MonStat And Not 32
-                    MonStat = MonStat And Not 1024
+                    MonStat = MonStat And Not B5
+                    MonStat = MonStat And Not B10
                     ' This is set before ParaChk and the wait, because the screen takes the unit
                     ' to refresh from kmkneedkoushindaisu.
                     kmkneedkoushindaisu = kmkneedsetdaisu
@@ -625,8 +625,8 @@ Partial Public Class MainDisp
                     CommState = CState.DOONLINEREAD
                     ' SendDT in DOREAD sends strCommand.Read, and this is the value it carries.
                     OCK.Sdt.strCommand.Read = " "                                       '通信要求はコマンドを指定
-                ' Requests are served in a fixed order. A write (MonStat bit 1024) comes first,
-                ' and it becomes DOALLSET when bit 32 is also set. Next comes a single
+                ' Requests are served in a fixed order. A write (MonStat bit B10) comes first,
+                ' and it becomes DOALLSET when bit B5 is also set. Next comes a single
                 ' changed-item read (kmkneedreadflg), then a full read of one unit
                 ' (allkmkneedreadflg), then the automatic read for the settings screen.
                 Case CState.DOONLINEREAD
@@ -636,8 +636,8 @@ Partial Public Class MainDisp
                     Else
                         ReadMainKmk()        '稼働監視の項目を読み込み
                         StatusShow()
-                        If (MonStat And 1024) <> 0 Then
-                            If (MonStat And 32) <> 0 Then
+                        If (MonStat And B10) <> 0 Then
+                            If (MonStat And B5) <> 0 Then
                                 CommState = CState.DOALLSET
                             Else
                                 CommState = CState.DOSET

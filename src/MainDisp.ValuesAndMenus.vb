@@ -138,7 +138,7 @@ Partial Public Class MainDisp
                                     ErrorNo(intLoop) = 4
                                 Next intLoop
 
-                                If (ComStat And &H1) <> 0 Then
+                                If (ComStat And B0) <> 0 Then
 
                                     ComStat = (ComStat And (Not &H1))
                                 End If
@@ -169,7 +169,7 @@ Partial Public Class MainDisp
                         If i = 46 Then
                             STATUS1(addr) = CShort(DataRD(addr, i))
                             'JIRSSU
-                            If (STATUS1(addr) And &H8000S) Then
+                            If (STATUS1(addr) And B15) Then
                                 If kmkneedreadflg = False Then
 
                                     kmkneedreadflg = True
@@ -283,10 +283,10 @@ Partial Public Class MainDisp
         Dim Tim As String = DateTime.Now.ToString("HH:mm:ss")
         Dim n As Integer = OCK.Sdt.Hysct
 
-        SaveSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmDate" & n.ToString, Dat)
-        SaveSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmTime" & n.ToString, Tim)
-        SaveSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmName" & n.ToString, Name)
-        SaveSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmContent" & n.ToString, content)
+        SaveSetting("SHINKO LORBEVIO", REGNAME6, RegNAMEDate & n.ToString, Dat)
+        SaveSetting("SHINKO LORBEVIO", REGNAME6, RegNAMETime & n.ToString, Tim)
+        SaveSetting("SHINKO LORBEVIO", REGNAME6, RegNAMEName & n.ToString, Name)
+        SaveSetting("SHINKO LORBEVIO", REGNAME6, RegNAMEContent & n.ToString, content)
         ' The open history screen added the last 100 labels of each list.
         If SubAlarmHistoryOpeningFlg AndAlso AlmDateArr.Count >= 100 Then
             AlmDateArr(AlmDateArr.Count - 100 + n).Text = Dat
@@ -295,7 +295,7 @@ Partial Public Class MainDisp
             AlmContentArr(AlmContentArr.Count - 100 + n).Text = content
         End If
         OCK.Sdt.Hysct = (n + 1) Mod 100
-        SaveSetting("SHINKO LORBEVIO", "SET_Hystory", RegNAMEHysct, OCK.Sdt.Hysct.ToString)
+        SaveSetting("SHINKO LORBEVIO", REGNAME6, RegNAMEHysct, OCK.Sdt.Hysct.ToString)
         HysSave(Dat, Tim, Name, content)
     End Sub
 
@@ -330,7 +330,7 @@ Partial Public Class MainDisp
 
         Dim strPort As String
 
-        strPort = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Port", "COM1")
+        strPort = GetSetting("TALVILIO LORBEVIO", REGNAME2, "Port", "COM1")
         ' An unknown stored port selects the first entry. An unknown speed selects 9600, which is
         ' index 2.
         If strPort = "COM1" Then
@@ -354,7 +354,7 @@ Partial Public Class MainDisp
         End If
         Dim strSpeed As String
 
-        strSpeed = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Speed", "9600")
+        strSpeed = GetSetting("TALVILIO LORBEVIO", REGNAME2, "Speed", "9600")
         If strSpeed = "2400" Then
             cmbSpeed.SelectedIndex = 0
         ElseIf strSpeed = "4800" Then
@@ -368,7 +368,7 @@ Partial Public Class MainDisp
         End If
 
         Dim strRead As String
-        strRead = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "ValueRead", "Yes")
+        strRead = GetSetting("TALVILIO LORBEVIO", REGNAME2, "ValueRead", "Yes")
         ' Any stored value other than "Yes" or "No" leaves the combo selection unchanged.
         If strRead = "Yes" Then
             cmbValueRead.SelectedIndex = 0
@@ -441,7 +441,7 @@ Partial Public Class MainDisp
     Private Sub ChannelNameRegistrationNToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ChannelNameRegistrationNToolStripMenuItem.Click
         Dim registePasssS As String
         ' An empty stored password means no password is set, so the target window opens directly.
-        registePasssS = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "NowPass", "")
+        registePasssS = GetSetting("TALVILIO LORBEVIO", REGNAME2, "NowPass", "")
         ' txtFOpen records which menu asked for the password. 0 is used here and 1 is used for
         ' settings.
         SubPassInput.txtFOpen.Text = 0
@@ -464,7 +464,7 @@ Partial Public Class MainDisp
 
     Private Sub SettingOperationSToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SettingOperationSToolStripMenuItem.Click
         Dim registePasssS As String
-        registePasssS = GetSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "NowPass", "")
+        registePasssS = GetSetting("TALVILIO LORBEVIO", REGNAME2, "NowPass", "")
         SubPassInput.txtFOpen.Text = 1
 
         If registePasssS <> "" Then
@@ -516,9 +516,9 @@ Partial Public Class MainDisp
                 If DataRD(addr, 42) = Nothing Then
                     UctCh(addr).lblPV_Text = DataRD(addr, 42)   '42:
                 Else
-                    If (STATUS1(addr) And &H20) Then
+                    If (STATUS1(addr) And B5) Then
                         UctCh(addr).lblPV_Text = "----D"    '42:入力異常
-                    ElseIf (STATUS1(addr) And &H10) Then
+                    ElseIf (STATUS1(addr) And B4) Then
                         UctCh(addr).lblPV_Text = "----U"    '42:入力異常
                     Else
                         UctCh(addr).lblPV_Text = MakeText((addr), CInt(42), CShort(DataRD(addr, 42)), True)
@@ -528,9 +528,9 @@ Partial Public Class MainDisp
                 If DataRD(addr, 42) = Nothing Then
                     UctCh(addr).lblPV_Text = ""
                 Else
-                    If (STATUS1(addr) And &H10) Then
+                    If (STATUS1(addr) And B4) Then
                         UctCh(addr).lblPV_Text = "----D"
-                    ElseIf (STATUS1(addr) And &H8) Then
+                    ElseIf (STATUS1(addr) And B3) Then
                         UctCh(addr).lblPV_Text = "----U"
                     Else
                         UctCh(addr).lblPV_Text = MakeText((addr), CInt(42), CShort(DataRD(addr, 42)), True)
@@ -575,14 +575,14 @@ Partial Public Class MainDisp
 
             'ラベル詳細ステータス----------------------------------------------------------------------	
             'ラベル6	  Al-1	色変更	
-            UctCh(addr).lbla1.BackColor = IIf((STATUS1(addr) And &H1) <> 0, Color.Red, Color.White) '01H：Set Point 1動作中 Working
+            UctCh(addr).lbla1.BackColor = IIf((STATUS1(addr) And B0) <> 0, Color.Red, Color.White) '01H：Set Point 1動作中 Working
             'ラベル8	  Al-2	色変更	
-            UctCh(addr).lbla2.BackColor = IIf((STATUS1(addr) And &H2) <> 0, Color.Red, Color.White) '02H：Set Point 2動作中 Working
+            UctCh(addr).lbla2.BackColor = IIf((STATUS1(addr) And B1) <> 0, Color.Red, Color.White) '02H：Set Point 2動作中 Working
             'ラベル10	  Al-3	色変更	
-            UctCh(addr).lbla3.BackColor = IIf((STATUS1(addr) And &H4) <> 0, Color.Red, Color.White) '04H：Set Point 3動作中 Working
+            UctCh(addr).lbla3.BackColor = IIf((STATUS1(addr) And B2) <> 0, Color.Red, Color.White) '04H：Set Point 3動作中 Working
             'ラベル12	  Al-4	色変更	
             If NewOrOld(addr) = True Then    '新キャビに対するステータス取得
-                UctCh(addr).lbla4.BackColor = IIf((STATUS1(addr) And &H8) <> 0, Color.Red, Color.White) '08H：Set Point 4動作中 Working
+                UctCh(addr).lbla4.BackColor = IIf((STATUS1(addr) And B3) <> 0, Color.Red, Color.White) '08H：Set Point 4動作中 Working
             End If
         Next addr
     End Sub

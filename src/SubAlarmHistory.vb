@@ -14,8 +14,8 @@ Public Class SubAlarmHistory
                                            ByVal e As System.Windows.Forms.FormClosedEventArgs) _
                                            Handles Me.FormClosed
 
-        ' Clears only bit &H400, the one set in Load, and keeps the other RunStat bits.
-        RunStat = RunStat And Not &H400
+        ' Clears only bit B10, the one set in Load, and keeps the other RunStat bits.
+        RunStat = RunStat And Not B10
 
     End Sub
 
@@ -30,8 +30,8 @@ Public Class SubAlarmHistory
         Label4.Text = My.Resources.SubAlarmHistory06
         lblUpdate.Text = My.Resources.SubAlarmHistory07
 
-        ' Sets bit &H400 while this form is open; FormClosed clears it again.
-        RunStat = RunStat Or &H400
+        ' Sets bit B10 while this form is open; FormClosed clears it again.
+        RunStat = RunStat Or B10
         ' Only the Return path resets this flag; FormClosed leaves it as is.
         SubAlarmHistoryOpeningFlg = True
 
@@ -66,16 +66,16 @@ Public Class SubAlarmHistory
 
             ' The count is reset and saved before the 100 entries are overwritten.
             OCK.Sdt.Hysct = 0
-            SaveSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmHysCt", OCK.Sdt.Hysct.ToString)
+            SaveSetting("SHINKO LORBEVIO", REGNAME6, RegNAMEHysct, OCK.Sdt.Hysct.ToString)
 
             For rs = 0 To 99
 
                 ' Entries are written as a single space, so the keys stay present and New shows a
                 ' blank instead of falling back to its "" default.
-                SaveSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmDate" & rs.ToString, " ")
-                SaveSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmTime" & rs.ToString, " ")
-                SaveSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmName" & rs.ToString, " ")
-                SaveSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmContent" & rs.ToString, " ")
+                SaveSetting("SHINKO LORBEVIO", REGNAME6, RegNAMEDate & rs.ToString, " ")
+                SaveSetting("SHINKO LORBEVIO", REGNAME6, RegNAMETime & rs.ToString, " ")
+                SaveSetting("SHINKO LORBEVIO", REGNAME6, RegNAMEName & rs.ToString, " ")
+                SaveSetting("SHINKO LORBEVIO", REGNAME6, RegNAMEContent & rs.ToString, " ")
 
             Next
 
@@ -110,7 +110,7 @@ Public Class SubAlarmHistory
                 .TextAlign = ContentAlignment.MiddleLeft
                 .Height = 25
                 .Width = 100
-                .Text = GetSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmDate" & LblIdx.ToString, "")
+                .Text = GetSetting("SHINKO LORBEVIO", REGNAME6, RegNAMEDate & LblIdx.ToString, "")
                 .Tag = LblIdx.ToString
             End With
             ' Columns 0 to 3 line up with the Date, Time, Instrument name and Contents headers.
@@ -127,7 +127,7 @@ Public Class SubAlarmHistory
                 .TextAlign = ContentAlignment.MiddleLeft
                 .Height = 25
                 .Width = 100
-                .Text = GetSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmTime" & LblIdx.ToString, "")
+                .Text = GetSetting("SHINKO LORBEVIO", REGNAME6, RegNAMETime & LblIdx.ToString, "")
                 .Tag = LblIdx.ToString
             End With
             TableLayoutPanel1.Controls.Add(LblTime(LblIdx), 1, LblIdx)
@@ -143,7 +143,7 @@ Public Class SubAlarmHistory
                 .TextAlign = ContentAlignment.MiddleLeft
                 .Height = 25
                 .Width = 120
-                .Text = GetSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmName" & LblIdx.ToString, "")
+                .Text = GetSetting("SHINKO LORBEVIO", REGNAME6, RegNAMEName & LblIdx.ToString, "")
                 .Tag = LblIdx.ToString
             End With
             TableLayoutPanel1.Controls.Add(LblName(LblIdx), 2, LblIdx)
@@ -159,7 +159,7 @@ Public Class SubAlarmHistory
                 .TextAlign = ContentAlignment.MiddleLeft
                 .Height = 25
                 .Width = 460
-                .Text = GetSetting("SHINKO LORBEVIO", "SET_Hystory", "AlmContent" & LblIdx.ToString, "")
+                .Text = GetSetting("SHINKO LORBEVIO", REGNAME6, RegNAMEContent & LblIdx.ToString, "")
                 .Tag = LblIdx.ToString()
             End With
             TableLayoutPanel1.Controls.Add(LblContent(LblIdx), 3, LblIdx)

@@ -234,9 +234,9 @@ Public Class SubLoadSave
             ' Only the single channel in kmkneedsetdaisu is flagged, not all channels.
             VarDeclare.allchannelset = False 'コメントNo12,20111117
             VarDeclare.kmkneedsetdaisu = VarDeclare.saveloadchno 'コメントNo10,20111117
-            ' Bits &H20 and &H400 in MonStat request the RD_SET_DATA and SET_DATA probes.
-            VarDeclare.MonStat = VarDeclare.MonStat Or &H20  '設定（RD_SET_DATAプローブ）フラグセット,20111129
-            VarDeclare.MonStat = VarDeclare.MonStat Or &H400  '設定（SET_DATAプローブ）フラグセット,20111129
+            ' Bits B5 and B10 in MonStat request the RD_SET_DATA and SET_DATA probes.
+            VarDeclare.MonStat = VarDeclare.MonStat Or B5  '設定（RD_SET_DATAプローブ）フラグセット,20111129
+            VarDeclare.MonStat = VarDeclare.MonStat Or B10  '設定（SET_DATAプローブ）フラグセット,20111129
 
         End If
     End Sub 'fileload
@@ -267,8 +267,8 @@ Public Class SubLoadSave
 
                     VarDeclare.allchannelset = False 'コメントNo12,20111117
                     VarDeclare.kmkneedsetdaisu = VarDeclare.MoveToChNo
-                    VarDeclare.MonStat = VarDeclare.MonStat Or &H20  '設定（RD_SET_DATAプローブ）フラグセット,20111129
-                    VarDeclare.MonStat = VarDeclare.MonStat Or &H400  '設定（SET_DATAプローブ）フラグセット,20111129
+                    VarDeclare.MonStat = VarDeclare.MonStat Or B5  '設定（RD_SET_DATAプローブ）フラグセット,20111129
+                    VarDeclare.MonStat = VarDeclare.MonStat Or B10  '設定（SET_DATAプローブ）フラグセット,20111129
                 Else
                     MsgBox(My.Resources.msgbox020, MsgBoxStyle.OkCancel, My.Resources.msg000)
 

@@ -121,9 +121,9 @@ Public Class SubLoadSavemulti
 
             kmkneedsetdaisu = saveloadchno
             ' ORing sets these bits and keeps the other MonStat bits.
-            MonStat = MonStat Or 32
-            MonStat = MonStat Or 1024
-            MonStat = MonStat Or 2048
+            MonStat = MonStat Or B5
+            MonStat = MonStat Or B10
+            MonStat = MonStat Or B11
         End If
     End Sub
 

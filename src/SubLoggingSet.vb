@@ -19,7 +19,7 @@ Public Class SubLoggingSet
                             Dim fn As String = .FileName
                             Loging_savefile = Obj.FileName
                             textboxLogName.Text = Loging_savefile
-                            SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Loging_savefile", Loging_savefile)
+                            SaveSetting("TALVILIO LORBEVIO", REGNAME2, "Loging_savefile", Loging_savefile)
 
                             Old_FileName = Loging_savefile
                         Else
@@ -36,7 +36,7 @@ Public Class SubLoggingSet
 
                     Loging_savefile = Obj.FileName
                     textboxLogName.Text = Loging_savefile
-                    SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Loging_savefile", Loging_savefile)
+                    SaveSetting("TALVILIO LORBEVIO", REGNAME2, "Loging_savefile", Loging_savefile)
                     Old_FileName = Loging_savefile
 
                 End If
@@ -109,8 +109,8 @@ Public Class SubLoggingSet
             loggingFlag = True
             btnLogFoldSelect.Enabled = False
 
-            SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Log_flg", Loging_Time)
-            SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "loggingFlag", loggingFlag)
+            SaveSetting("TALVILIO LORBEVIO", REGNAME2, "Log_flg", Loging_Time)
+            SaveSetting("TALVILIO LORBEVIO", REGNAME2, "loggingFlag", loggingFlag)
         End If
     End Sub
 
@@ -119,7 +119,7 @@ Public Class SubLoggingSet
         If loggingFlag Then
             loggingFlag = False
             ' The stopped state is saved at once, so the settings match the buttons.
-            SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "loggingFlag", loggingFlag)
+            SaveSetting("TALVILIO LORBEVIO", REGNAME2, "loggingFlag", loggingFlag)
 
             LogStartflg = False
             btnLogFoldSelect.Enabled = True
@@ -143,7 +143,7 @@ Public Class SubLoggingSet
                 Loging_savefile = Obj.FileName
                 textboxLogName.Text = Loging_savefile
                 ' This uses the same settings key as the dialog in btnLogStart_Click.
-                SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Loging_savefile", Loging_savefile)
+                SaveSetting("TALVILIO LORBEVIO", REGNAME2, "Loging_savefile", Loging_savefile)
             End If
         End With
 
@@ -155,7 +155,7 @@ Public Class SubLoggingSet
         ' only when focus leaves the control, so the interval is not stored while the arrows are
         ' being clicked.
         Loging_Time = Convert.ToInt16(Me.numUDLogTime.Value)
-        SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "Logtime", Loging_Time)
+        SaveSetting("TALVILIO LORBEVIO", REGNAME2, "Logtime", Loging_Time)
 
     End Sub
 
@@ -223,7 +223,7 @@ Public Class SubLoggingSet
             ContinueDTFlag = False
         End If
 
-        SaveSetting("TALVILIO LORBEVIO", "VELDEVEX-JIR01M", "LogContinue", ContinueDTFlag)
+        SaveSetting("TALVILIO LORBEVIO", REGNAME2, "LogContinue", ContinueDTFlag)
 
     End Sub
 

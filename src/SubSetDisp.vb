@@ -202,7 +202,7 @@ Handles cmdSign.Enter, cmdDel.Enter, _
                     kmkneedsetdaisu = (DsNo)
 
                     'ステータス展開
-                    MonStat = MonStat Or &H400S
+                    MonStat = MonStat Or B10
 
                 End If
 

@@ -21,7 +21,7 @@ Partial Public Class SubSetting
             ' There are three lists. A real unit that is not NewOrOld and reports 19017 gets 36
             ' entries, with variant texts at several positions. Any other real unit gets 38
             ' entries, 00 to 37. Demo mode always gets the same 36-entry variant list.
-            If NewOrOld(SettingChanNoSelect) = False AndAlso RD_PRS_number(SettingChanNoSelect) = 19017 Then
+            If NewOrOld(SettingChanNoSelect) = False AndAlso RD_PRS_number(SettingChanNoSelect) = PRS_numberOld Then
 
                 AT_cmbInput.Items.AddRange(New Object() {My.Resources.SubDisp_Set_New_020_AT_cmbInput_Items00,
                                             My.Resources.SubDisp_Set_New_021_AT_cmbInput_Items011,
@@ -238,12 +238,12 @@ Partial Public Class SubSetting
                 kmkneedsetdaisu = Chanel_tmp
 
                 '通信起動或いはデータセット状態のセット
-                MonStat = MonStat Or &H400S         'センサー変更指示値書込指令
+                MonStat = MonStat Or B10         'センサー変更指示値書込指令
 
-                ' Bits &H1800 are set or cleared depending on bit &H8, after bit &H400 has already
+                ' Bits &H1800 are set or cleared depending on bit B3, after bit B10 has already
                 ' been set. &HE7FFS masks off only &H1800 and keeps &H400. Example: MonStat &H0008
                 ' becomes &H0408 and stays &H0408; MonStat &H0000 becomes &H0400, then &H1C00.
-                If (MonStat And &H8S) <> 0 Then
+                If (MonStat And B3) <> 0 Then
                     MonStat = MonStat And &HE7FFS
                 Else
                     MonStat = MonStat Or &H1800S

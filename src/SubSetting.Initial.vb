@@ -179,7 +179,7 @@ Partial Public Class SubSetting
                     My.Resources.SubDisp_Set_New_053_AT_cmbInput_Items331, _
                     My.Resources.SubDisp_Set_New_054_AT_cmbInput_Items341, _
                     My.Resources.SubDisp_Set_New_055_AT_cmbInput_Items351})
-            ElseIf NewOrOld(SettingChanNoSelect) = False AndAlso RD_PRS_number(SettingChanNoSelect) = 19017 Then
+            ElseIf NewOrOld(SettingChanNoSelect) = False AndAlso RD_PRS_number(SettingChanNoSelect) = PRS_numberOld Then
                 .Items.Clear()
                 .Items.AddRange(New Object() { _
                     My.Resources.SubDisp_Set_New_020_AT_cmbInput_Items00, _

@@ -18,7 +18,7 @@ Public Class Comcheck
 
         '通信関連の設定をレジストリより入力する
         PortPr.Protocol = 0
-        PortPr.SendAdr = CStr(0)
+        PortPr.SendAdr = "0"
         ' Only COM1 to COM8 are accepted. A missing or other value falls back to COM1.
         Select Case GetSetting("TALVILIO LORBEVIO", REGNAME2, "Port", "COM1")
             Case "COM1"
@@ -78,7 +78,7 @@ Public Class Comcheck
             JIRPort.Port = PortPr.Port     'Portの初期化
             JIRPort.BaudRate = PortPr.Speed
             JIRPort.Parity = IO.Ports.Parity.Even
-            JIRPort.DataBit = CStr(7)
+            JIRPort.DataBit = "7"
             JIRPort.StopBit = IO.Ports.StopBits.One       'ストップビットは1
             JIRPort.Sendwait = 0
             JIRPort.TimeOut = 300
@@ -96,12 +96,8 @@ Public Class Comcheck
 
     Public Sub Protocol_Update1()
 
-        Dim kidx As Short
-
-        kidx = PortPr.Protocol
-
         ' Only protocol 0 sets the commands. Any other value keeps the previous ones.
-        If kidx = 0 Then 'K3 
+        If PortPr.Protocol = 0 Then 'K3 
             OCK.Sdt.strCommand.Read = " "             'Key R Cmd
             OCK.Sdt.strCommand.Write = "P"             'Key W Cmd
         End If
@@ -109,8 +105,7 @@ Public Class Comcheck
         OCK.Sdt.strDatanum = "0001"                'たたき数
         OCK.Sdt.strBytenum = "02"
 
-        kidx = PortPr.Protocol
-        If kidx = 0 Then 'K3 
+        If PortPr.Protocol = 0 Then 'K3 
             ' The device address is sent as one character, Chr(32 + address). For example,
             ' address 1 gives Chr(33), "!".
             OCK.Sdt.strAdr = Chr(32 + PortPr.SendAdr) 'JDアドレス
@@ -127,23 +122,21 @@ Public Class Comcheck
     '             false : 閉じている
     Friend Function ComHandleChk() As Boolean
 
-        Dim nReturn As Boolean
         Dim mStr As String
-        Dim nStr() As String
+        Dim portNames() As String
 
-        nReturn = False
         mStr = PortPr.Port
 
-        nStr = System.IO.Ports.SerialPort.GetPortNames()
+        portNames = System.IO.Ports.SerialPort.GetPortNames()
         ' Bit B13 is set whenever any port exists, even if the configured port is not among
         ' them. It is cleared only when the system reports no ports.
-        If nStr.Length > 0 Then
+        If portNames.Length > 0 Then
             ComStat = ComStat Or B13                                      ' 通信中のセット
-            For Each nmstr As String In nStr
-                If nmstr = mStr Then
+            For Each portName As String In portNames
+                If portName = mStr Then
                     Return True
                 End If
-            Next nmstr
+            Next portName
         Else
             ComStat = ComStat And Not B13                                    ' 通信中のクリア
         End If
@@ -238,7 +231,7 @@ Public Class Comcheck
         JIRPort.EventsCheck = False
         '通信する
         Try
-            SendDT = JIRPort.RWcomm(CStr(sAdr), CStr(sSub), CStr(sCmd), CStr(sKmk), sData, Rtry, Dtnum, Bnum)
+            SendDT = JIRPort.RWcomm(sAdr, sSub, sCmd, sKmk, sData, Rtry, Dtnum, Bnum)
         Catch Exp As Exception
             CommErrorShow()
             SendDT = ""
@@ -274,9 +267,8 @@ Public Class Comcheck
     Friend Function ComErrMk(ByVal RecDT As String) As Integer
 
         Dim nReturn As Integer
-        Dim stx As String
+        Dim firstChar As String
         Dim nErrType As Short
-        Dim Sstr As String
 
 
         nReturn = 0
@@ -285,27 +277,26 @@ Public Class Comcheck
         Select Case JIRPort.SelectProtocol
             Case 0 'K3
                 'データがない時
-                stx = Left(RecDT, 1)
-                Select Case stx
+                firstChar = Left(RecDT, 1)
+                Select Case firstChar
                     ' An empty reply and an ESC reply both map to 6.
                     Case Is = ""
-                        Return 6
-                    Case Is = Chr(27)
-                        Return 6
+                        Return Ecst._NonRespon
+                    Case Is = Chr(ESC)
+                        Return Ecst._NonRespon
 
-                    Case Is = Chr(6)
-                        Return 0
+                    Case Is = Chr(ACK)
+                        Return Ecst._OK
 
-                    Case Is = Chr(21)
-                        Sstr = RecDT.Substring(2, 1)
-                        nErrType = CShort(Sstr)
+                    Case Is = Chr(NAK)
+                        nErrType = CShort(RecDT.Substring(2, 1))
                         ' A digit outside 1 to 5 makes Choose return Nothing, which CInt turns
                         ' into 0, the same code as an ACK. A non-digit third character or a
                         ' reply shorter than three characters throws here instead.
                         Return CInt(Choose(nErrType, Ecst._NonCmd, Ecst._NonItem, Ecst._OutRange, Ecst._ATStat, Ecst._KeyStat))
                     Case Else
                         ' Any other first character maps to 99.
-                        Return CInt(99)
+                        Return Ecst._NG
                 End Select
 
         End Select
@@ -320,18 +311,18 @@ Public Class Comcheck
     ' 引数(int ds)       'データセットのアドレス
     ' 引数(int sttKmk)   ' 一次項目コード
     ' 引数(ByVal sKmk)  'キー指定データ
-    ' 引数(ByVal SendDT) 'キー設定データ
+    ' 引数(ByVal sData) 'キー設定データ
     ' 引数(ByVal RDChk As Boolean = True)    ' True は読込み確認
     ' 引数(Optional ByVal Blstat As Boolean = False)
     ' 引数(Optional ByVal Blknum As Integer = 255)
     ' 引数(Optional ByVal PT As Integer = 0)       '  プロトコル指定 初期値0
     ' 引数(Optional ByVal ST As Integer = 0)       '  シリアルタイプ指定　初期値 0
-    Friend Function OneKmkSet(ByVal ds As Integer, ByVal sttKmk As Integer, ByVal sKmk As String, ByVal SendDT As String, Optional ByVal RDChk As Boolean = True, Optional ByVal Blstat As Boolean = False, Optional ByVal Blknum As Integer = 255, Optional ByVal PT As Integer = 0, Optional ByVal ST As Integer = 0) As Boolean
+    Friend Function OneKmkSet(ByVal ds As Integer, ByVal sttKmk As Integer, ByVal sKmk As String, ByVal sData As String, Optional ByVal RDChk As Boolean = True, Optional ByVal Blstat As Boolean = False, Optional ByVal Blknum As Integer = 255, Optional ByVal PT As Integer = 0, Optional ByVal ST As Integer = 0) As Boolean
 
 
         OneKmkSet = False  ' メソッドのデフォルト値をreturn
 
-        OCK.Sdt.strAdr = CChar(Chr(32 + ds))   'JDアドレス
+        OCK.Sdt.strAdr = Chr(32 + ds)   'JDアドレス
         OCK.Sdt.strKoumoku = sKmk
 
         ' キー別の書き込み
@@ -339,7 +330,7 @@ Public Class Comcheck
 
             ' The write is attempted with 2 retries, not the Retry value set in
             ' Protocol_Update1.
-            OCK.strRecv = Comchk.SendDT(OCK.Sdt.strAdr, OCK.Sdt.strSub, OCK.Sdt.strCommand.Write, OCK.Sdt.strKoumoku, SendDT, 2, OCK.Sdt.strDatanum, OCK.Sdt.strBytenum)
+            OCK.strRecv = Comchk.SendDT(OCK.Sdt.strAdr, OCK.Sdt.strSub, OCK.Sdt.strCommand.Write, OCK.Sdt.strKoumoku, sData, 2, OCK.Sdt.strDatanum, OCK.Sdt.strBytenum)
 
         Catch Exp As Exception
             CommErrorShow()
@@ -371,7 +362,7 @@ Public Class Comcheck
                 If (OCK.GetOK = Ecst._OK) Then
                     ' The DataRD column comes from OCK.Sdt.shtKmk, not from sKmk. The caller
                     ' must set it before calling.
-                    DataRD(ds, CInt(OCK.Sdt.shtKmk)) = Val("&H" + JIRPort.GetNData((Nothing), 1))
+                    DataRD(ds, CInt(OCK.Sdt.shtKmk)) = Val("&H" + JIRPort.GetNData(Nothing, 1))
                 Else
                     ComStat = ComStat Or B6
                 End If
@@ -503,7 +494,6 @@ Public Class Comcheck
     Friend Sub AllData_RD(ByVal dsnum As Integer, Optional ByVal sKmk As Short = 0)
 
         Dim KmkRd As KmkR
-        Dim bStat As Boolean
         Dim kix As Short
         Dim pos As Short = 0
 
@@ -596,7 +586,7 @@ NextKmkChk:
                     OCK.Sdt.strKoumoku = Com_Kmkold(kix)
                 End If
 
-                OCK.Sdt.strAdr = CChar(Chr(32 + dsnum))  'JDアドレス
+                OCK.Sdt.strAdr = Chr(32 + dsnum)  'JDアドレス
 
                 Try
                     OCK.strRecv = Comchk.SendDT(OCK.Sdt.strAdr, OCK.Sdt.strSub, OCK.Sdt.strCommand.Read, OCK.Sdt.strKoumoku, "", 2, OCK.Sdt.strDatanum, "")
@@ -622,10 +612,10 @@ NextKmkChk:
 
                 ElseIf (OCK.GetOK = Ecst._OK) Then  '送受信OK
                     reading_comerror = False
-                    DataRD(dsnum, CInt(kix)) = Val("&H" + JIRPort.GetNData((Nothing), 1))  'データセット
+                    DataRD(dsnum, kix) = Val("&H" + JIRPort.GetNData(Nothing, 1))  'データセット
                     ' DataKB False marks the key as read successfully. The error branch sets
                     ' it True.
-                    DataKB(dsnum, CInt(kix)) = False
+                    DataKB(dsnum, kix) = False
                     ' アラームステータス取り込み
                     Select Case kix
                         Case 46
@@ -664,7 +654,7 @@ NextKmkChk:
                         End If
                     End If
                 Else
-                    DataKB(dsnum, CInt(kix)) = True
+                    DataKB(dsnum, kix) = True
                     ComStat = ComStat Or &H140
                 End If
 NextAllRDKix:

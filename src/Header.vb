@@ -653,7 +653,7 @@ Module Header
     End Sub
 
     Friend Function MakeHani(ByVal nCom As UInt16, ByVal Ds As Integer) As String
-        Dim iData As Short
+        Dim iTen As Short
         Dim strSPD() As String = {"0", "0.0", "0.00", "0.000"}
 
         MakeHani = Nothing
@@ -662,22 +662,22 @@ Module Header
         ' &H29 gives one decimal place and range kind 5.
         Select Case Com_Sbt(nCom) And &H7  '下位3ビット
             Case 0  '整数
-                iData = 0
+                iTen = 0
             Case 1  '小数点1ヶ
-                iData = 1
+                iTen = 1
             Case 2  '小数点2ヶ
-                iData = 2
+                iTen = 2
             Case 3  '小数点3ヶ
-                iData = 3
+                iTen = 3
             Case 4  '小数点任意
-                iData = OCK.UDS(Ds).Point
+                iTen = OCK.UDS(Ds).Point
         End Select
-        OCK.SHI(Ds).DigitSet = iData '小数点Set
+        OCK.SHI(Ds).DigitSet = iTen '小数点Set
         Dim figures As String
 
-        ' iData indexes strSPD, so the unit's Point must be 0 to 3 when the low bits are 4.
-        ' Decimal codes 5 to 7 leave iData at 0.
-        figures = strSPD(iData)
+        ' iTen indexes strSPD, so the unit's Point must be 0 to 3 when the low bits are 4.
+        ' Decimal codes 5 to 7 leave iTen at 0.
+        figures = strSPD(iTen)
         Dim chksys As Int16 = RollRight(Com_Sbt(nCom) And &HF8, 3)
         Select Case chksys
             Case 0
@@ -734,7 +734,7 @@ Module Header
             ' Range kinds 3, 11, 12 and 13 pass item 5, 6, 7 or 8 to KeihouHaniChk as the item
             ' holding the alarm control setting.
             Case 3  'HH〜LL
-                MakeHani = KeihouHaniChk(5, iData, figures, Ds)
+                MakeHani = KeihouHaniChk(5, iTen, figures, Ds)
 
             Case 4
                 '◎注入圧
@@ -754,7 +754,7 @@ Module Header
                 ' For sensor types 30 to 37 the range follows the decimal places so the raw count
                 ' stays 1 to 1000; for example, two places give 0.01 to 10.
                 If iSensor >= 30 AndAlso iSensor <= 37 Then
-                    Select Case iData
+                    Select Case iTen
                         Case 0
                             OCK.SHI(Ds).HightSet = 1000
                             OCK.SHI(Ds).LowSet = 1
@@ -813,7 +813,7 @@ Module Header
             Case 10
                 Dim iSensor As Int16 = OCK.UDS(Ds).sensor
                 If iSensor >= 30 AndAlso iSensor <= 37 Then
-                    Select Case iData
+                    Select Case iTen
                         Case 0
                             ' At the same decimal places, new units get a range ten times wider
                             ' than others: raw ±10000 against ±1000.
@@ -874,11 +874,11 @@ Module Header
                     MakeHani = Format(OCK.SHI(Ds).LowSet, "0.0") & " " & My.Resources.msg003 & " " & Format(OCK.SHI(Ds).HightSet, "0.0")
                 End If
             Case 11
-                MakeHani = KeihouHaniChk(6, iData, figures, Ds)
+                MakeHani = KeihouHaniChk(6, iTen, figures, Ds)
             Case 12
-                MakeHani = KeihouHaniChk(7, iData, figures, Ds)
+                MakeHani = KeihouHaniChk(7, iTen, figures, Ds)
             Case 13
-                MakeHani = KeihouHaniChk(8, iData, figures, Ds)
+                MakeHani = KeihouHaniChk(8, iTen, figures, Ds)
         End Select
     End Function
 
@@ -1072,12 +1072,12 @@ Module Header
     '******************************************************************************
 
     Public Function MakeTani(ByVal iCom As Short, ByVal Ds As Int32) As String
-        Dim intSPD As Short
+        Dim iTaniSub As Short
 
         MakeTani = Nothing
         ' Com_Tbt bits 0–2 pick the unit kind and bits 3–6 the sub-unit. Example: &H0B gives kind
         ' 3 with sub-unit 1, which is SubTani2.
-        intSPD = RollRight(Com_Tbt(iCom) And &H78, 3)
+        iTaniSub = RollRight(Com_Tbt(iCom) And &H78, 3)
         Select Case Com_Tbt(iCom) And &H7
             Case 0
                 '単位なし
@@ -1100,7 +1100,7 @@ Module Header
 
                 End Select
             Case 3  '単位 
-                Select Case intSPD
+                Select Case iTaniSub
                     Case 1
                         MakeTani = My.Resources.SubTani2
                     Case 2

@@ -7,12 +7,12 @@ Partial Public Class MainDisp
     ''' Appends one alarm row to the history CSV. Only the first call in a run creates the file, and
     ''' later calls reuse that name.
     ''' </summary>
-    Private Sub HysSave(ByVal Dat As String, ByVal Tim As String, ByVal Name As String, ByVal content As String)
+    Private Sub HysSave(ByVal Dat As String, ByVal Tim As String, ByVal chName As String, ByVal content As String)
 
         Dim msgWrite As StreamWriter                                                        'SteramWriter宣言
         Dim strMsg As Text.StringBuilder                                                    '文字列を追加する為の宣言
         ' Static, so the first-call state and the chosen file name persist for the whole run.
-        Static flg As Boolean = False                                                       'StaticのBollean宣言
+        Static fileCreated As Boolean = False                                               'StaticのBollean宣言
         Static saveFile As String                                                           'Staticの保存ファイル名称宣言
         Dim strFile, strFolde, FIL As String                                               'ファイル名称宣言
         Dim OBJWrite As System.IO.StreamWriter                                              'SteramWriter宣言
@@ -26,7 +26,7 @@ Partial Public Class MainDisp
 
         strMsg = New Text.StringBuilder(1000)                                               '文字列の初期化
         ' On the first call the header carries Dat; later calls never write Dat.
-        If (flg = False) Then                                                               '起動して初めての書き込み時に時刻をヘッダーに記入
+        If (fileCreated = False) Then                                                       '起動して初めての書き込み時に時刻をヘッダーに記入
             saveFile = strFile                                                              '保存ファイル名称のStaticへの登録
             strMsg.Append(My.Resources.Subalarm_msg095)                                     '警報Mess
             strMsg.Append(",")
@@ -42,10 +42,10 @@ Partial Public Class MainDisp
 
             strMsg.Append(Tim)
             strMsg.Append(",")
-            strMsg.Append(Name)
+            strMsg.Append(chName)
             strMsg.Append(",")
             strMsg.Append(content)
-            flg = True
+            fileCreated = True
             ' False overwrites any file of the same name.
             OBJWrite = New System.IO.StreamWriter(saveFile, False, System.Text.Encoding.GetEncoding("Shift-JIS"))      '全ての文字をｼﾌﾄJISに設定
             OBJWrite.WriteLine(strMsg)
@@ -55,7 +55,7 @@ Partial Public Class MainDisp
 
             strMsg.Append(Tim)
             strMsg.Append(",")
-            strMsg.Append(Name)
+            strMsg.Append(chName)
             strMsg.Append(",")
             strMsg.Append(content)
 
@@ -224,7 +224,6 @@ Errproces:
         ' Builds a timestamped CSV path under the Logging folder. Nothing here creates the folder,
         ' so it must already exist before FileOpen uses the path.
         Dim strFolder As String         ''フォルダー名称
-        Dim strFile As String           'ファイル名称
         Dim FIL As String               ''ファイル名称
 
         ' This also sets the shared path value as a side effect.
@@ -239,9 +238,8 @@ Errproces:
         ' names.
         FIL = System.DateTime.Now.Year & "_" & System.DateTime.Now.Month & "_" & System.DateTime.Now.Day                           '作成月日をロギングファイル名称に利用
         FIL = FIL & "_" & System.DateTime.Now.Hour & "_" & System.DateTime.Now.Minute & "_" & System.DateTime.Now.Second & ".csv" 'ファイル名称の作成
-        strFile = strFolder & FIL                                                                                                   'ファイル名称の作成
 
-        Return (strFile)
+        Return strFolder & FIL
 
     End Function
     '----------------------------------------------------------------------------------------------------------------------
@@ -284,22 +282,12 @@ Errproces:
         Dim ctrlIndex3 As Integer
         Dim ctrlIndex4 As Integer
 
-        Dim ctrlIndex5 As Integer
-        Dim ctrlIndex6 As Integer
-        Dim ctrlIndex7 As Integer
-        Dim ctrlIndex8 As Integer
-
 
         ctrlIndex = 0
         ctrlIndex1 = 0
         ctrlIndex2 = 0
         ctrlIndex3 = 0
         ctrlIndex4 = 0
-
-        ctrlIndex5 = 0
-        ctrlIndex6 = 0
-        ctrlIndex7 = 0
-        ctrlIndex8 = 0
 
 
         '加筆 フォームの初期サイズを記復する]

@@ -9,23 +9,23 @@ Partial Public Class MainDisp
     Private Sub LoadUctchannel()
         Dim X As Integer
         Dim Y As Integer
-        Dim A As Integer
-        For A = 0 To VarDeclare.ConnectNo - 1
+        Dim ch As Integer
+        For ch = 0 To VarDeclare.ConnectNo - 1
 
             Select Case VarDeclare.ConnectNo
                 Case 3, 4
                     ' Columns depend on ConnectNo: 3-4 units use 2 columns, 5-9 use 3, and every
                     ' other count (1, 2 and 10 or more) uses 4. Each cell is 252 by 148 pixels.
-                    ' For example, with ConnectNo 6 and A 4, Y is 4 \ 3 * 148 = 148 and X is 4 Mod
-                    ' 3 * 252 = 252.
-                    Y = CInt(A \ 2) * 148
-                    X = CInt(A Mod 2) * 252
+                    ' For example, with ConnectNo 6 and ch 4, Y is (4 \ 3) * 148 = 148 and X is (4
+                    ' Mod 3) * 252 = 252.
+                    Y = (ch \ 2) * 148
+                    X = (ch Mod 2) * 252
                 Case 5, 6, 7, 8, 9
-                    Y = CInt(A \ 3) * 148
-                    X = CInt(A Mod 3) * 252
+                    Y = (ch \ 3) * 148
+                    X = (ch Mod 3) * 252
                 Case Else
-                    Y = CInt(A \ 4) * 148
-                    X = CInt(A Mod 4) * 252
+                    Y = (ch \ 4) * 148
+                    X = (ch Mod 4) * 252
 
             End Select
 
@@ -33,14 +33,14 @@ Partial Public Class MainDisp
             ' panel; UctCh keeps every panel in channel order.
             uctchan = New uctchannel
             With uctchan
-                .Name = "uctchan" & A.ToString
-                .TabIndex = A
+                .Name = "uctchan" & ch.ToString
+                .TabIndex = ch
                 .Font = New Font(Me.Font.Name, 8)
                 .Size = New Point(250, 148)
                 .Location = New Point(X, Y)
                 ' The Tag holds the channel index as text, the same number used in the Name.
-                .Tag = A.ToString
-                .grbChannel_Text = VarDeclare.channelname(A)                        'ラベル文字セット
+                .Tag = ch.ToString
+                .grbChannel_Text = VarDeclare.channelname(ch)                        'ラベル文字セット
                 .Visible = True
             End With
             Me.TabPage1.Controls.Add(uctchan)
@@ -135,9 +135,9 @@ Partial Public Class MainDisp
         End Select
         For ch = 0 To VarDeclare.ConnectNo - 1
             ' When no name is saved, the default is msg001 followed by the channel number.
-            VarDeclare.channelname(ch) = GetSetting("TALVILIO LORBEVIO", REGNAME2, "ChannelName" & ch.ToString, My.Resources.msg001 & ch.ToString)
+            VarDeclare.channelname(ch) = GetSetting("TALVILIO LORBEVIO", REGNAME2, RegCN & ch.ToString, My.Resources.msg001 & ch.ToString)
             ' When no unit is saved, the current SetUnit value is kept.
-            VarDeclare.SetUnit(ch) = GetSetting("TALVILIO LORBEVIO", REGNAME2, "ChannelUnit" & ch.ToString, VarDeclare.SetUnit(ch))
+            VarDeclare.SetUnit(ch) = GetSetting("TALVILIO LORBEVIO", REGNAME2, UnitCN & ch.ToString, VarDeclare.SetUnit(ch))
         Next
         ' This must follow the loop above, because each panel copies its label from channelname
         ' when it is created.

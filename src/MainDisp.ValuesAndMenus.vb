@@ -78,29 +78,29 @@ Partial Public Class MainDisp
         If response_wait Then
             Exit Sub
         End If
-        Dim i As Integer
+        Dim kmkno As Integer
         Try
             For addr As Integer = 0 To (ConnectNo - 1)
                 ' The unit address is one character offset from &H20. Index 0 sends Chr(&H20) and
                 ' index 1 sends Chr(&H21).
                 OCK.Sdt.strAdr = Chr(&H20 + addr)
-                For j As Integer = 0 To (6)
+                For j As Integer = 0 To 6
                     ' These are the items polled for each unit, in this order. Item 46 is the
                     ' status word that StatusShow reads bits from.
                     Static cmdno() As Short = {42, 46, 47, 9, 10, 11, 12}
                     System.Threading.Interlocked.Increment(OCK.Sdt.KmkCt)
-                    i = cmdno(j)
+                    kmkno = cmdno(j)
                     If NewOrOld(addr) = True Then
 
-                        OCK.Sdt.strKoumoku = Com_Kmknew(i)
+                        OCK.Sdt.strKoumoku = Com_Kmknew(kmkno)
                     Else
                         ' Units with NewOrOld False are never asked for item 12. StatusShow does
                         ' not show AL-4 for them either.
-                        If i = 12 Then
+                        If kmkno = 12 Then
 
                             Continue For
                         End If
-                        OCK.Sdt.strKoumoku = Com_Kmkold(i)
+                        OCK.Sdt.strKoumoku = Com_Kmkold(kmkno)
                     End If
                     Try
 
@@ -161,13 +161,13 @@ Partial Public Class MainDisp
 
                         tuushinOKDsNo(addr) = True
                         ErrorNo(addr) = 0
-                        DataKB(addr, i) = False
+                        DataKB(addr, kmkno) = False
                         ComStat = (ComStat And (Not &H8))
                         ComStat = (ComStat And (Not &H1000))
                         ' The reply is parsed as hexadecimal. "01F4" gives 500.
-                        DataRD(addr, i) = Val("&H" & JIRPort.GetNData(Nothing, 1))
-                        If i = 46 Then
-                            STATUS1(addr) = CShort(DataRD(addr, i))
+                        DataRD(addr, kmkno) = Val("&H" & JIRPort.GetNData(Nothing, 1))
+                        If kmkno = 46 Then
+                            STATUS1(addr) = CShort(DataRD(addr, kmkno))
                             'JIRSSU
                             If (STATUS1(addr) And B15) Then
                                 If kmkneedreadflg = False Then
@@ -181,10 +181,10 @@ Partial Public Class MainDisp
                     Else
                         ' A missing reply was already counted above.
                         If ErrorNo(addr) < 4 AndAlso OCK.GetOK <> Ecst._NonRespon Then ErrorNo(addr) += 1
-                        DataKB(addr, i) = True
+                        DataKB(addr, kmkno) = True
                         ' A failed item is cleared, and the display code shows "0" or blank for
                         ' it.
-                        DataRD(addr, i) = ""
+                        DataRD(addr, kmkno) = ""
                         ' A unit is marked down once its error count goes past 3.
                         If ErrorNo(addr) > 3 Then
                             tuushinOKDsNo(addr) = False
@@ -278,25 +278,25 @@ Partial Public Class MainDisp
     End Sub
 
     '警報履歴の登録 (レジストリ 100 件リング、履歴画面、History CSV)
-    Private Sub AlarmHysAdd(ByVal Name As String, ByVal content As String)
+    Private Sub AlarmHysAdd(ByVal chName As String, ByVal content As String)
         Dim Dat As String = DateTime.Now.ToString("yyyy/MM/dd")
         Dim Tim As String = DateTime.Now.ToString("HH:mm:ss")
         Dim n As Integer = OCK.Sdt.Hysct
 
         SaveSetting("SHINKO LORBEVIO", REGNAME6, RegNAMEDate & n.ToString, Dat)
         SaveSetting("SHINKO LORBEVIO", REGNAME6, RegNAMETime & n.ToString, Tim)
-        SaveSetting("SHINKO LORBEVIO", REGNAME6, RegNAMEName & n.ToString, Name)
+        SaveSetting("SHINKO LORBEVIO", REGNAME6, RegNAMEName & n.ToString, chName)
         SaveSetting("SHINKO LORBEVIO", REGNAME6, RegNAMEContent & n.ToString, content)
         ' The open history screen added the last 100 labels of each list.
         If SubAlarmHistoryOpeningFlg AndAlso AlmDateArr.Count >= 100 Then
             AlmDateArr(AlmDateArr.Count - 100 + n).Text = Dat
             AlmTimeArr(AlmTimeArr.Count - 100 + n).Text = Tim
-            AlmNameArr(AlmNameArr.Count - 100 + n).Text = Name
+            AlmNameArr(AlmNameArr.Count - 100 + n).Text = chName
             AlmContentArr(AlmContentArr.Count - 100 + n).Text = content
         End If
         OCK.Sdt.Hysct = (n + 1) Mod 100
         SaveSetting("SHINKO LORBEVIO", REGNAME6, RegNAMEHysct, OCK.Sdt.Hysct.ToString)
-        HysSave(Dat, Tim, Name, content)
+        HysSave(Dat, Tim, chName, content)
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
@@ -439,13 +439,13 @@ Partial Public Class MainDisp
     End Sub
 
     Private Sub ChannelNameRegistrationNToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ChannelNameRegistrationNToolStripMenuItem.Click
-        Dim registePasssS As String
+        Dim storedPass As String
         ' An empty stored password means no password is set, so the target window opens directly.
-        registePasssS = GetSetting("TALVILIO LORBEVIO", REGNAME2, "NowPass", "")
+        storedPass = GetSetting("TALVILIO LORBEVIO", REGNAME2, Now_Pass, "")
         ' txtFOpen records which menu asked for the password. 0 is used here and 1 is used for
         ' settings.
         SubPassInput.txtFOpen.Text = 0
-        If registePasssS <> "" Then
+        If storedPass <> "" Then
             SubPassInput.BringToFront()
             SubPassInput.Owner = Me
             SubPassInput.Show()
@@ -463,11 +463,11 @@ Partial Public Class MainDisp
     End Sub
 
     Private Sub SettingOperationSToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SettingOperationSToolStripMenuItem.Click
-        Dim registePasssS As String
-        registePasssS = GetSetting("TALVILIO LORBEVIO", REGNAME2, "NowPass", "")
+        Dim storedPass As String
+        storedPass = GetSetting("TALVILIO LORBEVIO", REGNAME2, Now_Pass, "")
         SubPassInput.txtFOpen.Text = 1
 
-        If registePasssS <> "" Then
+        If storedPass <> "" Then
             SubPassInput.Owner = Me
             SubPassInput.Show()
             If SubPassInput.WindowState = FormWindowState.Minimized Then
@@ -521,7 +521,7 @@ Partial Public Class MainDisp
                     ElseIf (STATUS1(addr) And B4) Then
                         UctCh(addr).lblPV_Text = "----U"    '42:入力異常
                     Else
-                        UctCh(addr).lblPV_Text = MakeText((addr), CInt(42), CShort(DataRD(addr, 42)), True)
+                        UctCh(addr).lblPV_Text = MakeText(addr, 42, CShort(DataRD(addr, 42)), True)
                     End If
                 End If
             Else
@@ -533,7 +533,7 @@ Partial Public Class MainDisp
                     ElseIf (STATUS1(addr) And B3) Then
                         UctCh(addr).lblPV_Text = "----U"
                     Else
-                        UctCh(addr).lblPV_Text = MakeText((addr), CInt(42), CShort(DataRD(addr, 42)), True)
+                        UctCh(addr).lblPV_Text = MakeText(addr, 42, CShort(DataRD(addr, 42)), True)
                     End If
                 End If
             End If
@@ -547,21 +547,21 @@ Partial Public Class MainDisp
             If DataRD(addr, 9) = Nothing Then
                 UctCh(addr).lbla1val_Text = "0"
             Else
-                UctCh(addr).lbla1val_Text = MakeText((addr), CInt(9), CShort(DataRD(addr, 9)), True)    '9:
+                UctCh(addr).lbla1val_Text = MakeText(addr, 9, CShort(DataRD(addr, 9)), True)    '9:
             End If
 
             'ラベル7 　AL-2設定表示 Setting 2
             If DataRD(addr, 10) = Nothing Then
                 UctCh(addr).lbla2val_Text = "0"
             Else
-                UctCh(addr).lbla2val_Text = MakeText((addr), CInt(10), CShort(DataRD(addr, 10)), True)   '10:
+                UctCh(addr).lbla2val_Text = MakeText(addr, 10, CShort(DataRD(addr, 10)), True)   '10:
             End If
 
             'ラベル9 　AL-3設定表示 Setting 3
             If DataRD(addr, 11) = Nothing Then
                 UctCh(addr).lbla3val_Text = "0"
             Else
-                UctCh(addr).lbla3val_Text = MakeText((addr), CInt(11), CShort(DataRD(addr, 11)), True)  '11:
+                UctCh(addr).lbla3val_Text = MakeText(addr, 11, CShort(DataRD(addr, 11)), True)  '11:
             End If
 
             'ラベル11 　AL-4設定表示 Setting 4
@@ -569,7 +569,7 @@ Partial Public Class MainDisp
                 If DataRD(addr, 12) = Nothing Then
                     UctCh(addr).lbla4val_Text = "0"
                 Else
-                    UctCh(addr).lbla4val_Text = MakeText((addr), CInt(12), CShort(DataRD(addr, 12)), True)  '12:
+                    UctCh(addr).lbla4val_Text = MakeText(addr, 12, CShort(DataRD(addr, 12)), True)  '12:
                 End If
             End If
 
@@ -590,14 +590,10 @@ Partial Public Class MainDisp
     Private Sub HelpMToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HelpMToolStripMenuItem.Click
         Dim their_culture As System.Globalization.CultureInfo
         Dim strHelpFileName As String
-        Dim ctrControl As New Control
         their_culture = System.Threading.Thread.CurrentThread.CurrentUICulture
-        ctrControl = Nothing
-
-        Dim culturename As String = their_culture.IetfLanguageTag
 
         'Help
-        If culturename = "ja-JP" Then
+        If their_culture.IetfLanguageTag = "ja-JP" Then
             strHelpFileName = My.Application.Info.DirectoryPath & "\Help\JP\VELDEVEX-JIR01M_J.chm"
         Else
             strHelpFileName = My.Application.Info.DirectoryPath & "\Help\ENG\VELDEVEX-JIR01M_E.chm"

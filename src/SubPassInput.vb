@@ -4,7 +4,7 @@ Public Class SubPassInput
     '■パスワードセットのロード時の処理
     Private Sub PassSet_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
-        Pass = GetSetting("TALVILIO LORBEVIO", REGNAME2, "NowPass", "")
+        Pass = GetSetting("TALVILIO LORBEVIO", REGNAME2, Now_Pass, "")
 
     End Sub
 

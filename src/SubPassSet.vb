@@ -18,7 +18,7 @@ Public Class SubPassSet
     '■パスワードロード時の処理
     Private Sub Sub_Password_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
-        NowPass = GetSetting("TALVILIO LORBEVIO", REGNAME2, "NowPass", "")
+        NowPass = GetSetting("TALVILIO LORBEVIO", REGNAME2, Now_Pass, "")
         ' The master password is a setting of its own; unset (empty) it opens nothing.
         MasterPass = GetSetting("TALVILIO LORBEVIO", REGNAME2, "MasterPass", "")
 
@@ -40,7 +40,7 @@ Public Class SubPassSet
                     txtNewPassword1.Focus()
                     txtNewPassword2.SelectAll()
                 Else
-                    SaveSetting("TALVILIO LORBEVIO", REGNAME2, "NowPass", PassHash(txtNewPassword1.Text))
+                    SaveSetting("TALVILIO LORBEVIO", REGNAME2, Now_Pass, PassHash(txtNewPassword1.Text))
                     Me.Close()
 
 

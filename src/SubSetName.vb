@@ -43,7 +43,7 @@ Public Class SubSetName
                 Next
                 For ch As Integer = 0 To ConnectNo - 1
                     ' One user setting per channel; channel 2 is stored as "ChannelName2".
-                    SaveSetting("TALVILIO LORBEVIO", REGNAME2, "ChannelName" + ch.ToString, channelname(ch))
+                    SaveSetting("TALVILIO LORBEVIO", REGNAME2, RegCN + ch.ToString, channelname(ch))
                 Next
                 For i As Integer = 0 To ConnectNo - 1
                     UctCh(i).grbChannel_Text = channelname(i)

@@ -26,7 +26,7 @@ Public Class SubTani
             SetUnit(daisuno) = TextBox1.Text
 
             ' Stores one value per channel. For example, channel 3 is saved as "ChannelUnit3".
-            Call SaveSetting("TALVILIO LORBEVIO", REGNAME2, "ChannelUnit" & daisuno.ToString, SetUnit(daisuno))
+            Call SaveSetting("TALVILIO LORBEVIO", REGNAME2, UnitCN & daisuno.ToString, SetUnit(daisuno))
 
             UctCh(daisuno).tanilbl_Text = SetUnit(daisuno)
             ' The settings window is refreshed only while it is flagged open.

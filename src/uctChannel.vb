@@ -111,10 +111,10 @@ Public Class uctchannel
     '*************************************************************
     ' 警報1
     '*************************************************************
-    Private Sub lblA1_txt(ByVal [text] As String)
+    Private Sub lbla1val_txt(ByVal [text] As String)
 
         If Me.lbla1val.InvokeRequired Then
-            Dim x As New AddTxtCallBack(AddressOf lblA1_txt)
+            Dim x As New AddTxtCallBack(AddressOf lbla1val_txt)
             Me.Invoke(x, New Object() {(text)})
         Else
             Me.lbla1val.Text = text
@@ -129,7 +129,7 @@ Public Class uctchannel
         Set(ByVal value As String)
             grbchan.lbla1val = value
 
-            lblA1_txt(value)
+            lbla1val_txt(value)
         End Set
     End Property
     Public Property lbla4_Visible() As String
@@ -142,10 +142,10 @@ Public Class uctchannel
         End Set
     End Property
 
-    Private Sub lbla2_txt(ByVal [text] As String)
+    Private Sub lbla2val_txt(ByVal [text] As String)
 
         If Me.lbla2val.InvokeRequired Then
-            Dim x As New AddTxtCallBack(AddressOf lbla2_txt)
+            Dim x As New AddTxtCallBack(AddressOf lbla2val_txt)
             Me.Invoke(x, New Object() {(text)})
         Else
             Me.lbla2val.Text = text
@@ -160,17 +160,17 @@ Public Class uctchannel
         Set(ByVal value As String)
             grbchan.lbla2val = value
 
-            lbla2_txt(value)
+            lbla2val_txt(value)
         End Set
     End Property
 
     '*************************************************************
     ' 警報3
     '*************************************************************
-    Private Sub lblA3_txt(ByVal [text] As String)
+    Private Sub lbla3val_txt(ByVal [text] As String)
 
         If Me.lbla3val.InvokeRequired Then
-            Dim x As New AddTxtCallBack(AddressOf lblA3_txt)
+            Dim x As New AddTxtCallBack(AddressOf lbla3val_txt)
             Me.Invoke(x, New Object() {(text)})
         Else
             Me.lbla3val.Text = text
@@ -185,17 +185,17 @@ Public Class uctchannel
         Set(ByVal value As String)
             grbchan.lbla3val = value
 
-            lblA3_txt(value)
+            lbla3val_txt(value)
         End Set
     End Property
 
     '*************************************************************
     ' 警報4
     '*************************************************************
-    Private Sub lblA4_txt(ByVal [text] As String)
+    Private Sub lbla4val_txt(ByVal [text] As String)
 
         If Me.lbla4val.InvokeRequired Then
-            Dim x As New AddTxtCallBack(AddressOf lblA4_txt)
+            Dim x As New AddTxtCallBack(AddressOf lbla4val_txt)
             Me.Invoke(x, New Object() {(text)})
         Else
             Me.lbla4val.Text = text
@@ -210,7 +210,7 @@ Public Class uctchannel
         Set(ByVal value As String)
             grbchan.lbla4val = value
 
-            lblA4_txt(value)
+            lbla4val_txt(value)
         End Set
     End Property
 
@@ -219,11 +219,11 @@ Public Class uctchannel
     ''' SHのCom異常表示
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub ErrorDisp(ByVal Show As Boolean)
+    Private Sub ErrorDisp(ByVal isShown As Boolean)
         ' The banner text always comes from resource msg008 and replaces the text set in the
         ' designer.
         lblError.Text = My.Resources.msg008
-        lblError.Visible = Show
+        lblError.Visible = isShown
     End Sub
 
     ''' <summary>

@@ -39,14 +39,14 @@ Public Class SubAlarmHistory
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click, btnReturn.Click
 
-        Dim ZAD As Double
+        Dim btnKind As Double
         Dim ps, rs As Integer
 
         ' Clear and Return share this handler; Tag "1" picks clearing and "2" picks closing, and
         ' any other tag does nothing.
-        ZAD = Val(sender.tag)
+        btnKind = Val(sender.tag)
 
-        If ZAD = 1 Then
+        If btnKind = 1 Then
 
             ' Disabling the form blocks further clicks until every label is blanked.
             Enabled = False
@@ -79,7 +79,7 @@ Public Class SubAlarmHistory
 
             Next
 
-        ElseIf ZAD = 2 Then
+        ElseIf btnKind = 2 Then
             SubAlarmHistoryOpeningFlg = False
             Close()
 

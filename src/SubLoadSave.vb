@@ -36,11 +36,11 @@ Public Class SubLoadSave
         ' This is the source channel for save, load and move. It is -1 when nothing is selected.
         VarDeclare.saveloadchno = cmbchanselect1.SelectedIndex 'セットデータオブジェクト番号（チャンネル情報）
 
-        Dim OpenFileD As SaveFileDialog = New SaveFileDialog
+        Dim SaveFileD As SaveFileDialog = New SaveFileDialog
 
         Try
 
-            With OpenFileD
+            With SaveFileD
                 .InitialDirectory = My.Application.Info.DirectoryPath & "\Setdata\"
                 .Filter = "*.dat(dat file)|*.dat"
                 .DefaultExt = "dat"
@@ -65,7 +65,7 @@ Public Class SubLoadSave
                     End Select
                 End If
 
-                SaveFileDT(saveloadchno, OpenFileD.FileName)
+                SaveFileDT(saveloadchno, SaveFileD.FileName)
             End With
 
         Catch ex As Exception
@@ -94,7 +94,6 @@ Public Class SubLoadSave
 
             Dim result As New StringBuilder(VarDeclare.AdrNo_all - 1)
 
-            Dim str As String
             Dim Ver As String = My.Application.Info.Version.ToString
             Ver = Replace(Ver, ".", "")
             VarDeclare.DataRD(ch, 48) = CStr(CShort(Ver))
@@ -109,17 +108,15 @@ Public Class SubLoadSave
 
                 End If
 
-                result.Append(CStr(VarDeclare.DataRD(ch, i)))
+                result.Append(VarDeclare.DataRD(ch, i))
 
                 If i <> VarDeclare.AdrNo_all - 1 Then
-                    result.Append(CStr(vbCrLf))
+                    result.Append(vbCrLf)
                 End If
 
             Next
 
-            str = result.ToString()
-
-            writer.WriteLine(str)
+            writer.WriteLine(result.ToString())
 
         ' StreamWriter を閉じる
         End Using
@@ -185,11 +182,7 @@ Public Class SubLoadSave
     'ファイルから設定データをロードする
     Private Sub fileload()
 
-        Dim DRHyouji As Integer
-        Dim F4hantei As String
-
         Dim op As New OpenFileDialog
-        DRHyouji = 1
 
         ' This is reset first so the flags below are set only after ReadFile succeeds.
         VarDeclare.loadfilereadflg = False
@@ -210,7 +203,7 @@ Public Class SubLoadSave
                     ' and the channel flagged for sending.
                     If Header.fileSizeCheck(FileLen(op.FileName)) Then
 
-                        F4hantei = MsgBox(My.Resources.msgbox017, _
+                        MsgBox(My.Resources.msgbox017, _
                                MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.Critical, _
                                My.Resources.msg000)
                         Exit Sub
@@ -286,7 +279,7 @@ Public Class SubLoadSave
         Try
 
             Dim R As StreamReader
-            Dim S, C As String
+            Dim S As String
             Dim C1 As String() 'まず改行区切りで取得（データ配列の一次元目）
             Dim i As Integer = 0
 
@@ -295,9 +288,7 @@ Public Class SubLoadSave
             S = R.ReadToEnd
             R.Dispose()
             ' Line breaks become commas so one Split yields one value per saved line.
-            C = S.Replace(vbCrLf, ",")   'カンマ区切りで取得（データ配列の二次元目）
-
-            C1 = C.Split(CType(",", Char))
+            C1 = S.Replace(vbCrLf, ",").Split(","c)   'カンマ区切りで取得（データ配列の二次元目）
 
             ' Values a shorter file lacks (or leaves empty) take their initial values.
             For i = 1 To AdrNo_all - 1
@@ -339,16 +330,16 @@ Public Class SubLoadSave
     ''' <summary>
     ''' Key input is swallowed so the channel is picked from the list rather than typed.
     ''' </summary>
-    Private Sub ComboBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbchanselect1.KeyPress
+    Private Sub cmbchanselect1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbchanselect1.KeyPress
         e.Handled = True
     End Sub
-    Private Sub ComboBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbchanselect1.KeyDown
+    Private Sub cmbchanselect1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbchanselect1.KeyDown
         e.Handled = True
     End Sub
-    Private Sub ComboBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbchanselect2.KeyPress
+    Private Sub cmbchanselect2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbchanselect2.KeyPress
         e.Handled = True
     End Sub
-    Private Sub ComboBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbchanselect2.KeyDown
+    Private Sub cmbchanselect2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbchanselect2.KeyDown
         e.Handled = True
     End Sub
 

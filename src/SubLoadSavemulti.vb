@@ -49,7 +49,7 @@ Public Class SubLoadSavemulti
         ' Written as Shift-JIS with CrLf line ends (also under Mono) to match ReadFileMul, which reads with the same encoding and splits at CrLf.
         Using objSW As StreamWriter = New StreamWriter(Filename, False, System.Text.Encoding.GetEncoding("Shift-JIS")) With {.NewLine = vbCrLf}
             Dim I, J As Integer
-            Dim s, t As String
+            Dim s As String
             Dim sb As StringBuilder
 
             s = My.Application.Info.Version.ToString
@@ -67,8 +67,7 @@ Public Class SubLoadSavemulti
                         sb.Append(vbNewLine)
                     End If
                 Next
-                t = sb.ToString
-                objSW.WriteLine(t)
+                objSW.WriteLine(sb.ToString)
             Next
 
         End Using
@@ -76,7 +75,7 @@ Public Class SubLoadSavemulti
         System.IO.File.SetAttributes(Filename, FileAttributes.ReadOnly)
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadBtnMul.Click
+    Private Sub LoadBtnMul_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadBtnMul.Click
         Dim retMul As String        '戻り値　2012/12/07
         'データを読み込む
         retMul = MsgBox(My.Resources.msgbox018, MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, My.Resources.msg000)
@@ -90,11 +89,8 @@ Public Class SubLoadSavemulti
         End Select
     End Sub
     Private Sub fileloadmul()
-        Dim ret As Integer
-        Dim retsize As String
         Dim dialog As New OpenFileDialog
 
-        ret = 1
         ' Reset so the channel flags below are set only after a successful read.
         loadfilereadflg = False
         With dialog
@@ -106,7 +102,7 @@ Public Class SubLoadSavemulti
                 If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                     'ファイルチェック (読み込む前に)
                     If Header.fileSizeCheck(FileLen(dialog.FileName)) <> 1 Then
-                        retsize = MsgBox(My.Resources.msgbox019, MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, My.Resources.msg000)
+                        MsgBox(My.Resources.msgbox019, MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, My.Resources.msg000)
                         Exit Sub
                     End If
                     ReadFileMul(.FileName)
@@ -131,7 +127,6 @@ Public Class SubLoadSavemulti
         Dim objSR As StreamReader
         Dim objSTR As String
         Dim dataarray As String() 'Returns an array including the number of substrings, divided by the delimiter
-        Dim data(AdrNo_all - 1) As String
         Dim attr As FileAttribute
         Dim current_i, current_j As Integer
         Dim kmk As Short

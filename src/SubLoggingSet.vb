@@ -2,7 +2,7 @@ Public Class SubLoggingSet
 
     Private Sub btnLogStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLogStart.Click
         Dim msgres As Short
-        Dim Obj As New SaveFileDialog
+        Dim dialog As New SaveFileDialog
 
         ' A click while logging is already running does nothing.
         If Not loggingFlag Then
@@ -11,13 +11,12 @@ Public Class SubLoggingSet
                     ' The message comes before the file dialog. It is OK-only, so its result is
                     ' not checked.
                     msgres = MsgBox(My.Resources.SubLogging_msg111, MsgBoxStyle.OkOnly)
-                    With Obj
+                    With dialog
                         .InitialDirectory = My.Application.Info.DirectoryPath + "\logging"
                         .Filter = "*.csv(csv file)|*.csv"
                         .DefaultExt = "csv"
                         If .ShowDialog = System.Windows.Forms.DialogResult.OK Then
-                            Dim fn As String = .FileName
-                            Loging_savefile = Obj.FileName
+                            Loging_savefile = dialog.FileName
                             textboxLogName.Text = Loging_savefile
                             SaveSetting("TALVILIO LORBEVIO", REGNAME2, "Loging_savefile", Loging_savefile)
 
@@ -31,10 +30,10 @@ Public Class SubLoggingSet
                 Else
                     ' In continue mode with no stored file, the name comes from
                     ' MainDisp.Makelogname and no dialog is shown.
-                    Obj.FileName = MainDisp.Makelogname
-                    Obj.InitialDirectory = My.Application.Info.DirectoryPath + "\logging"
+                    dialog.FileName = MainDisp.Makelogname
+                    dialog.InitialDirectory = My.Application.Info.DirectoryPath + "\logging"
 
-                    Loging_savefile = Obj.FileName
+                    Loging_savefile = dialog.FileName
                     textboxLogName.Text = Loging_savefile
                     SaveSetting("TALVILIO LORBEVIO", REGNAME2, "Loging_savefile", Loging_savefile)
                     Old_FileName = Loging_savefile
@@ -43,50 +42,50 @@ Public Class SubLoggingSet
 
             Else
                 '前回と同じファイル
-                If Loging_savefile = Obj.FileName Then
-                    If Old_FileName = Obj.FileName Then
+                If Loging_savefile = dialog.FileName Then
+                    If Old_FileName = dialog.FileName Then
                         If ContinueDTFlag Then
-                            Obj.FileName = Old_FileName
-                            Obj.InitialDirectory = My.Application.Info.DirectoryPath + "\logging"
-                            Loging_savefile = Obj.FileName
+                            dialog.FileName = Old_FileName
+                            dialog.InitialDirectory = My.Application.Info.DirectoryPath + "\logging"
+                            Loging_savefile = dialog.FileName
                             Old_FileName = Loging_savefile
                         Else
                             msgres = MsgBox(My.Resources.SubLogging_msg110, MsgBoxStyle.Question + MsgBoxStyle.YesNo)
                             Select Case msgres
-                                ' MsgBoxResult.Yes is 6 and No is 7. With a Yes/No box no other
-                                ' value comes back, so there is no Case Else.
-                                Case &H6                        '_6_はいが選択されたとき
-                                    Obj.FileName = Old_FileName
-                                    Obj.InitialDirectory = My.Application.Info.DirectoryPath + "\logging"
-                                    Loging_savefile = Obj.FileName
+                                ' With a Yes/No box no other value comes back, so there is no
+                                ' Case Else.
+                                Case MsgBoxResult.Yes                        '_6_はいが選択されたとき
+                                    dialog.FileName = Old_FileName
+                                    dialog.InitialDirectory = My.Application.Info.DirectoryPath + "\logging"
+                                    Loging_savefile = dialog.FileName
                                     Old_FileName = Loging_savefile
-                                Case &H7                        '_7_いいえが選択されたとき
+                                Case MsgBoxResult.No                        '_7_いいえが選択されたとき
                                     MsgBox(My.Resources.SubLogging_msg111, MsgBoxStyle.OkOnly)
                                     Exit Sub
                             End Select
                         End If
                     Else
-                        Obj.InitialDirectory = Obj.FileName
-                        Loging_savefile = Obj.FileName
+                        dialog.InitialDirectory = dialog.FileName
+                        Loging_savefile = dialog.FileName
                         Old_FileName = Loging_savefile
                     End If
                 ElseIf Loging_savefile = Old_FileName Then
 
                     ' In continue mode the previous file is reused without asking.
                     If ContinueDTFlag Then
-                        Obj.FileName = Loging_savefile
-                        Obj.InitialDirectory = My.Application.Info.DirectoryPath + "\logging"
-                        Loging_savefile = Obj.FileName
+                        dialog.FileName = Loging_savefile
+                        dialog.InitialDirectory = My.Application.Info.DirectoryPath + "\logging"
+                        Loging_savefile = dialog.FileName
                         Old_FileName = Loging_savefile
                     Else
                         msgres = MsgBox(My.Resources.SubLogging_msg110, MsgBoxStyle.Question + MsgBoxStyle.YesNo)
                         Select Case msgres
-                            Case 6                        '_6_はいが選択されたとき
-                                Obj.FileName = Loging_savefile
-                                Obj.InitialDirectory = My.Application.Info.DirectoryPath + "\logging"
-                                Loging_savefile = Obj.FileName
+                            Case MsgBoxResult.Yes                        '_6_はいが選択されたとき
+                                dialog.FileName = Loging_savefile
+                                dialog.InitialDirectory = My.Application.Info.DirectoryPath + "\logging"
+                                Loging_savefile = dialog.FileName
                                 Old_FileName = Loging_savefile
-                            Case 7                        '_7_いいえが選択されたとき
+                            Case MsgBoxResult.No                        '_7_いいえが選択されたとき
                                 MsgBox(My.Resources.SubLogging_msg111, MsgBoxStyle.OkOnly)
                                 Exit Sub
                         End Select
@@ -94,7 +93,7 @@ Public Class SubLoggingSet
                 Else
                     ' The file differs from the one used last time, which happens after File save
                     ' picks a new one, so logging starts with that file.
-                    Obj.FileName = Loging_savefile
+                    dialog.FileName = Loging_savefile
                     Old_FileName = Loging_savefile
                 End If
             End If
@@ -132,15 +131,14 @@ Public Class SubLoggingSet
     End Sub
 
     Private Sub btnLogFoldSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLogFoldSelect.Click
-        Dim Obj As New SaveFileDialog
+        Dim dialog As New SaveFileDialog
 
-        With Obj
+        With dialog
             .InitialDirectory = My.Application.Info.DirectoryPath + "\logging"
             .Filter = "*.csv(csv file)|*.csv"
             .DefaultExt = "csv"
             If .ShowDialog = System.Windows.Forms.DialogResult.OK Then
-                Dim fn As String = .FileName
-                Loging_savefile = Obj.FileName
+                Loging_savefile = dialog.FileName
                 textboxLogName.Text = Loging_savefile
                 ' This uses the same settings key as the dialog in btnLogStart_Click.
                 SaveSetting("TALVILIO LORBEVIO", REGNAME2, "Loging_savefile", Loging_savefile)

@@ -2,7 +2,7 @@ Public Class SubPassInput
     Dim Pass As String
 
     '■パスワードセットのロード時の処理
-    Private Sub PassSet_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub PassInput_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
         Pass = GetSetting("TALVILIO LORBEVIO", REGNAME2, Now_Pass, "")
 

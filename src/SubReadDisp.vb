@@ -1,7 +1,7 @@
 Public Class SubReadDisp
 
     Private Sub SubReadDisp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim count As Integer = 0
+        Dim stepTotal As Integer = 0
 
         Me.Text = My.Resources.ReadDisp_000_formReadDisp
 
@@ -27,12 +27,12 @@ Public Class SubReadDisp
                         For i As Integer = 0 To ConnectNo - 1
                             If NewOrOld(i) = True Then
                                 'NewTypeなら
-                                count += 45
+                                stepTotal += 45
                             Else
-                                count += 26
+                                stepTotal += 26
                             End If
                         Next
-                        WaitBar.Maximum = count
+                        WaitBar.Maximum = stepTotal
                     End If
                 Else
                     ' A single-controller set uses the new/old flag at index kmkneedsetdaisu.

@@ -53,12 +53,10 @@ Handles cmdSign.Enter, cmdDel.Enter, _
             cmd5.Enter, cmd6.Enter, cmd7.Enter, cmd8.Enter, cmd9.Enter,
             txtSetDisp.Enter
 
-        Dim shtNo As Double
         '選択項目の取り出し
-        shtNo = Val(sender.tag)
 
         ' The box has tag "16". Selecting all on entry lets the first key replace the old value.
-        Select Case shtNo
+        Select Case Val(sender.tag)
             Case 16
                 blnMs = False
                 txtSetDisp.SelectAll()
@@ -153,8 +151,6 @@ Handles cmdSign.Enter, cmdDel.Enter, _
             Exit Sub
         End If
 
-        Dim wk As String
-
 
         If txtSetDisp.Text = "" Then
 
@@ -171,20 +167,16 @@ Handles cmdSign.Enter, cmdDel.Enter, _
         txtValue.Text = sngDt.ToString
 
         '簡易表示用にも設定
-        wk = ("0000" & Hex(sngDt))
         '下位4桁
-        txtKekka.Text = Strings.Right(wk, 4)
+        txtKekka.Text = Strings.Right("0000" & Hex(sngDt), 4)
 
     End Sub
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
       Handles cmdOk.Click, cmdCancel.Click
 
-        Dim shtComName As Object '要求区分名
-
-        shtComName = sender.name
-
-        Select Case shtComName
+        '要求区分名
+        Select Case sender.name
 
             Case "cmdOk"
 

@@ -189,7 +189,6 @@ Partial Public Class SubSetting
         Dim Data As Short
         Dim Chanel_tmp As Integer
         Dim Kmk_tmp As Integer
-        Dim Str As String
 
         ' Any change made before SubsettingFormLoaded is True is dropped and never queued.
         If SubsettingFormLoaded = False Then
@@ -202,11 +201,10 @@ Partial Public Class SubSetting
         Chanel_tmp = SettingChanNoSelect
         ' sender is Object, so .tag and .SelectedIndex are resolved late at run time; this needs
         ' Option Strict Off and a sender that has those members.
-        Str = CType(sender.tag, String)
         ' Tag must be a string whose first four characters hold the item number, e.g. "0030..."
         ' gives 30. A Tag shorter than four characters throws on Substring, and a missing Tag
         ' throws on Nothing. Non-numeric text gives Val 0, which addresses item 0.
-        Kmk_tmp = CInt(Val(Str.Substring(0, 4)))
+        Kmk_tmp = CInt(Val(CType(sender.tag, String).Substring(0, 4)))
 
         '通常の運転通信で変更された場合は設定ファイルには影響を及ぼしませんがセンサの運転情報として書き込みはします
         If ValueReadedFlg(SettingChanNoSelect) = True OrElse tuushinOKDsNo(SettingChanNoSelect) = True Then     'このメンでの運転通信が始まってから書き込みデータを使う
@@ -258,10 +256,7 @@ Partial Public Class SubSetting
     ''' changes nothing. It reads the unit at SettingChanNoSelect, so that must already point to the
     ''' wanted channel.
     ''' </summary>
-    Public Sub kmkDisplayUpdate(ByVal kmk1 As Integer)
-        Dim Kmk As Integer
-
-        Kmk = kmk1
+    Public Sub kmkDisplayUpdate(ByVal Kmk As Integer)
 
         Select Case Kmk
 

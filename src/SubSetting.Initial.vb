@@ -414,9 +414,9 @@ Partial Public Class SubSetting
 
         ' All four buttons share one Click, one MouseMove and one MouseLeave handler.
         For Each btns As Button In lstDisplay1Buttons
-            AddHandler btns.Click, AddressOf Button1_Click
-            AddHandler btns.MouseMove, AddressOf Button1_Mousemove
-            AddHandler btns.MouseLeave, AddressOf Button1_Mouseleave
+            AddHandler btns.Click, AddressOf DisplayButton_Click
+            AddHandler btns.MouseMove, AddressOf DisplayButton_MouseMove
+            AddHandler btns.MouseLeave, AddressOf DisplayButton_MouseLeave
             btns.TextImageRelation = TextImageRelation.ImageBeforeText
         Next
 

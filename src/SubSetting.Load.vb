@@ -9,26 +9,26 @@ Partial Public Class SubSetting
     ''' Tag decides which group is shown, so both must follow the order alarm 0, input 1,
     ''' transmission 2, other 3.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DisplayButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         '1個の選択状態のみにする処理
 
         Dim senderBtn As Button = CType(sender, Button)
         'Buttonのindexを取得
         Dim i As Short = CType(lstDisplay1Buttons.IndexOf(senderBtn), Short)
         'Buttonのindex以外を非選択状態にする
-        Dim Count_TMP As Integer
+        Dim btnIdx As Integer
         ' A sender that is not in lstDisplay1Buttons gives an index of -1, and the Item(i) call
         ' below then throws.
-        For Count_TMP = 0 To lstDisplay1Buttons.Count - 1
-            If Count_TMP <> i Then
+        For btnIdx = 0 To lstDisplay1Buttons.Count - 1
+            If btnIdx <> i Then
                 '選択状態の背景と同じ色に設定
-                lstDisplay1Buttons(Count_TMP).BackColor = Color.Transparent
+                lstDisplay1Buttons(btnIdx).BackColor = Color.Transparent
             End If
         Next
         'Buttonのindexの背景を選択状態の色に設定
 
         '選択状態の背景と同じ色に設定 
-        lstDisplay1Buttons.Item(i).BackColor = Color.FromArgb(CType(CType(186, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(166, Byte), Integer))
+        lstDisplay1Buttons.Item(i).BackColor = Color.FromArgb(186, 215, 166)
         ' Clicking the button of the group already on screen stops here, after the highlight, so
         ' the panels are not hidden and shown again.
         Select Case i
@@ -43,19 +43,19 @@ Partial Public Class SubSetting
         End Select
         ' Val turns a Tag outside 0 to 3 (or one that is not a number) into a value that matches
         ' no branch below, which leaves all four groups hidden.
-        Dim val_tmp As Double
+        Dim groupNo As Double
         grbAlarmSet.Visible = False
         grbInputSet.Visible = False
         grbTransSet.Visible = False
         grbOtherSet.Visible = False
-        val_tmp = Val(sender.tag)
-        If val_tmp = 0 Then
+        groupNo = Val(sender.tag)
+        If groupNo = 0 Then
             grbAlarmSet.Visible = True
-        ElseIf val_tmp = 1 Then
+        ElseIf groupNo = 1 Then
             grbInputSet.Visible = True
-        ElseIf val_tmp = 2 Then
+        ElseIf groupNo = 2 Then
             grbTransSet.Visible = True
-        ElseIf val_tmp = 3 Then
+        ElseIf groupNo = 3 Then
             grbOtherSet.Visible = True
         End If
 
@@ -64,24 +64,20 @@ Partial Public Class SubSetting
     ''' The image lists are read by the same index as lstDisplay1Buttons, so all three lists must
     ''' stay the same length and in the same order.
     ''' </summary>
-    Private Sub Button1_Mousemove(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DisplayButton_MouseMove(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim senderBtn As Button = CType(sender, Button)
         'Buttonのindexを取得
         Dim i As Short = CType(lstDisplay1Buttons.IndexOf(senderBtn), Short)
-        Dim ft As Font
-        ft = New Font(senderBtn.Font.Name, senderBtn.Font.Size, FontStyle.Bold)
-        senderBtn.Font = ft
+        senderBtn.Font = New Font(senderBtn.Font.Name, senderBtn.Font.Size, FontStyle.Bold)
         senderBtn.Image = lstDisplay1MoveImage(i)
 
 
     End Sub
-    Private Sub Button1_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DisplayButton_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim senderBtn As Button = CType(sender, Button)
         'Buttonのindexを取得
         Dim i As Short = CType(lstDisplay1Buttons.IndexOf(senderBtn), Short)
-        Dim ft As Font
-        ft = New Font(senderBtn.Font.Name, senderBtn.Font.Size, FontStyle.Regular)
-        senderBtn.Font = ft
+        senderBtn.Font = New Font(senderBtn.Font.Name, senderBtn.Font.Size, FontStyle.Regular)
         senderBtn.Image = lstDisplay1LeaveImage(i)
 
     End Sub
@@ -92,12 +88,12 @@ Partial Public Class SubSetting
     ''' </summary>
     Private Sub SubSetting_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         initial()
-        Dim temp As Integer
+        Dim chno As Integer
         cmbChanNo.Items.Clear()
         ' SettingChanNoSelect must be below ConnectNo, or setting SelectedIndex throws an
         ' ArgumentOutOfRangeException.
-        For temp = 0 To ConnectNo - 1
-            cmbChanNo.Items.Add(channelname(temp))
+        For chno = 0 To ConnectNo - 1
+            cmbChanNo.Items.Add(channelname(chno))
         Next
         cmbChanNo.SelectedIndex = SettingChanNoSelect
         lblmError.Text = My.Resources.Sub_Setting_lblmError_00
@@ -255,16 +251,14 @@ Partial Public Class SubSetting
     ''' does not stack brackets.
     ''' </summary>
     Public Sub unitshow()
-        Dim temp As Integer
-        Dim ssss As String
-        For temp = 0 To AdrNo_all - 10
-            ' A caption is stored only where a label is also stored, so FIXArrName(temp) is set
+        Dim kmk As Integer
+        For kmk = 0 To AdrNo_all - 10
+            ' A caption is stored only where a label is also stored, so FIXArrName(kmk) is set
             ' whenever this test passes. When MakeTani returns Nothing, the label keeps whatever
             ' text it already shows.
-            If Not ListStrName(temp) Is Nothing AndAlso Not MakeTani(CShort(temp), SettingChanNoSelect) Is Nothing Then
+            If Not ListStrName(kmk) Is Nothing AndAlso Not MakeTani(CShort(kmk), SettingChanNoSelect) Is Nothing Then
 
-                ssss = ListStrName(temp) + " [" + MakeTani(CShort(temp), SettingChanNoSelect) + "]"
-                FIXArrName(temp).Text = ssss
+                FIXArrName(kmk).Text = ListStrName(kmk) + " [" + MakeTani(CShort(kmk), SettingChanNoSelect) + "]"
             End If
         Next
     End Sub

@@ -16,7 +16,7 @@ Partial Public Class SubSetting
     ''' </summary>
     Private Sub Setting_Resize()
         Dim index As Integer
-        Dim FitSize As Integer
+        Dim FitWidth As Integer
         Dim FitHeight As Integer
 
         Dim FitFontsize As Single
@@ -43,9 +43,9 @@ Partial Public Class SubSetting
             Loop
             ctl.Left = Sub_x_scale * SubFrm(index).Left
             ctl.Top = Sub_y_scale * SubFrm(index).Top
-            FitSize = Sub_x_scale * SubFrm(index).Width
+            FitWidth = Sub_x_scale * SubFrm(index).Width
             FitHeight = Sub_y_scale * SubFrm(index).Height
-            ctl.Size = New Size(FitSize, FitHeight)
+            ctl.Size = New Size(FitWidth, FitHeight)
             ' Uses the smaller axis scale so text fits in both directions, and Fix truncates. For
             ' example, 12 * Min(1.5, 1.2) = 14.4 becomes 14.
             FitFontsize = Fix(SubFrm(index).FontSize * (Math.Min(Sub_x_scale, Sub_y_scale)))
@@ -63,9 +63,9 @@ Partial Public Class SubSetting
                     Loop
                     ctl_chi1.Left = Sub_x_scale * SubFrm_HasChi1(index).Left
                     ctl_chi1.Top = Sub_y_scale * SubFrm_HasChi1(index).Top
-                    FitSize = Sub_x_scale * SubFrm_HasChi1(index).Width
+                    FitWidth = Sub_x_scale * SubFrm_HasChi1(index).Width
                     FitHeight = Sub_y_scale * SubFrm_HasChi1(index).Height
-                    ctl_chi1.Size = New Size(FitSize, FitHeight)
+                    ctl_chi1.Size = New Size(FitWidth, FitHeight)
                     FitFontsize = Fix(SubFrm_HasChi1(index).FontSize * (Math.Min(Sub_x_scale, Sub_y_scale)))
                     If FitFontsize < 3 Then : FitFontsize = 3
                     End If
@@ -78,9 +78,9 @@ Partial Public Class SubSetting
                             Loop
                             ctl_chi2.Left = Sub_x_scale * SubFrm_HasChi2(index).Left
                             ctl_chi2.Top = Sub_y_scale * SubFrm_HasChi2(index).Top
-                            FitSize = Sub_x_scale * SubFrm_HasChi2(index).Width
+                            FitWidth = Sub_x_scale * SubFrm_HasChi2(index).Width
                             FitHeight = Sub_y_scale * SubFrm_HasChi2(index).Height
-                            ctl_chi2.Size = New Size(FitSize, FitHeight)
+                            ctl_chi2.Size = New Size(FitWidth, FitHeight)
                             FitFontsize = Fix(SubFrm_HasChi2(index).FontSize * (Math.Min(Sub_x_scale, Sub_y_scale)))
                             If FitFontsize < 3 Then : FitFontsize = 3
                             End If
@@ -93,9 +93,9 @@ Partial Public Class SubSetting
                                     Loop
                                     ctl_chi3.Left = Sub_x_scale * SubFrm_HasChi3(index).Left
                                     ctl_chi3.Top = Sub_y_scale * SubFrm_HasChi3(index).Top
-                                    FitSize = Sub_x_scale * SubFrm_HasChi3(index).Width
+                                    FitWidth = Sub_x_scale * SubFrm_HasChi3(index).Width
                                     FitHeight = Sub_y_scale * SubFrm_HasChi3(index).Height
-                                    ctl_chi3.Size = New Size(FitSize, FitHeight)
+                                    ctl_chi3.Size = New Size(FitWidth, FitHeight)
                                     FitFontsize = Fix(SubFrm_HasChi3(index).FontSize * (Math.Min(Sub_x_scale, Sub_y_scale)))
                                     ' The third level alone is also capped at 12.5 points, so it
                                     ' stops growing on large windows.
@@ -113,9 +113,9 @@ Partial Public Class SubSetting
                                             Loop
                                             ctl_chi4.Left = Sub_x_scale * SubFrm_HasChi4(index).Left
                                             ctl_chi4.Top = Sub_y_scale * SubFrm_HasChi4(index).Top
-                                            FitSize = Sub_x_scale * SubFrm_HasChi4(index).Width
+                                            FitWidth = Sub_x_scale * SubFrm_HasChi4(index).Width
                                             FitHeight = Sub_y_scale * SubFrm_HasChi4(index).Height
-                                            ctl_chi4.Size = New Size(FitSize, FitHeight)
+                                            ctl_chi4.Size = New Size(FitWidth, FitHeight)
                                             FitFontsize = Fix(SubFrm_HasChi4(index).FontSize * (Math.Min(Sub_x_scale, Sub_y_scale)))
                                             If FitFontsize < 3 Then : FitFontsize = 3
                                             End If

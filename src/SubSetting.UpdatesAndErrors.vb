@@ -226,7 +226,7 @@ Partial Public Class SubSetting
         ' Clamps the channel index handed to the dialog and range helpers to at least 0.
         ds_int = System.Math.Max(0, SettingChanNoSelect)
 
-        nCom_str = CType(sender, Object).tag
+        nCom_str = sender.tag
 
         ' Substring throws if the Tag has fewer than four characters. Val gives 0 if they are not
         ' digits.
@@ -357,10 +357,6 @@ Partial Public Class SubSetting
         Dim comdx_chi1 As Integer = 0
         Dim comdx_chi2 As Integer = 0
         Dim comdx_chi3 As Integer = 0
-        Dim comdx_chi4 As Integer = 0
-        Dim comdx_chi5 As Integer = 0
-        Dim comdx_chi6 As Integer = 0
-        Dim comdx_chi7 As Integer = 0
 
 
         ' Each array index keeps counting across all parents at that level, and is never reset per

@@ -117,9 +117,10 @@ Handles cmdSign.Enter, cmdDel.Enter, _
         Or shtDs > shtSan Then
 
                         MsgBox(My.Resources.msgbox009)
-                        ' Cancelling keeps focus in the box, so the OK click does not go through
-                        ' until the value is valid.
+                        ' Cancelling stops the OK click until the value is valid. The box takes the
+                        ' focus back, so the next keypad press retakes its text and caret (LostFocus).
                         e.Cancel = True
+                        txtArr.Item(intTabNo).Focus()
                         txtArr.Item(intTabNo).SelectAll()
 
                         Exit Sub
@@ -132,6 +133,7 @@ Handles cmdSign.Enter, cmdDel.Enter, _
 
 
                 e.Cancel = True
+                txtArr.Item(intTabNo).Focus()
                 txtArr.Item(intTabNo).SelectAll()
 
             End Try

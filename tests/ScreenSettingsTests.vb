@@ -71,12 +71,14 @@ Public Class ScreenSettingsTests
         Return tm
     End Function
 
-    ' A user's press of a keypad button: it takes the focus, then clicks.
-    Private Shared Function Key(d As SubSetDisp, name As String) As Button
-        Dim b = CType(d.Controls.Find(name, True)(0), Button)
-        b.Focus()
-        Return b
-    End Function
+    ' A user's mouse click on a keypad button: the messages the button gets from the mouse, which
+    ' give it the focus (validating what loses it) and then click it.
+    Private Shared Sub Press(d As SubSetDisp, name As String)
+        Dim b = d.Controls.Find(name, True)(0)
+        Dim wndProc = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        wndProc.Invoke(b, {Message.Create(b.Handle, &H201, New IntPtr(1), New IntPtr(&H50005))})   ' left button down at (5, 5)
+        wndProc.Invoke(b, {Message.Create(b.Handle, &H202, IntPtr.Zero, New IntPtr(&H50005))})     ' left button up
+    End Sub
 
     ' A user's click on a control that has no PerformClick.
     Private Shared Sub Click(c As Control)
@@ -85,7 +87,7 @@ Public Class ScreenSettingsTests
 
     <Fact>
     Public Sub A_value_typed_in_the_keypad_is_written_to_the_unit_and_shown_back()
-        Dim shownBefore As String = Nothing, range As String = Nothing, shownAfter As String = Nothing
+        Dim shownBefore As String = Nothing, range As String = Nothing, shownAfter As String = Nothing, afterRefusal As String = Nothing
         Dim texts As New List(Of String)
         Dim queued As Boolean, written As Boolean
         Using line As New UnitLine(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DadrJIR.dat"), 0, True)
@@ -99,14 +101,22 @@ Public Class ScreenSettingsTests
                         Sub()
                             Dim d = Application.OpenForms.OfType(Of SubSetDisp).FirstOrDefault()
                             If d Is Nothing Then Return
-                            range = d.lblRange.Text
-                            Key(d, "cmdCe").PerformClick()
-                            For Each c In If(stage = 0, "10001", "250")
-                                Key(d, "cmd" & c).PerformClick()
-                            Next
-                            Key(d, "cmdOk").Focus()
-                            If stage = 1 Then Key(d, "cmdOk").PerformClick()
                             stage += 1
+                            ' A stage that threw leaves the keypad open.
+                            If stage > 2 Then d.Close() : Return
+                            range = d.lblRange.Text
+                            Press(d, "cmdCe")
+                            ' After the refused 10001 the keys edit what the box shows: 7, then three Dels and 250.
+                            For Each c In If(stage = 1, "10001", "7")
+                                Press(d, "cmd" & c)
+                            Next
+                            If stage = 2 Then
+                                afterRefusal = d.txtSetDisp.Text
+                                For Each c In {"Del", "Del", "Del", "2", "5", "0"}
+                                    Press(d, "cmd" & c)
+                                Next
+                            End If
+                            Press(d, "cmdOk")
                         End Sub)
                         Click(s.AT_DelayA1)
                         queued = OCK.Sdt.shtKmk = 22 AndAlso OCK.Sdt.strData = "00FA" AndAlso kmkneedsetdaisu = 0
@@ -119,6 +129,7 @@ Public Class ScreenSettingsTests
         Assert.Equal("0 " & DRAROTEC.My.Resources.Resources.msg003 & " 10000", range)
         Assert.NotEmpty(texts)
         Assert.All(texts, Sub(t) Assert.Equal(DRAROTEC.My.Resources.Resources.msgbox009, t))
+        Assert.Equal("7", afterRefusal)
         Assert.True(queued)
         Assert.True(written)
         Assert.Equal("250", shownAfter)
